@@ -1,0 +1,52 @@
+Partial Class Teacher_Console
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents Button_Network As System.Windows.Forms.Button
+    Friend WithEvents Button_Results As System.Windows.Forms.Button
+    Friend WithEvents DisplayName As System.Windows.Forms.Label
+    Friend WithEvents DisplayName_Shadow As System.Windows.Forms.Button
+    Friend WithEvents TextBox_UserName2 As TextBox
+    Friend WithEvents SoundPlayer As AxWMPLib.AxWindowsMediaPlayer
+    Friend WithEvents BackgroundWorker1 As System.ComponentModel.BackgroundWorker
+    Friend WithEvents Panel_Overlay4 As Panel
+    Friend WithEvents Button_Quit4 As Button
+    Friend WithEvents Button_Back4 As Button
+    Friend WithEvents Label_Name As Label
+    Friend WithEvents Button_NameBackground As Button
+    Friend WithEvents Label_Task As Label
+    Friend WithEvents Button_TaskBackground As Button
+    Friend WithEvents Button_Grade As Button
+    Friend WithEvents Button_Listen As Button
+    Friend WithEvents Button_Help3 As Button
+    Friend WithEvents ExName As Label
+    Friend WithEvents ExFrame As Button
+    Friend WithEvents Panel1 As Panel
+    Friend WithEvents Panel2 As Panel
+    Friend WithEvents Label_Total1 As Label
+    Friend WithEvents Label_Grade1 As Label
+    Friend WithEvents Button_CounterUp1 As Button
+    Friend WithEvents Button_CounterDown1 As Button
+    Friend WithEvents Label1 As Label
+    Friend WithEvents Panel4 As Panel
+    Friend WithEvents Panel3 As Panel
+    Friend WithEvents Label_Total2 As Label
+    Friend WithEvents Label_Grade2 As Label
+    Friend WithEvents Button_CounterUp2 As Button
+    Friend WithEvents Button_CounterDown2 As Button
+    Friend WithEvents Label2 As Label
+    Friend WithEvents Panel6 As Panel
+    Friend WithEvents Label_Total3 As Label
+    Friend WithEvents Label_Grade3 As Label
+    Friend WithEvents Button_CounterUp3 As Button
+    Friend WithEvents Button_CounterDown3 As Button
+    Friend WithEvents Label3 As Label
+    Friend WithEvents Label_Total4 As Label
+    Friend WithEvents Label_Grade4 As Label
+    Friend WithEvents Button_CounterUp4 As Button
+    Friend WithEvents Button_CounterDown4 As Button
+    Friend WithEvents Label4 As Label
+    Friend WithEvents Panel5 As Panel
+    Friend WithEvents Label_Total5 As Label
+    Friend WithEvents Label_Grade5 As Label
+    Friend WithEvents Button_CounterUp5 As Button
+End Class

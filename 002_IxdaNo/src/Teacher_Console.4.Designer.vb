@@ -1,0 +1,67 @@
+Partial Class Teacher_Console
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents Button_CounterDown5 As Button
+    Friend WithEvents Label5 As Label
+    Friend WithEvents Panel8 As Panel
+    Friend WithEvents Label_Total6 As Label
+    Friend WithEvents Label_Grade6 As Label
+    Friend WithEvents Button_CounterUp6 As Button
+    Friend WithEvents Button_CounterDown6 As Button
+    Friend WithEvents Label6 As Label
+    Friend WithEvents Panel7 As Panel
+    Friend WithEvents Label_Total7 As Label
+    Friend WithEvents Label_Grade7 As Label
+    Friend WithEvents Button_CounterUp7 As Button
+    Friend WithEvents Button_CounterDown7 As Button
+    Friend WithEvents Label7 As Label
+    Friend WithEvents Label_Total8 As Label
+    Friend WithEvents Label_Grade8 As Label
+    Friend WithEvents Button_CounterUp8 As Button
+    Friend WithEvents Button_CounterDown8 As Button
+    Friend WithEvents Label8 As Label
+    Friend WithEvents Panel9 As Panel
+    Friend WithEvents Label_Total9 As Label
+    Friend WithEvents Label_Grade9 As Label
+    Friend WithEvents Button_CounterUp9 As Button
+    Friend WithEvents Button_CounterDown9 As Button
+    Friend WithEvents Label9 As Label
+    Friend WithEvents Panel10 As Panel
+    Friend WithEvents Label_Total10 As Label
+    Friend WithEvents Label_Grade10 As Label
+    Friend WithEvents Label10 As Label
+    Friend WithEvents Base As Button
+    Friend WithEvents Button_DisplayText As Button
+    Friend WithEvents ListBox_Spare As ListBox
+    Friend WithEvents Timer_ClassList As Timer
+    Friend WithEvents Panel_Reminder As Panel
+    Friend WithEvents Reminder_Shadow As Button
+    Friend WithEvents Label_Reminder As Label
+
+    Friend WithEvents Label_ExName As Label
+    Friend WithEvents Label_StudentName As Label
+    Friend WithEvents Label_ClassName As Label
+    Friend WithEvents block5 As Button
+    Friend WithEvents block4 As Button
+    Friend WithEvents block3 As Button
+    Friend WithEvents block2 As Button
+    Friend WithEvents block1 As Button
+    Friend WithEvents OpenFileDialog1 As OpenFileDialog
+    Friend WithEvents Button_Volume As Button
+    Friend WithEvents ListBox_ConverterLetters As ListBox
+    Friend WithEvents block10 As Button
+    Friend WithEvents block9 As Button
+    Friend WithEvents block8 As Button
+    Friend WithEvents block7 As Button
+    Friend WithEvents block6 As Button
+    Friend WithEvents InstructionsList1 As ListBox
+    Friend WithEvents Instructions As Label
+    Friend WithEvents Instructions_Shadow As Button
+    Friend WithEvents TextBox_Help1 As TextBox
+    Friend WithEvents Label_StudentCounter As Label
+    Friend WithEvents ListBox_ConverterGerman As ListBox
+    Friend WithEvents Label_ShowMessage As Label
+    Friend WithEvents Label_ShowMessage_Shadow As Button
+    Friend WithEvents Button_Import_Export As Button
+    Friend WithEvents Timer_Progress As Timer
+End Class
