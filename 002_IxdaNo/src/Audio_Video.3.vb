@@ -40,7 +40,6 @@ Partial Public Class Audio_Video
     Friend WithEvents Timer_PlayerLoading As System.Windows.Forms.Timer
     Friend WithEvents Button_Hide As System.Windows.Forms.Button
 
-    Private Property Browser As CefSharp.WinForms.ChromiumWebBrowser
 
     Private Sub SetMediaPositionToMarker()
         Dim TempWidth As Integer

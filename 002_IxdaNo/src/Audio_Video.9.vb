@@ -25,7 +25,6 @@ Partial Public Class Audio_Video
     Friend WithEvents ShadeLeft As System.Windows.Forms.Button
     Friend WithEvents ShadeRight As System.Windows.Forms.Button
 
-    Private Property Browser As ChromiumWebBrowser
 
     Private Function CheckForObjectLeftOfMarker()
         ' checks whether left half of new object would extend in front of an existing object

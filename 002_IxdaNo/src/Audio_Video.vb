@@ -18,7 +18,6 @@ Partial Public Class Audio_Video
     Friend WithEvents StartMarker As Button
     Friend WithEvents ObjectList As ListBox
     Friend WithEvents MyPlayer As AxWMPLib.AxWindowsMediaPlayer
-    Private Property Browser As ChromiumWebBrowser
 #Region "ACTIONS 1-10"
 #Region "Action 1 - Stop"
     Private Sub Action1C()

@@ -52,82 +52,7 @@ Partial Public Class Teacher_Console
         End If
     End Sub
 
-    Private Async Sub Button_Import_Export_Click(sender As Object, e As EventArgs) Handles Button_Import_Export.Click
-        Dim ex As Task
-        Dim CheckText As String
-        Dim Decision As String
 
-        If System.IO.Directory.Exists(saverep + CurrentSubject) = False Then
-            CheckText = ShowRequest(GetText(26, 1), GetText(27, 1), GetText(28, 1), GetText(334), False, 0) ' add a subject
-            If CheckText = GetText(334) Then
-                Exit Sub
-            ElseIf CheckText = GetText(28, 1) Then
-                Decision = IO.File.ReadAllText(CurrentUserFile("Teachers")).Trim
-                Dim mylist As New List(Of String)
-                For Each line As String In Decision.Split(vbCrLf)
-                    If line.StartsWith("Subjects") Then
-                        mylist.Add(line)
-                        Exit For
-                    End If
-                Next
-                IxdaNo.GetSubjects(mylist)
-                Await SubjectLoad()
-            End If
-        End If
-        ex = ExerciseBackup() ' in case we need to protect the existing directory
-        ImportExercises()
-    End Sub
-
-    Private Async Sub ImportExercises(Optional FolderToOpen As String = Nothing)
-        Dim FullPath As String
-        Dim ExerciseName As String
-        Dim myDir As DirectoryInfo
-        Dim FileExistsCount As Byte
-        Dim UserChoice As String
-        Dim CheckText As String
-        Dim Check As String
-        Dim mycommand As Task(Of String)
-        Dim myall As Task(Of String)
-        Dim mysubject As Task(Of String)
-        Dim mychooseFromSubject As Task(Of String)
-
-        If FolderToOpen Is Nothing Then ' from Ex_Browser (single selection) or open Ex_Browser
-            Exercise_Browser.ShowDialog()
-            If UserChoice = GetText(240) Then
-                mysubject = ImportFromSubject(Exercise_Browser.WebBrowser_ExBrowser.Document.GetElementById("1").InnerText.TrimEnd)
-                Check = Await mysubject
-            ElseIf UserChoice = GetText(241) Then
-                myall = ImportFromSubject("All")
-                Check = Await myall ' Grab the result when ready.
-                Exit Sub
-            ElseIf UserChoice = GetText(334) Or UserChoice = "Cancel" Then
-                Module1.Printing = False
-                Module1.Scanning = False
-                Porting = False
-                Exit Sub
-            Else
-                mycommand = ImportSingle(UserChoice)
-                Check = Await mycommand ' Grab the result when ready.
-            End If
-            If Check = "0" Then
-                Exercise_Browser.WebBrowser_ExBrowser.Url = New Uri(ExportPath + "ExBrowser.htm")
-                Exit Sub
-            End If
-
-        Else ' multiple ExerciseName, one emplacementt
-            Module1.Wait(1)
-            FolderBrowserDialog1.Description = GetText(214) + GetLastItem() + "\?"
-            CheckText = ShowRequest(FolderBrowserDialog1.Description, GetText(60) + ".", GetText(215), GetText(334), False, 0)
-            If CheckText = GetText(334) Then ' cancel
-                Exercise_Browser.WebBrowser_ExBrowser.Url = New Uri(ExportPath + "ExBrowser.htm")
-                Exit Sub
-            ElseIf CheckText = GetText(215) Then ' start again choose ExerciseName
-                Exercise_Browser.WebBrowser_ExBrowser.Url = New Uri(ExportPath + "ExBrowser.htm")
-                Exit Sub
-            End If
-        End If
-        StartImport()
-    End Sub
 
     Private Function GetLastItem()
         Dim MyList As String
@@ -139,91 +64,9 @@ Partial Public Class Teacher_Console
         Return Path(LineIndex)
     End Function
 
-    Private Async Function ImportSingle(ExerciseName As String) As Task(Of String)
 
-        Dim FullPath As String
-        Dim dl As String
-        Dim dir As Task(Of String)
-        Dim codeAsync As Task(Of String)
-        Dim CheckText As String
-        Dim Check As String
-        Dim mycode As String
-        FullPath = ExportPath + ExerciseName
 
-        dl = GetSubject(FullPath)
-        CheckText = CheckForSubject(dl)
-        If CheckText = GetText(334) Then ' cancel
-            Return "0" ' User_Msg will be deleted by CopyExportedExerciseIn if no files were transferred
-        ElseIf CheckText = "0" Then ' add subject
-            dir = CopyExportedExerciseIn(ExerciseName, False) ' as far as we know from now on we have a decent copy of the ExerciseName in Ex_Names path
-        ElseIf CheckText = dl Then ' subjects do not match - correct
-            dir = CopyExportedExerciseIn(ExerciseName, False, dl + "\teachers\COMMON_RESOURCES\")
-        End If
-        Check = Await dir ' Grab the result when ready.
-        Return Check
-    End Function
 
-    Private Async Function ImportAll() As Task(Of String)
-
-        Dim ExerciseName As String
-        Dim FullPath As String
-        Dim dir As Task(Of String)
-        Dim Check As String
-        For Each ExerciseName In System.IO.Directory.GetDirectories(ExportPath)
-            FullPath = ExportPath + ExerciseName
-            Module1.Wait(1)
-            dir = ImportSingle(ExerciseName) ' ***as far as we know from now on we have a decent copy in Ex_Names path********
-            Check = Await dir ' Grab the result when ready.
-            If Module1.Porting = False Then ' cancel
-                Exit Function
-            End If
-        Next
-
-    End Function
-
-    Private Async Function ImportFromSubject(Subject As String) As Task(Of String)
-
-        Dim ExerciseName As String
-        Dim FullPath As String
-        Dim dl As String
-        Dim mycode As String
-        Dim dir As Task(Of String)
-        Dim Check As String
-        For Each ExerciseName In System.IO.Directory.GetDirectories(ExportPath)
-            If GetSubject(ExportPath + ExerciseName) = Subject Then
-                FullPath = ExportPath + ExerciseName
-                dl = GetSubject(FullPath)
-                Module1.Wait(1)
-                dir = CopyExportedExerciseIn(ExerciseName, False) ' as far as we know from now on we have a decent copy of the ExerciseName in Ex_Names path
-                Check = Await dir ' Grab the result when ready.
-                If Module1.Porting = False Then ' cancel
-                    Exit Function
-                End If
-            End If
-        Next
-
-    End Function
-
-    Private Async Function ChooseFromSubject(Subject As String) As Task(Of String)
-
-        Dim ExerciseName As String
-        Dim dl As String
-        Dim dir As Task(Of String)
-        Dim Check As String
-        For Each ExerciseName In System.IO.Directory.GetDirectories(ExportPath)
-            Module1.Wait(1)
-            dl = GetSubject(ExportPath + ExerciseName) 'GetExportSubject
-            Module1.Wait(1)
-            If dl = Subject Then
-                MsgBox(ExerciseName)
-                dir = CopyExportedExerciseIn(ExerciseName, False) ' as far as we know from now on we have a decent copy of the ExerciseName in Ex_Names path
-                Check = Await dir ' Grab the result when ready.
-                If Module1.Porting = False Then ' cancel
-                    Exit Function
-                End If
-            End If
-        Next
-    End Function
 
     Private Sub StartImport()
         Porting = False
@@ -466,17 +309,6 @@ Partial Public Class Teacher_Console
         Button_Help.Focus()
     End Sub
 
-    Private Async Sub ChangeExerciseName(FileName As String)
-        Dim subject As String = GetSubject(FileName)
-        Dim audio As Task(Of Boolean)
-        Dim FolderName As Task(Of Boolean)
-        Dim LoadOk As Boolean
-        ChangeSubject(FileName, subject)
-        If AutoMode = False Then Progress()
-        audio = SubjectLoad()
-        LoadOk = Await audio
-        FolderName = SetSampleName()
-    End Sub
 
     Private Sub Timer_Play_Display_Tick(sender As Object, e As EventArgs) Handles Timer_Play_Display.Tick
         Timer_Play_Display.Stop()
@@ -517,109 +349,13 @@ Partial Public Class Teacher_Console
         End Using
     End Sub
 
-    Private Async Function RewriteFile(FileName As String, ListNo As Byte, Optional Purchaser As String = Nothing) As Task(Of String)
-
-        Dim i As Integer
-        Dim ExistingContent As String
-        Dim NewContent As String
-        Dim myfile() As String
-        Dim myline() As String
-        Dim ExistingList As String
-        Dim NewList As String = Nothing
-        ExistingContent = ReadThisFile(FileName) ' memory variable
-        ExistingContent = ExistingContent.TrimEnd
-        NewContent = Nothing
-        myfile = ExistingContent.Split(vbCrLf)
-        For i = 0 To myfile.Length - 1
-            myline = myfile(i).Split(",")
-            ExistingList = myline(ListNo).Trim
-            If ListNo = 8 And Not myline(ListNo) = " " Then
-                Dim codeAsync As Task(Of String) = CheckCode(myline(ListNo), myline(9).Trim)
-                Dim Check As String = Await codeAsync ' Grab the result when ready.
-                NewList = Check
-            ElseIf ListNo = 12 And Not myline(ListNo) = " " Then
-                Dim codeAsync As Task(Of String) = CreateCode(myline(0).Trim, Purchaser)
-                Dim Check As String = Await codeAsync ' Grab the result when ready.
-                NewList = Check
-            Else
-                NewList = myline(ListNo).Trim
-            End If
-            NewContent = NewContent + myline(0).Trim + "," + myline(1).Trim + "," + myline(2).Trim + "," + myline(3).Trim + "," + myline(4).Trim + "," + myline(5).Trim + "," + myline(6).Trim + "," + myline(7).Trim + "," + myline(8).Trim + "," + myline(9).Trim + "," + myline(10).Trim + "," + myline(11).Trim + "," + NewList + vbCrLf
-        Next
-        Return NewContent
-    End Function
 
     Private Sub Timer_Transition_Tick(sender As Object, e As EventArgs) Handles Timer_Transition.Tick
         Timer_Transition.Stop()
         Transitioning = False
     End Sub
 
-    Public Async Function CheckCode(MyCode As String, MyName As String) As Task(Of String)
 
-        Dim bn As String
-        Dim ch As String
-        Dim sec As Task(Of Object)
-        Dim len As Byte
-
-        ch = LCase(MyName + MyCode)
-        len = ch.Length
-        Seed = 0
-        For i = 0 To CipherPath1.Length - 1
-            If ch.Length <= i Then
-                If 59 >= i Then ' SPECIAL CASE - Concerning codes of less than 9 characters
-                    bn = bn + tohex(CipherPath1(59 - i))
-                Else
-                    bn = bn + "F"
-                End If
-            ElseIf 59 >= i Then
-                bn = bn + tohex(AscW(ch.Chars(i)) - 96) ' define a number from the A-Z 1-26 values of the first 60 characters
-            Else
-                sec = GetMyCharacters(ch) ' rest of code = Windows32 codepage 1252 character values
-                bn = bn + sec.ToString
-            End If
-        Next
-        While len > 9
-            bn = LeftByteShift(bn, 8) ' HEX shift
-            len = len - 6
-        End While
-        If len < 9 Then
-            bn = LeftByteShift(bn, 2)
-        End If
-        Return bn
-    End Function
-
-    Private Async Function CreateCode(MyName As String, Optional Purchaser As String = Nothing) As Task(Of String)
-
-        Dim bn As String
-        Dim ch As String
-        Dim sec As Task(Of Object)
-        Dim len As Byte
-
-        ch = If(Purchaser = "1", LCase(MyName + "Branelioultimatestore"), LCase(MyName + "Branelio"))
-        len = ch.Length
-        For i = 0 To CipherPath1.Length - 1
-            If ch.Length <= i Then
-                If 59 >= i Then ' SPECIAL CASE - Concerning codes of less than 3 characters
-                    bn = bn + tohex(CipherPath1(59 - i))
-                Else
-                    bn = bn + "F"
-                End If
-            ElseIf 59 >= i Then
-                bn = bn + tohex(AscW(ch.Chars(i)) - 96) ' define a number from the A-Z 1-26 values of the first 60 characters
-            Else
-                sec = GetMyCharacters(ch) ' rest of code = Windows32 codepage 1252 character values
-                bn = bn + sec.ToString
-            End If
-        Next
-        While len > 9
-            bn = LeftByteShift(bn, 8) ' HEX shift
-            len = len - 9
-        End While
-        If len < 9 Then
-            bn = LeftByteShift(bn, 2)
-        End If
-        Return bn
-    End Function
 
     Private Sub Timer_CheckLoading_Tick(sender As Object, e As EventArgs) Handles Timer_CheckLoading.Tick
         If MyTitle = "ready" Then

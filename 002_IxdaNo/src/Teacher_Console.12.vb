@@ -153,7 +153,7 @@ Partial Public Class Teacher_Console
         End If
     End Sub
 
-    Private Async Sub Button_Exercises_Click(ByVal sender As Object, ByVal e As EventArgs)
+    Private Async Sub BackgroundWorker1_RunWorkerCompleted(ByVal sender As Object, ByVal e As EventArgs) Handles BackgroundWorker1.RunWorkerCompleted
         Dim SubJ, FoundName, Prep, StrAccess, ExPath, YearFolder, StrFound As String
         Dim Invite, Reply, Choice, Answer, Decision, Response As String
         Dim TempArray(), Parts(), FileParts(), PathParts(), FoundList() As String
@@ -508,7 +508,7 @@ Partial Public Class Teacher_Console
         Cursor = Cursors.Default
     End Sub
 
-    Private Async Sub Button_Access_Click(ByVal sender As Object, ByVal e As EventArgs)
+    Private Async Sub ExercisesIn()
         Dim FoundName, SearchName, Information, Invite, Answer, Notice As String
         Dim FoundCode, Result As String
         Dim ClassList() As String
@@ -613,7 +613,7 @@ Partial Public Class Teacher_Console
         End If
     End Sub
 
-    Private Async Sub Button_Close_Multiple_Click(ByVal sender As Object, ByVal e As EventArgs)
+    Private Async Sub ExercisesOut()
         Dim FoundName, ProjectFolder, ExName, FileToCheck, Information, Invite, Answer, Entry As String
         Dim FoundCode As Object
         Dim Result As Byte
@@ -752,7 +752,7 @@ Partial Public Class Teacher_Console
         End If
     End Sub
 
-    Private Async Sub Button_Import_Export_Click(ByVal sender As Object, ByVal e As EventArgs)
+    Private Async Sub Button_Import_Export_Click(ByVal sender As Object, ByVal e As EventArgs) Handles Button_Import_Export.Click
         Dim Invite, Connect, Existing, Padding, SearchString, StrFound, Share, AddressFolder As String
         Dim TempArray(), Lines(), ClassList(), ItemParts() As String
         Dim StartDate As Date

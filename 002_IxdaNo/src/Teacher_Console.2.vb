@@ -547,7 +547,7 @@ Partial Public Class Teacher_Console
     End Sub
 
     ''' <summary>
-    ''' Waits about half a second (21 × 25 ms), then opens transition 18 only if ListToDo is still
+    ''' Waits about half a second (21 × 25 ms), then runs the drop action only if ListToDo is still
     ''' 1. ListToDo is reset so the transition runs once.
     ''' </summary>
     Private Async Sub ListBoxPerso_Response()
@@ -556,7 +556,7 @@ Partial Public Class Teacher_Console
         Next k
 
         If ListToDo = 1 Then
-            Transition(18, True)
+            Button_Delete_Ex_Click(Nothing, Nothing)
             ListToDo = 0
         End If
     End Sub
@@ -623,7 +623,7 @@ Partial Public Class Teacher_Console
         Next
 
         If ListToDo = 2 Then
-            Transition(18, True)
+            Button_Delete_Resource_Click(Nothing, Nothing)
             ListToDo = 0
         End If
     End Sub
