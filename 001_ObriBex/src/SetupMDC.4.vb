@@ -377,59 +377,6 @@ Partial Public Class SetupMDC
         ShowRequest(GetText(84, 0, False), "&OK", "", "", False, 0)  '  Double click button to select
     End Sub
 
-    Private Function psDecrypt(ByVal sQueryString As String, Optional ByVal lscryptoKey As String = "CRYPTO_KEY_PLACEHOLDER") As String
-        Dim lcOutput As String
-        Dim laInputText() As Byte
-        Dim lmsTripleDes As TripleDESCryptoServiceProvider
-        Dim lmsMD5 As MD5CryptoServiceProvider
-        lmsTripleDes = New TripleDESCryptoServiceProvider
-        lmsMD5 = New MD5CryptoServiceProvider
-        Try
-            laInputText = Convert.FromBase64String(sQueryString)
-            ' The key is the MD5 of the UTF-16 key text, 16 bytes, which TripleDES accepts as a
-            ' two-part key. Decryption and encryption must use the same key text and vector.
-            lmsTripleDes.Key = lmsMD5.ComputeHash(System.Text.Encoding.Unicode.GetBytes(lscryptoKey))
-            lmsTripleDes.IV = lbtVector
-            lcOutput = System.Text.Encoding.Unicode.GetString(lmsTripleDes.CreateDecryptor.TransformFinalBlock(laInputText, 0, laInputText.Length))
-        Catch ex As Exception
-            ' Any failure, whether bad Base64, a wrong key or bad padding, returns "0", so a
-            ' caller cannot tell a failure apart from a decrypted "0".
-            lcOutput = "0"
-        Finally
-            lmsTripleDes.Clear()
-            lmsMD5.Clear()
-            lmsTripleDes = Nothing
-            lmsMD5 = Nothing
-        End Try
-        Return lcOutput
-    End Function
-    Private Function psEncrypt(ByVal sInputVal As String, Optional ByVal lscryptoKey As String = "CRYPTO_KEY_PLACEHOLDER") As String
-        Dim laOutputText() As Byte
-        Dim lmsTripleDes As TripleDESCryptoServiceProvider
-        Dim lmsMD5 As MD5CryptoServiceProvider
-        lmsTripleDes = New TripleDESCryptoServiceProvider
-        lmsMD5 = New MD5CryptoServiceProvider
-        Try
-            laOutputText = Encoding.Unicode.GetBytes(sInputVal)
-            ' This mirrors psDecrypt: UTF-16 text is encrypted and returned as Base64, and any
-            ' error returns "0".
-            lmsTripleDes.Key = lmsMD5.ComputeHash(Encoding.Unicode.GetBytes(lscryptoKey))
-            lmsTripleDes.IV = lbtVector
-            sInputVal = Convert.ToBase64String(lmsTripleDes.CreateEncryptor.TransformFinalBlock(laOutputText, 0, laOutputText.Length))
-            Return sInputVal
-        Catch exCry As CryptographicException
-            Return "0"
-        Catch exfrmt As FormatException
-            Return "0"
-        Catch ex As Exception
-            Return "0"
-        Finally
-            lmsTripleDes.Clear()
-            lmsMD5.Clear()
-            lmsTripleDes = Nothing
-            lmsMD5 = Nothing
-        End Try
-    End Function
 
 
     Private Sub Button_Language_Click(sender As System.Object, e As System.EventArgs) Handles Button_Language.Click

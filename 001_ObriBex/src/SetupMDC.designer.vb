@@ -93,7 +93,6 @@ Partial Class SetupMDC
     Friend WithEvents Button_SchoolYear As System.Windows.Forms.Button
     Friend WithEvents Button_AddSubject As System.Windows.Forms.Button
     Private FolderNo As Byte
-    Private lbtVector() As Byte = {&HF0, &H3, &H2D, &H1D, 0, &H4C, &HAD, &H3B}
     Friend WithEvents Button_Audio As System.Windows.Forms.Button
     Friend WithEvents Button_Branelio As System.Windows.Forms.Button
     Friend WithEvents RadioButtonM06 As System.Windows.Forms.RadioButton

@@ -552,7 +552,7 @@ Partial Public Class Teacher_Console
     ''' </summary>
     Private Async Sub ListBoxPerso_Response()
         For k = 0 To 20
-            Await Sleep(25)
+            Await Task.Delay(25)
         Next k
 
         If ListToDo = 1 Then
@@ -619,7 +619,7 @@ Partial Public Class Teacher_Console
     ''' </summary>
     Private Async Sub ListBoxCommon_Response()
         For k = 0 To 20
-            Await Sleep(25)
+            Await Task.Delay(25)
         Next
 
         If ListToDo = 2 Then

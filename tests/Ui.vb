@@ -1,0 +1,102 @@
+' Test helper: the forms run on one UI thread with its own message loop, as in the program, and the
+' tests reach them through it. Modal dialogs are answered by clicking the button a test names.
+
+Imports System.Threading
+
+Public Module Ui
+    Private UiThread As Thread
+    Private Context As SynchronizationContext
+    Private ReadOnly Answers As New Queue(Of String())
+    Private WithEvents AnswerTimer As System.Windows.Forms.Timer
+
+    Private Sub Start()
+        If UiThread IsNot Nothing Then Return
+        Dim Ready As New ManualResetEventSlim
+        UiThread = New Thread(Sub()
+                                  Dim Holder As New Control()
+                                  Dim Handle = Holder.Handle
+                                  Context = New WindowsFormsSynchronizationContext()
+                                  SynchronizationContext.SetSynchronizationContext(Context)
+                                  AnswerTimer = New System.Windows.Forms.Timer With {.Interval = 50}
+                                  AnswerTimer.Start()
+                                  Ready.Set()
+                                  Application.Run()
+                              End Sub)
+        UiThread.SetApartmentState(ApartmentState.STA)
+        UiThread.IsBackground = True
+        UiThread.Start()
+        Ready.Wait()
+    End Sub
+
+    ' Runs the action on the UI thread and waits for it; its exception comes back to the test.
+    Public Sub Run(action As Action)
+        Start()
+        Dim Failure As Exception = Nothing
+        Context.Send(Sub()
+                         Try
+                             action()
+                         Catch ex As Exception
+                             Failure = ex
+                         End Try
+                     End Sub, Nothing)
+        If Failure IsNot Nothing Then Throw New Exception("On the UI thread: " & Failure.Message, Failure)
+    End Sub
+
+    Public Function Run(Of T)(f As Func(Of T)) As T
+        Dim Result As T
+        Run(Sub() Result = f())
+        Return Result
+    End Function
+
+    ' Waits (the UI thread going on) until the condition holds; false when it never does.
+    Public Function WaitFor(condition As Func(Of Boolean), Optional seconds As Double = 10) As Boolean
+        Dim Until As DateTime = DateTime.Now.AddSeconds(seconds)
+        Do
+            If Run(condition) Then Return True
+            Thread.Sleep(50)
+        Loop While DateTime.Now < Until
+        Return False
+    End Function
+
+    ' The next modal dialog gets this answer: the text typed into its text box, if any, then a click
+    ' on the button whose caption (without "&") is the one named.
+    Public Sub Answer(caption As String, Optional typed As String = Nothing)
+        SyncLock Answers
+            Answers.Enqueue({caption, typed})
+        End SyncLock
+    End Sub
+
+    Public Function AnswersLeft() As Integer
+        SyncLock Answers
+            Return Answers.Count
+        End SyncLock
+    End Function
+
+    Private Sub AnswerTimer_Tick(sender As Object, e As EventArgs) Handles AnswerTimer.Tick
+        Dim Dialog As Form = Nothing
+        For Each F As Form In Application.OpenForms
+            If F.Modal AndAlso F.Visible Then Dialog = F
+        Next
+        If Dialog Is Nothing Then Return
+        Dim Reply() As String
+        SyncLock Answers
+            If Answers.Count = 0 Then Return
+            Reply = Answers.Dequeue()
+        End SyncLock
+        If Reply(1) IsNot Nothing Then
+            Dim Box = FindAll(Of TextBox)(Dialog).FirstOrDefault(Function(b) b.Visible AndAlso Not b.ReadOnly)
+            If Box IsNot Nothing Then Box.Text = Reply(1)
+        End If
+        Dim Target = FindAll(Of Button)(Dialog).FirstOrDefault(Function(b) b.Visible AndAlso b.Text.Replace("&", "") = Reply(0).Replace("&", ""))
+        If Target IsNot Nothing Then Target.PerformClick() Else Dialog.Close()
+    End Sub
+
+    Public Function FindAll(Of T As Control)(parent As Control) As List(Of T)
+        Dim Found As New List(Of T)
+        For Each C As Control In parent.Controls
+            If TypeOf C Is T Then Found.Add(DirectCast(C, T))
+            Found.AddRange(FindAll(Of T)(C))
+        Next
+        Return Found
+    End Function
+End Module
