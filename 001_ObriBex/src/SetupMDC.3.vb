@@ -202,7 +202,7 @@ Partial Public Class SetupMDC
                     ' LF, and the Trim below removes it.
                     re2 = testy.Split(vbCrLf)
                     Dim b As String
-                    For a = 0 To re2.GetUpperBound(0)
+                    For a As Integer = 0 To re2.GetUpperBound(0)
                         b = re2(a)
                         b = b.Trim
                         If b = ComputerName Then
@@ -227,7 +227,7 @@ Partial Public Class SetupMDC
                             Dim sbx As New System.Text.StringBuilder
                             ' Blank lines are kept. AppendLine adds a trailing CRLF, which the
                             ' Trim below drops before the file is rewritten.
-                            For a = 0 To re2.GetUpperBound(0)
+                            For a As Integer = 0 To re2.GetUpperBound(0)
                                 b = re2(a)
                                 b = b.Trim
                                 If b <> ComputerName Then
@@ -284,7 +284,7 @@ Partial Public Class SetupMDC
             ' Split uses CR only, so each entry keeps a leading LF until Trim removes it.
             re1 = KeepThis.Split(vbCrLf)
 
-            For a = 0 To re1.GetUpperBound(0)
+            For a As Integer = 0 To re1.GetUpperBound(0)
                 UserSelectList.ListBox_UserSelect.Items.Add(re1(a).Trim)
             Next
         End If
@@ -378,7 +378,7 @@ Partial Public Class SetupMDC
                         ' Split uses CR only; the Trim on each part removes the LF left at its
                         ' start.
                         re = Res.Split(vbCrLf)
-                        For a = 0 To re.GetUpperBound(0)
+                        For a As Integer = 0 To re.GetUpperBound(0)
 
                             ListBox_Sorter.Items.Add(re(a).Trim)
                         Next

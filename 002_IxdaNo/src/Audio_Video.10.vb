@@ -11,7 +11,7 @@ Imports NAudio.Wave.Asio
 Partial Public Class Audio_Video
     Inherits System.Windows.Forms.Form
 
-    Private Sub Button_New2_Click(sender As Object, e As EventArgs)
+    Private Sub Button_New2_Click(sender As Object, e As EventArgs) Handles Button_New2.Click
         ' With unsaved work, the first click saves and stops here. SaveFile gets 3 from New, 2
         ' from Open and 1 from Quit.
         If Saved = False Then
@@ -79,7 +79,7 @@ Partial Public Class Audio_Video
         End If
     End Sub
 
-    Private Sub Button_Open2_Click(sender As Object, e As EventArgs)
+    Private Sub Button_Open2_Click(sender As Object, e As EventArgs) Handles Button_Open2.Click
         If Saved = False Then
             Saved = True
             If MSecs > StartPos Then
@@ -319,7 +319,7 @@ Partial Public Class Audio_Video
 
     End Sub
 
-    Private Sub Button_Details_Click(sender As Object, e As EventArgs)
+    Private Sub Button_Details_Click(sender As Object, e As EventArgs) Handles Button_Details.Click
         ' Dtype 1 means no player buttons with tasks shown. Dtype 2 means player buttons with
         ' tasks shown. Dtype 3 means neither. Dtype 4 means player buttons with no tasks. Any
         ' other value leaves the boxes as they were. Ticked boxes are shaded LemonChiffon and
@@ -550,11 +550,11 @@ Partial Public Class Audio_Video
 
     End Sub
 
-    Private Sub Button_Quit_Click(sender As Object, e As EventArgs)
+    Private Sub Button_Quit_Click(sender As Object, e As EventArgs) Handles Button_Quit.Click
         SaveFile(1)
     End Sub
 
-    Private Sub Button_Test_Click(sender As Object, e As EventArgs)
+    Private Sub Button_Test_Click(sender As Object, e As EventArgs) Handles Button_Test.Click
         ' A second click while in test mode resets instead of reopening the test.
         If Test Then
             ResetToStart()
@@ -618,7 +618,7 @@ Partial Public Class Audio_Video
     End Sub
 
 
-    Private Sub Button_Start1_Click(sender As Object, e As EventArgs)
+    Private Sub Button_Start1_Click(sender As Object, e As EventArgs) Handles Button_Start1.Click
         Button_Start1.Cursor = Cursors.WaitCursor
         Me.Cursor = Cursors.WaitCursor
         ' Both start buttons are disabled at once so a second start cannot be triggered. ShowTest
@@ -635,7 +635,7 @@ Partial Public Class Audio_Video
 
     End Sub
 
-    Private Sub Button_Start2_Click(sender As Object, e As EventArgs)
+    Private Sub Button_Start2_Click(sender As Object, e As EventArgs) Handles Button_Start2.Click
         Button_Start2.Cursor = Cursors.WaitCursor
         Me.Cursor = Cursors.WaitCursor
         Button_Start1.Enabled = False

@@ -85,21 +85,24 @@ Partial Public Class Audio_Video
 		Cursor = Cursors.Default
 	End Sub
 
-	Private Sub Button_Help2_Click(ByVal sender As Object, ByVal e As EventArgs)
+	Private Sub Button_Help2_Click(ByVal sender As Object, ByVal e As EventArgs) Handles Button_Help2.Click
 		If Not Test Then
 			ShowHelp()
 		Else : ShowHelp2()
 		End If
 	End Sub
 
-	Private Sub Button_Help_Click(ByVal sender As Object, ByVal e As EventArgs)
+	Private Sub Button_Help_Click(ByVal sender As Object, ByVal e As EventArgs) Handles Button_Help.Click
 		If Not Test Then
 			ShowHelp()
 		Else : ShowHelp2()
 		End If
 	End Sub
 
-	Private Sub Shared_MouseEnter2(ByVal sender As System.Object, ByVal e As EventArgs)
+	Private Sub Shared_MouseEnter2(ByVal sender As System.Object, ByVal e As EventArgs) Handles Button_New.MouseEnter, Button_Open.MouseEnter, Button_Help.MouseEnter, Button_Back.MouseEnter, _
+			Button_New2.MouseEnter, Button_Open2.MouseEnter, Button_Details.MouseEnter, Button_Delete.MouseEnter, _
+			Button_Test.MouseEnter, Button_Help2.MouseEnter, Button_Volume.MouseEnter, Button_Documents.MouseEnter, _
+			Button_Reception.MouseEnter, Button_Back2.MouseEnter, Button_Quit.MouseEnter, Button_Replay.MouseEnter
 		' A tooltip already showing is left where it is.
 		If Instructions.Visible = True Then Exit Sub
 		Dim LeftPos As Integer
@@ -169,18 +172,28 @@ Partial Public Class Audio_Video
 		Instructions_Shadow.Show()
 	End Sub
 
-	Private Sub Button_Back_Click(ByVal sender As Object, ByVal e As EventArgs)
+	Private Sub Button_Back_Click(ByVal sender As Object, ByVal e As EventArgs) Handles Button_Back.Click
 		ExName = Nothing
 		Transition(3)
 	End Sub
 
-	Private Sub Shared_MouseDown(ByVal sender As System.Object, ByVal e As EventArgs)
+	Private Sub Shared_MouseDown(ByVal sender As System.Object, ByVal e As EventArgs) Handles Button_Play.MouseDown, Button_Pause.MouseDown, Button_GoStart.MouseDown, Button_GoEnd.MouseDown, _
+			Button_Start1.MouseDown, Button_Start2.MouseDown, Button_New.MouseDown, Button_Open.MouseDown, _
+			Button_Help.MouseDown, Button_Back.MouseDown, Button_New2.MouseDown, Button_Open2.MouseDown, _
+			Button_Details.MouseDown, Button_Delete.MouseDown, Button_Test.MouseDown, Button_Help2.MouseDown, _
+			Button_Volume.MouseDown, Button_Documents.MouseDown, Button_Reception.MouseDown, Button_Back2.MouseDown, _
+			Button_Quit.MouseDown, Button_Replay.MouseDown
 		Instructions_Shadow.Hide()
 		Instructions.Hide()
 		If MoveObjects.Visible Then MoveObjects.Close()
 	End Sub
 
-	Private Sub Shared_MouseLeave(ByVal sender As System.Object, ByVal e As EventArgs)
+	Private Sub Shared_MouseLeave(ByVal sender As System.Object, ByVal e As EventArgs) Handles Button_Play.MouseLeave, Button_Pause.MouseLeave, Button_GoStart.MouseLeave, Button_GoEnd.MouseLeave, _
+			Button_Start1.MouseLeave, Button_Start2.MouseLeave, Button_New.MouseLeave, Button_Open.MouseLeave, _
+			Button_Help.MouseLeave, Button_Back.MouseLeave, Button_New2.MouseLeave, Button_Open2.MouseLeave, _
+			Button_Details.MouseLeave, Button_Delete.MouseLeave, Button_Test.MouseLeave, Button_Help2.MouseLeave, _
+			Button_Volume.MouseLeave, Button_Documents.MouseLeave, Button_Reception.MouseLeave, Button_Back2.MouseLeave, _
+			Button_Quit.MouseLeave, Button_Replay.MouseLeave
 		Instructions_Shadow.Hide()
 		Instructions.Hide()
 	End Sub
@@ -229,7 +242,7 @@ Partial Public Class Audio_Video
 		Label_ActionsShadow.Height = Label_Actions.Height
 	End Sub
 
-	Private Sub Button_Volume_Click(ByVal sender As Object, ByVal e As EventArgs)
+	Private Sub Button_Volume_Click(ByVal sender As Object, ByVal e As EventArgs) Handles Button_Volume.Click
 		If Volume_Controls.Visible = False Then
 			Button_Reception.Cursor = Cursors.WaitCursor
 			' The owner keeps the volume panel above this form.
@@ -245,7 +258,7 @@ Partial Public Class Audio_Video
 	End Sub
 
 
-	Private Sub Button_Next_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+	Private Sub Button_Next_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_Next.Click
 		Button_PlayerShadow.Hide()
 		Panel_Player.Hide()
 		' Repaint now so the hidden player is gone before the modal request blocks the thread.
@@ -279,17 +292,17 @@ Partial Public Class Audio_Video
 		Panel_Buttons_Bottom.Show()
 	End Sub
 
-	Private Sub Button_Back2_Click(ByVal sender As Object, ByVal e As EventArgs)
+	Private Sub Button_Back2_Click(ByVal sender As Object, ByVal e As EventArgs) Handles Button_Back2.Click
 		' A test in progress is reset before saving.
 		If Test Then ResetToStart()
 		SaveFile(4)
 	End Sub
 
-	Private Sub Button_Back3_Click(ByVal sender As Object, ByVal e As EventArgs)
+	Private Sub Button_Back3_Click(ByVal sender As Object, ByVal e As EventArgs) Handles Button_Back3.Click
 		Transition(3)
 	End Sub
 
-	Private Sub Button_Pause_MouseEnter1(sender As Object, e As EventArgs)
+	Private Sub Button_Pause_MouseEnter1(sender As Object, e As EventArgs) Handles Button_Play.MouseEnter, Button_Pause.MouseEnter, Button_GoStart.MouseEnter, Button_GoEnd.MouseEnter
 		Dim LeftPos As Integer
 		Dim TopPos As Integer
 		Dim Instruction As String
@@ -366,7 +379,7 @@ Partial Public Class Audio_Video
 	End Sub
 
 
-	Private Sub Button_Start_MouseEnter1(sender As Object, e As EventArgs)
+	Private Sub Button_Start_MouseEnter1(sender As Object, e As EventArgs) Handles Button_Start1.MouseEnter, Button_Start2.MouseEnter
 		Dim Instruction As String
 		Dim lang As String
 		If UseLanguage = True Then
@@ -400,14 +413,51 @@ Partial Public Class Audio_Video
 	End Sub
 
 
-	Private Sub Button_Replay_Click(ByVal sender As Object, ByVal e As EventArgs)
+	Private Sub Button_Replay_Click(ByVal sender As Object, ByVal e As EventArgs) Handles Button_Replay.Click
 		ShowRequest(GetText(537, 0, False), "&OK", "", "", False, 0)
 		Button_Replay.Hide()
 	End Sub
 
-	Private Sub Audio_Video_SizeChanged(sender As Object, e As EventArgs)
+	Private Sub Audio_Video_SizeChanged(sender As Object, e As EventArgs) Handles Me.SizeChanged
 		' The whole form is repainted after each resize.
 		Refresh()
+	End Sub
+
+	Private Sub Audio_Video_Load(ByVal sender As Object, ByVal e As EventArgs) Handles MyBase.Load
+		' The form opens where the previous one was, in the same window state.
+		Location = New Point(TheLeft, TheTop)
+		If LastWindowState = 1 Then WindowState = FormWindowState.Maximized Else WindowState = FormWindowState.Normal
+		' The doors are closed when the form opens; OpenDoors and CloseDoors compare with this width.
+		ClosedDoorSize = LeftDoor.Width
+		SetButtons()
+	End Sub
+
+	Private Sub Audio_Video_FormClosing(ByVal sender As Object, ByVal e As FormClosingEventArgs) Handles Me.FormClosing
+		' Nothing goes on playing or recording once the editor is gone.
+		Timer_Media.Stop()
+		Timer_Media2.Stop()
+		EndRecord()
+		MyPlayer.URL = Nothing
+		SoundPlayer.URL = Nothing
+		' Start is closed only when not Transitioning, so switching to another window leaves it open.
+		If Not Transitioning Then Start.Close()
+	End Sub
+
+	Private Sub Audio_Video_KeyDown(ByVal sender As Object, ByVal e As KeyEventArgs) Handles Me.KeyDown
+		If e.KeyCode = Keys.ControlKey Then
+			' While the media plays in edit mode, Ctrl marks the place of a new action, or the end of
+			' the zone being set (ActionCode 1 or 7): the media timer stops the player there.
+			If Not Test And Not SettingMediaStart And Not SettingMediaEnd And (Timer_Media.Enabled Or Timer_Media2.Enabled) And
+				(ActionCode = 0 Or ActionCode = 1 Or ActionCode = 7) Then
+				StopPlayer = True
+			End If
+		ElseIf e.KeyCode = Keys.Enter Then
+			' "Click Stop or press Enter once finished" (texts 195 and 70).
+			If Button_StopRecord.Visible And Button_StopRecord.Enabled Then
+				e.SuppressKeyPress = True
+				Button_StopRecord.PerformClick()
+			End If
+		End If
 	End Sub
 
 End Class

@@ -15,7 +15,7 @@ Partial Public Class Audio_Video
     ''' Runs on the worker thread, so it must not touch controls. TaskNo has to be set before
     ''' RunWorkerAsync because the completion handler clears it.
     ''' </summary>
-    Private Sub BackgroundWorker_PlayRecord_DoWork(sender As Object, e As System.ComponentModel.DoWorkEventArgs)
+    Private Sub BackgroundWorker_PlayRecord_DoWork(sender As Object, e As System.ComponentModel.DoWorkEventArgs) Handles BackgroundWorker_PlayRecord.DoWork
         If TaskNo = 3 Then
             ConvertToMP3(saverep & "machines2\" & ComputerName & "\" & Temp & ".wav", saverep & "machines2\" & ComputerName & "\" & Temp & ".mp3")
         Else
@@ -29,7 +29,7 @@ Partial Public Class Audio_Video
     ''' use. Nothing happens unless at least one trigger has been passed (Counter &gt; 0). TaskNo is
     ''' cleared on every path.
     ''' </summary>
-    Private Sub BackgroundWorker_PlayRecord_RunWorkerCompleted(sender As Object, e As System.ComponentModel.RunWorkerCompletedEventArgs)
+    Private Sub BackgroundWorker_PlayRecord_RunWorkerCompleted(sender As Object, e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles BackgroundWorker_PlayRecord.RunWorkerCompleted
         If Counter > 0 Then
             If TaskNo = 1 Then
                 Application.UseWaitCursor = False
@@ -133,7 +133,7 @@ Partial Public Class Audio_Video
     ''' Until PercentDone reaches 100 the timer only animates the blocks. If PercentDone never gets
     ''' there, the timer keeps running.
     ''' </summary>
-    Private Sub Timer_Loading_Tick(sender As Object, e As EventArgs)
+    Private Sub Timer_Loading_Tick(sender As Object, e As EventArgs) Handles Timer_Loading.Tick
         If PercentDone >= 100 Then
             Timer_Loading.Stop()
             EndProgress()
@@ -468,7 +468,7 @@ Partial Public Class Audio_Video
         Next
     End Function
 
-    Private Sub Timer_RunSoundPlayer_Tick(sender As Object, e As EventArgs)
+    Private Sub Timer_RunSoundPlayer_Tick(sender As Object, e As EventArgs) Handles Timer_RunSoundPlayer.Tick
         ' One-shot timer: it is stopped before playing, so defaultA.mp3 from the program folder is
         ' started only once.
         Timer_RunSoundPlayer.Stop()
@@ -476,12 +476,12 @@ Partial Public Class Audio_Video
         SoundPlayer.Ctlcontrols.play()
     End Sub
 
-    Private Sub RichTextBox1_GotFocus(sender As Object, e As EventArgs)
+    Private Sub RichTextBox1_GotFocus(sender As Object, e As EventArgs) Handles RichTextBox1.GotFocus
         ' Focus is passed straight to Button_Base, so the text box never keeps focus for typing.
         Button_Base.Focus()
     End Sub
 
-    Private Sub Timer_TaskPreview_Tick(sender As Object, e As EventArgs)
+    Private Sub Timer_TaskPreview_Tick(sender As Object, e As EventArgs) Handles Timer_TaskPreview.Tick
         Timer_TaskPreview.Stop()
         Panel_ShowTask.Hide()
         FromStart = False
@@ -510,7 +510,7 @@ Partial Public Class Audio_Video
         Button_GoEnd.Enabled = MediaButtonState(3)
     End Sub
 
-    Private Sub Timer_HideDoor_Tick(sender As Object, e As EventArgs)
+    Private Sub Timer_HideDoor_Tick(sender As Object, e As EventArgs) Handles Timer_HideDoor.Tick
         Timer_HideDoor.Stop()
         FrontDoor.Hide()
         Button_ChangePos.BringToFront()
@@ -523,12 +523,12 @@ Partial Public Class Audio_Video
         End If
     End Sub
 
-    Private Sub Timer_SoundStopped_Tick(sender As Object, e As EventArgs)
+    Private Sub Timer_SoundStopped_Tick(sender As Object, e As EventArgs) Handles Timer_SoundStopped.Tick
         Panel_TextDisplay.Hide()
         Timer_SoundStopped.Stop()
     End Sub
 
-    Private Sub Timer_BrowserInit_Tick(sender As Object, e As EventArgs)
+    Private Sub Timer_BrowserInit_Tick(sender As Object, e As EventArgs) Handles Timer_BrowserInit.Tick
         ' Polls until CefSharp is initialised and the page title reads "Ready" or "ready". Only
         ' then is a file queued through FileToOpen opened.
         If CefInit AndAlso (MyTitle = "Ready" Or MyTitle = "ready") Then
@@ -541,7 +541,56 @@ Partial Public Class Audio_Video
         End If
     End Sub
 
-    Private Sub Timer_Media2_Tick(sender As Object, e As EventArgs)
+    ''' <summary>
+    ''' Moves the progress blocks while the media loads. The media timers end the loading
+    ''' themselves at their first playing tick, and a file being copied is not ready yet; otherwise
+    ''' the loading is over once the player has the media (or, for YouTube, once the page is
+    ''' ready), and the player is left at the start with the buttons enabled.
+    ''' </summary>
+    Private Sub Timer_PlayerLoading_Tick(sender As Object, e As EventArgs) Handles Timer_PlayerLoading.Tick
+        Dim Waiting As Boolean
+        If BackgroundWorkerCopyFile.IsBusy Or Timer_Media.Enabled Or Timer_Media2.Enabled Then
+            Waiting = True
+        ElseIf IsYT Then
+            Waiting = Not PlayerReady
+        Else
+            ' The player starts the media by itself when it is given the URL.
+            Waiting = MyPlayer.currentMedia Is Nothing OrElse Not (MyPlayer.playState = WMPLib.WMPPlayState.wmppsPlaying Or
+                MyPlayer.playState = WMPLib.WMPPlayState.wmppsPaused Or MyPlayer.playState = WMPLib.WMPPlayState.wmppsStopped)
+        End If
+        If Waiting Then
+            Panel_Progress.BringToFront()
+            Panel_Progress.Show()
+            GetProgress2()
+            Exit Sub
+        End If
+        If Not IsYT Then
+            MyPlayer.Ctlcontrols.stop()
+            MyPlayer.Ctlcontrols.currentPosition = StartPos / 1000
+        End If
+        Loaded = True
+        MediaLoaded = True
+        EndProgress2()
+        Label_ShowMessage.Hide()
+        Label_ShowMessage_Shadow.Hide()
+        Cursor = Cursors.Default
+        EnableButtons()
+    End Sub
+
+    ''' <summary>
+    ''' Started while the length of the media cannot be read yet (Timer_Media): the player is given
+    ''' the media again so that it reads it anew, for instance once a copy has finished.
+    ''' </summary>
+    Private Sub Timer_EndLoad_Tick(sender As Object, e As EventArgs) Handles Timer_EndLoad.Tick
+        Timer_EndLoad.Stop()
+        If Not IsYT And MediaLength = 0 And MyPlayer.URL <> "" Then
+            Dim MediaURL As String = MyPlayer.URL
+            MyPlayer.URL = Nothing
+            MyPlayer.URL = MediaURL
+        End If
+    End Sub
+
+    Private Sub Timer_Media2_Tick(sender As Object, e As EventArgs) Handles Timer_Media2.Tick
         Dim CurrentSec As Integer
         Dim Txt As String
         ' The page reports the playback position in milliseconds through its title. Non-numeric

@@ -31,6 +31,26 @@ Partial Public Class Audio_Video
         Dim res = Await Browser.EvaluateScriptAsync($"tbfunction_pgTBObjSet('sharedActions', 'checkFile', ['{E}','{Pa}','{St}','{FileArg}',null,'{School}'])")
         Return res.Result
     End Function
+    ''' <summary>
+    ''' Asks the page whether the access code of an exercise is valid; the answer is a number
+    ''' (Module1.OpenExercise). The code must have at least four "§"-separated parts.
+    ''' </summary>
+    Public Async Function CheckCode(ByVal Code As String, ByVal ExName As String) As Task(Of String)
+        Dim CodeParts() As String
+        Dim Part1, Part2, Part3 As String
+        Dim Response As JavascriptResponse
+
+        CodeParts = Code.Split("§"c)
+        Part1 = CodeParts(1).Trim
+        Part2 = CodeParts(2).Trim
+        Part3 = CodeParts(3).Trim
+        Response = Await Browser.EvaluateScriptAsync("checkEx('" & HttpUtility.JavaScriptStringEncode(Part1) & "','" &
+                                                     HttpUtility.JavaScriptStringEncode(Part2) & "','" &
+                                                     HttpUtility.JavaScriptStringEncode(Part3) & "','" &
+                                                     HttpUtility.JavaScriptStringEncode(ExName) & "',null,'" &
+                                                     HttpUtility.JavaScriptStringEncode(School) & "');")
+        Return CStr(Response.Result)
+    End Function
     Private Async Function CreateCode(ByVal E As String, ByVal P As String) As Task(Of String)
         Dim Code As String
         Dim EArg As String = E
@@ -47,6 +67,14 @@ Partial Public Class Audio_Video
     End Function
 
 #End Region
+
+    ''' <summary>
+    ''' Prepares a new exercise: MediaFile is a web link, or the extension of the file that is
+    ''' copied into the exercise folder as NewName plus that extension.
+    ''' </summary>
+    Private Sub PrepNewEx(ByVal NewName As String, ByVal MediaFile As String)
+        New_Media(MediaFile, NewName)
+    End Sub
 
     ''' <summary>
     ''' Being Async Sub, the caller resumes at the first Await. All form setup below runs only once
@@ -117,6 +145,16 @@ Partial Public Class Audio_Video
         ' The volume is kept before muting the player while the new media loads.
         CurrentVolume = CByte(MyPlayer.settings.volume)
         MyPlayer.settings.volume = 0
+    End Sub
+
+    ''' <summary>
+    ''' Sets the sound files (*.mp3) of the exercise folder read-only, as the media file and the
+    ''' exercise file are.
+    ''' </summary>
+    Private Sub MP3ReadOnly(ByVal Folder As String)
+        For Each SoundFile As String In Directory.GetFiles(Folder, "*.mp3")
+            File.SetAttributes(SoundFile, File.GetAttributes(SoundFile) Or FileAttributes.ReadOnly)
+        Next
     End Sub
 
     Private Async Sub Create_JRD(ByVal PathParam As Integer)

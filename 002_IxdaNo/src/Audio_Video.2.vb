@@ -256,7 +256,7 @@ Partial Public Class Audio_Video
 
     End Function
 
-    Private Sub Timer_Media_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Timer_Media_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer_Media.Tick
 
         Dim XX As Integer
         If MyCountDown > 0 Then
@@ -618,7 +618,7 @@ Partial Public Class Audio_Video
 
     End Sub
 
-    Private Sub Button_Play_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button_Play_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_Play.Click
         ' Test always plays in preview mode.
         If Test Then
             Preview = True
@@ -637,7 +637,7 @@ Partial Public Class Audio_Video
 
     End Sub
 
-    Private Sub Button_Pause_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button_Pause_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_Pause.Click
 
         ' Playback controls are refused while an action is being set (ActionCode 1 or above).
         If ActionCode < 1 Then
@@ -651,7 +651,7 @@ Partial Public Class Audio_Video
 
     End Sub
 
-    Private Sub Button_GoEnd_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button_GoEnd_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_GoEnd.Click
         If ActionCode < 1 Then
             GoEnd()
         Else
@@ -702,7 +702,7 @@ Partial Public Class Audio_Video
 
     End Sub
 
-    Private Sub Button_GoStart_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button_GoStart_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_GoStart.Click
         If ActionCode < 1 Then
             GoStart()
         Else
@@ -716,7 +716,7 @@ Partial Public Class Audio_Video
 
     End Sub
 
-    Private Sub Button_ChangePos_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub Button_ChangePos_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Button_ChangePos.MouseDown
 
         ' Drops any task scheduled by a paused trigger, so it cannot start after the marker moves.
         StartActivityTime = 0 'Stops unwanted action after pause
@@ -742,7 +742,7 @@ Partial Public Class Audio_Video
 
     End Sub
 
-    Private Sub Button_ChangePos_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub Button_ChangePos_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Button_ChangePos.MouseMove
 
         If Moving Then
             Dim Ypos As Integer = ScaleUp(649, True)
@@ -763,7 +763,7 @@ Partial Public Class Audio_Video
 
     End Sub
 
-    Private Sub Button_ChangePos_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub Button_ChangePos_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Button_ChangePos.MouseUp
         SetMediaPositionToMarker()
         Button_ChangePos.Cursor = Cursors.Hand
 

@@ -275,7 +275,7 @@ Partial Public Class Audio_Video
             Browser.ExecuteScriptAsync("tbfunction_htmlVideoControl('screen', 'pause')")
         End If
     End Sub
-    Private Sub Timer_Animation_Tick(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub Timer_Animation_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles Timer_Animation.Tick
         Dim Direction As Integer
         Dim Length As Integer
         Direction = RandomNumber(2, 0)

@@ -298,7 +298,7 @@ Partial Public Class Audio_Video
     ''' RunWorkerCompleted is raised on the thread that started the worker, so LoadPlayer can touch
     ''' the form's controls here.
     ''' </summary>
-    Private Sub BackgroundWorkerCopyFile_RunWorkerCompleted(sender As Object, e As System.ComponentModel.RunWorkerCompletedEventArgs)
+    Private Sub BackgroundWorkerCopyFile_RunWorkerCompleted(sender As Object, e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles BackgroundWorkerCopyFile.RunWorkerCompleted
         LoadPlayer(False)
     End Sub
 
@@ -340,7 +340,7 @@ Partial Public Class Audio_Video
         Timer_Media.Start()
     End Sub
 
-    Private Sub Button_Open_Click(sender As Object, e As EventArgs)
+    Private Sub Button_Open_Click(sender As Object, e As EventArgs) Handles Button_Open.Click
         Dim Message As String
         If PlayerReady = True Then
             OpenFile()

@@ -503,7 +503,7 @@ Partial Public Class Audio_Video
         SoundPlayer.Ctlcontrols.stop()
         My.Forms.Pad.Close()
     End Sub
-    Private Sub Button_StopRecord_Click(sender As Object, e As EventArgs)
+    Private Sub Button_StopRecord_Click(sender As Object, e As EventArgs) Handles Button_StopRecord.Click
         LightOn.Hide()
         Button_StopRecord.Hide()
         Button_PauseRecord.Hide()
@@ -562,7 +562,7 @@ Partial Public Class Audio_Video
         End If
 
     End Sub
-    Private Sub Button_PauseRecord_Click(sender As Object, e As EventArgs)
+    Private Sub Button_PauseRecord_Click(sender As Object, e As EventArgs) Handles Button_PauseRecord.Click
         ' The button's own text holds the pause state: text 200 means recording, text 224 means
         ' paused.
         If Button_PauseRecord.Text = GetText(200, 0, False) Then
@@ -587,7 +587,7 @@ Partial Public Class Audio_Video
         End If
 
     End Sub
-    Private Sub Timer_RedLight_Tick(sender As Object, e As EventArgs)
+    Private Sub Timer_RedLight_Tick(sender As Object, e As EventArgs) Handles Timer_RedLight.Tick
         If LightOn.Visible = True Then
             LightOn.Hide()
         Else

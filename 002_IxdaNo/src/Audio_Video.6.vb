@@ -21,6 +21,39 @@ Partial Public Class Audio_Video
 
     Dim MyStatus As String
 
+    Public Sub New()
+
+        InitializeComponent()
+        ' Cef.Initialize may run only once per process, and the CefInit flag makes every later
+        ' form skip it.
+        If CefInit = False Then
+            CefInit = True
+            Dim _settings As New CefSettings()
+
+            _settings.CachePath = ProgDataFolder & "\branelio\GPUCache"
+
+            Cef.Initialize(_settings)
+
+        End If
+        Browser = New ChromiumWebBrowser(ProgDataFolder & "/branelio/common/set.htm")
+
+        Browser.Dock = DockStyle.Fill
+
+        Panel_Browser.Controls.Add(Browser)
+        ' ResetDone clears the flags of triggers 0 to 99.
+        ReDim TriggersDone(99)
+        ' Waits for the page to say "ready" (PlayerReady).
+        Timer_BrowserInit.Start()
+
+    End Sub
+
+    Private Sub Browser_TitleChanged(sender As Object, e As TitleChangedEventArgs) Handles Browser.TitleChanged
+        ' The page reports through its title: "ready" once loaded, the state of its player
+        ' ("playing", "paused", "stopped") and, while playing, the position in milliseconds.
+        MyTitle = e.Title
+        If MyTitle = "playing" Or MyTitle = "paused" Or MyTitle = "stopped" Then MyStatus = MyTitle
+    End Sub
+
     Private Sub StartUnlimitedRecord()
         ' Playback is paused before the prompt so the media does not run on into the recording.
         If Not IsYT Then
@@ -105,7 +138,7 @@ Partial Public Class Audio_Video
     ''' Counts WritingTime down by one per tick. At zero it hides the counter, closes the pad and
     ''' restarts the player, and FromStart is False so playback resumes instead of restarting.
     ''' </summary>
-    Private Sub Timer_Writing_Tick(sender As Object, e As EventArgs)
+    Private Sub Timer_Writing_Tick(sender As Object, e As EventArgs) Handles Timer_Writing.Tick
         If WritingTime > 0 Then
             WritingTime = WritingTime - 1
             Dim MyTime As String = WritingTime.ToString

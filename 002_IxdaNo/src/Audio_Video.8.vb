@@ -212,84 +212,18 @@ Partial Public Class Audio_Video
         End If
     End Sub
 
-    ''' <summary>
-    ''' As an Async Sub it returns to the caller at the first Await, so in the .wav branch SaveWork
-    ''' runs only after the browser script completes.
-    ''' </summary>
-    Public Async Sub SaveFile(ByVal NextAction As Byte)
-        Dim WibbleArray() As String
-        'Save the file to a Wave file
-        If MainMediaFolder Is Nothing Then
-            ' With no media folder set yet, a MEDIAS folder is created under the user's path
-            ' before the path is chosen.
-            MkDir(Paths(UserInt) & "\MEDIAS")
-            SetPath_Click(Nothing, Nothing)
-        End If
-        SaveMediaDialog.InitialDirectory = MainMediaFolder
-        If (SupportedFile = ".wav" Or RecordingRaised) And CurrentLesson <> Nothing Then 'Creation of a wav file
-            SaveMediaDialog.Title = GetText(62)
-            SaveMediaDialog.DefaultExt = "wav"
-            SaveMediaDialog.FileName = CurrentLesson
-            SaveMediaDialog.FilterIndex = 1
-        End If
-        If SaveMediaDialog.ShowDialog = Windows.Forms.DialogResult.OK Then
-            If RecordingRaised Then
-                MediaHome = SaveMediaDialog.FileName
-                ' Overwrite is allowed because the user has already confirmed the name in the save
-                ' dialog.
-                IO.File.Copy(FileSpecs, MediaHome, True)
-                CurrentLesson = MediaFileFromMediaHome()
-                ' NextAction 0 keeps the saved recording as the current media; any other value
-                ' deletes the temporary recording file.
-                If NextAction = 0 Then
-                    If IsVideo Then
-                        SupportedFile = ".flv"
-                    Else
-                        SupportedFile = ".mp3"
-                    End If
-                    FileSpecs = CurrentLesson
-                Else
-                    IO.File.Delete(FileSpecs)
-                End If
-            ElseIf SupportedFile = ".mp3" Then
-                MediaHome = SaveMediaDialog.FileName
-                IO.File.Copy(MP3File, MediaHome, True)
-                WibbleArray = MediaHome.Split("\")
-                CurrentLesson = WibbleArray(UBound(WibbleArray))
-                ' Swaps the last three characters for "wav", e.g. "lesson.mp3" becomes
-                ' "lesson.wav".
-                CurrentLesson = CurrentLesson.Substring(0, CurrentLesson.Length - 3) & "wav"
-                ChangeVideoFile()
-                SupportedFile = ".mp3"
-            ElseIf SupportedFile = ".wav" Then
-                MediaHome = SaveMediaDialog.FileName
-                IO.File.Copy(MP3File, MediaHome, True)
-                DoStatistics(StartTicks, EndTicks, CurrentLesson, MediaHome)
-                ' The new source must be loaded before the seek to 0 and the play call below,
-                ' hence the Await; the path is escaped so backslashes and quotes stay inside the
-                ' script string.
-                Await CefSharp.WebBrowserExtensions.EvaluateScriptAsync(Browser, "tbfunction_htmlVideoControl('screen', 'source', '" & HttpUtility.JavaScriptStringEncode(MediaHome) & "')")
-                CurrentLesson = SaveMediaDialog.FileName
-                CefSharp.WebBrowserExtensions.ExecuteScriptAsync(Browser, "tbfunction_htmlVideoControl('screen', 'currentTime', " & 0 & ")")
-                Application.DoEvents()
-                CefSharp.WebBrowserExtensions.ExecuteScriptAsync(Browser, "tbfunction_htmlVideoControl('screen', 'play')")
-                FileSpecs = CurrentLesson
-            ElseIf (SupportedFile = ".fdp" And SaveMediaDialog.FilterIndex = 2) Then
-                MyPlayer.URL = SaveMediaDialog.FileName
-            End If
-
-        Else
-            ' Cancelling with NextAction 1 leaves without saving any work.
-            If NextAction = 1 Then Exit Sub
-            If SupportedFile = ".mp3" Or SupportedFile = ".wav" Then
-                ShowRequest(GetText(331), "&OK")
-            End If
-        End If
-        FileSpecs = CurrentLesson
+    Public Sub SaveFile(ByVal NextAction As Byte)
         ' NextAction 9 saves only the media file, not the work.
         If NextAction <> 9 Then
             SaveWork(NextAction)
         End If
+    End Sub
+
+    ''' <summary>
+    ''' Writes the exercise file; NextAction then says where to go (see Create_JRD).
+    ''' </summary>
+    Private Sub SaveWork(ByVal NextAction As Byte)
+        Create_JRD(NextAction)
     End Sub
 
     ''' <summary>
@@ -384,7 +318,7 @@ Partial Public Class Audio_Video
         End If
     End Sub
 
-    Private Sub Timer_Action_Tick(sender As Object, e As EventArgs)
+    Private Sub Timer_Action_Tick(sender As Object, e As EventArgs) Handles Timer_Action.Tick
         'sub launches a follow-up sub that runs an action from the time the button is pressed.
         'The sub is useful for two reasons: flows are executed without pressing a button and an action
         'that requires control to be returned to the application is allowed only if it is executed by

@@ -187,7 +187,7 @@ Partial Public Class Audio_Video
         Next
     End Sub
 
-    Private Sub Button_Delete_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub Button_Delete_Click(sender As System.Object, e As System.EventArgs) Handles Button_Delete.Click
         ' not in use
         If MSecs > StartPos Then GoStart()
         MSecs = 0
@@ -249,7 +249,7 @@ Partial Public Class Audio_Video
     End Sub
 
 
-    Private Sub Button_New_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub Button_New_Click(sender As System.Object, e As System.EventArgs) Handles Button_New.Click
         OpenMediaFile()
     End Sub
 
@@ -333,14 +333,14 @@ Partial Public Class Audio_Video
 
     End Sub
 
-    Private Sub Button_Plus10_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub Button_Plus10_Click(sender As System.Object, e As System.EventArgs) Handles Button_Plus10.Click
         Buttons_Plus(10)
     End Sub
-    Private Sub Button_Plus1_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub Button_Plus1_Click(sender As System.Object, e As System.EventArgs) Handles Button_Plus1.Click
         Buttons_Plus(1)
     End Sub
 
-    Private Sub Button_Plus0_5_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub Button_Plus0_5_Click(sender As System.Object, e As System.EventArgs) Handles Button_Plus0_5.Click
         Buttons_Plus(0.5)
     End Sub
 
@@ -447,15 +447,15 @@ Partial Public Class Audio_Video
     End Sub
 
 
-    Private Sub Button_Minus10_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub Button_Minus10_Click(sender As System.Object, e As System.EventArgs) Handles Button_Minus10.Click
         Buttons_Minus(10)
     End Sub
 
-    Private Sub Button_Minus1_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub Button_Minus1_Click(sender As System.Object, e As System.EventArgs) Handles Button_Minus1.Click
         Buttons_Minus(1)
     End Sub
 
-    Private Sub Button_Minus0_5_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub Button_Minus0_5_Click(sender As System.Object, e As System.EventArgs) Handles Button_Minus0_5.Click
         Buttons_Minus(0.5)
     End Sub
 
@@ -469,7 +469,7 @@ Partial Public Class Audio_Video
         ShowFractions()
     End Sub
 
-    Private Sub Button_ConfirmLength_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub Button_ConfirmLength_Click(sender As System.Object, e As System.EventArgs) Handles Button_ConfirmLength.Click
         If Label_SetLength.Text = GetText(100, 0, False) Then
             Dim BT As String = ShowRequest(GetText(217, 1, False), GetText(190, 0, False), GetText(180, 0, False), "", False, 0)
             If BT = GetText(180, 0, False) Then
@@ -567,7 +567,7 @@ Partial Public Class Audio_Video
         End If
     End Sub
 
-    Private Sub BackgroundWorkerCopyFile_DoWork(sender As Object, e As System.ComponentModel.DoWorkEventArgs)
+    Private Sub BackgroundWorkerCopyFile_DoWork(sender As Object, e As System.ComponentModel.DoWorkEventArgs) Handles BackgroundWorkerCopyFile.DoWork
         Dim ShowUI As FileIO.UIOption
         ShowUI = FileIO.UIOption.AllDialogs
         Try
@@ -578,7 +578,7 @@ Partial Public Class Audio_Video
         End Try
     End Sub
 
-    Private Sub Button_Last3Seconds_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub Button_Last3Seconds_Click(sender As System.Object, e As System.EventArgs) Handles Button_Last3Seconds.Click
         EndPos = TimeFromPosition(Marker.Left)    ' not required, because every time the screen is paused EndPos is set
         If Not IsYT Then
             If MyPlayer.playState <> WMPLib.WMPPlayState.wmppsPlaying Then
@@ -613,7 +613,7 @@ Partial Public Class Audio_Video
         End If
     End Sub
 
-    Private Sub Button_Documents_Click(sender As Object, e As EventArgs)
+    Private Sub Button_Documents_Click(sender As Object, e As EventArgs) Handles Button_Documents.Click
         ShowRequest(GetText(282, 1, False), "OK", "", "", False, 0)
         OpenFileDialog1.Filter = GetText(283, 1, False) & " (*.*)|*.*"
         OpenFileDialog1.InitialDirectory = OpenPersoFolder
@@ -623,7 +623,7 @@ Partial Public Class Audio_Video
         End If
     End Sub
 
-    Private Sub Button_Reception_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub Button_Reception_Click(sender As System.Object, e As System.EventArgs) Handles Button_Reception.Click
         ' In test mode the media goes back to the start before saving.
         If Test Then ResetToStart()
         SaveFile(5)

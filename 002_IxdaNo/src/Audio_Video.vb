@@ -10,6 +10,26 @@ Partial Public Class Audio_Video
     Dim ObjectLeft As Integer
     Dim TriggerTotal As Byte
     Dim TimesAllowed As SByte
+    ' The action being set: 0 none, else the trigger type 1-7 (4 while a model answer is recorded).
+    Dim ActionCode As Byte
+    Dim Preview, Recording, SkipTrigger, UseABoolean, Saved As Boolean
+    ' A one-shot request from the Ctrl key to stop the player at the marker (see Audio_Video_KeyDown).
+    Dim StopPlayer As Boolean
+    ' Set once the player has played for the first time.
+    Dim AMPlayerRun As Boolean
+    ' Set once the page in the browser reports that it is ready.
+    Dim PlayerReady As Boolean
+    ' Environment.TickCount deadlines (0 = none) and countdown times.
+    Dim StartActivityTime, StopActivityTime, StartTime, MyStartTime, PauseStart As Long
+    Dim TimeAllowed As Integer
+    Dim ClosedDoorSize As Integer
+    ' 1 plays the recording, 2 plays a timed recording, 3 converts it to MP3 (BackgroundWorker_PlayRecord).
+    Dim TaskNo As Byte
+    Dim MediaButtonState(3) As Boolean
+    ' Up to 99 triggers of five fields each (see GetTrigger and SetTrigger).
+    Dim Triggers(99, 4) As String
+    Dim MyTitle, HoldAuthor, ExType As String
+    Dim JSRes2 As Object
     Friend WithEvents Marker As Button
     Friend WithEvents Button_ChangePos As Button
     Friend WithEvents ColorToUse As Button
@@ -20,6 +40,35 @@ Partial Public Class Audio_Video
     Friend WithEvents MyPlayer As AxWMPLib.AxWindowsMediaPlayer
 #Region "ACTIONS 1-10"
 #Region "Action 1 - Stop"
+    Private Sub Action1A()
+        ' A zone starts at the marker. Its text (field 3) is shown while the zone plays; Pad stores it
+        ' and goes on through Timer_Action to Action1B.
+        ActionCode = 1
+        Counter += 1
+        TriggerNo = Counter
+        SetTrigger(TriggerNo, 1, MSecs)
+        SetTrigger(TriggerNo, 2, 1)
+
+        ObjectLeft = Marker.Left
+        StartMarker.Left = ObjectLeft
+        StartMarker.BringToFront()
+        StartMarker.Show()
+        Pad.TextBox_Request.Text = GetText(76)
+        Pad.TextItem = 3
+        Pad.ModifyingText2 = True
+        Pad.Top = ScaleUp(250, True)
+        Pad.Height = ScaleUp(466, True)
+        Pad.Opacity = 1
+        Pad.ShowDialog()
+    End Sub
+    Private Sub Action1B()
+        ' The media plays on until the end of the zone is marked with StopPlayer (Action1C).
+        TriggerTotal = Counter
+
+        ShowRequest(GetText(170), "&OK")
+        FromStart = False
+        StartPlayer()
+    End Sub
     Private Sub Action1C()
         Dim TheName As String
         Dim ObjectWidth As Integer

@@ -284,14 +284,14 @@ Private Sub Button_CounterUp_MouseUp(sender As Object, e As MouseEventArgs) Hand
     EndChangeCounter()
 End Sub
 
-Private Sub Button_CounterUp2_MouseDown(sender As Object, e As MouseEventArgs)
+Private Sub Button_CounterUp2_MouseDown(sender As Object, e As MouseEventArgs) Handles Button_CounterUp2.MouseDown
     CounterValue = Tcounter.Text
     ThisTextBox = Tcounter
     Increment = True
     Timer_Counters.Enabled = True
 End Sub
 
-Private Sub Button_CounterUp2_MouseUp(sender As Object, e As MouseEventArgs)
+Private Sub Button_CounterUp2_MouseUp(sender As Object, e As MouseEventArgs) Handles Button_CounterUp2.MouseUp
     EndChangeCounter()
 End Sub
 
@@ -306,14 +306,14 @@ Private Sub Button_CounterDown_MouseUp(sender As Object, e As MouseEventArgs) Ha
     EndChangeCounter()
 End Sub
 
-Private Sub Button_CounterDown2_MouseDown(sender As Object, e As MouseEventArgs)
+Private Sub Button_CounterDown2_MouseDown(sender As Object, e As MouseEventArgs) Handles Button_CounterDown2.MouseDown
     CounterValue = Tcounter.Text
     ThisTextBox = Tcounter
     Increment = False
     Timer_Counters.Enabled = True
 End Sub
 
-Private Sub Button_CounterDown2_MouseUp(sender As Object, e As MouseEventArgs)
+Private Sub Button_CounterDown2_MouseUp(sender As Object, e As MouseEventArgs) Handles Button_CounterDown2.MouseUp
     EndChangeCounter()
 End Sub
 
@@ -526,7 +526,7 @@ End Sub
 Public Async Sub SaveFile(ByVal NextAction As Byte)
 'NextAction is 0 to save only, 1 to Save and start animation, 
 '2 - Save and change to Write Answers, 3 - Save and load next screen, 4 - Save and change to divine audio, 5 - Save and change to transcription
-Const after As Byte = 12  'Default position line
+Const after As Byte = 10  'Default position line
 Dim Text As String
 Dim strLine As String   'the array contains all the lines ending in CRLF
 Dim tempLine As String
@@ -535,54 +535,32 @@ Dim Total As Byte      'the number of GroupButtons used by the current exercise
 Dim ExIndex As Integer
 Dim Ex As String
 
-    NewFileName = OpenFileDialog1.InitialDirectory
-    ' A directory ending in "\" takes globalExName for the file name. Otherwise ExName is used.
-    If NewFileName.EndsWith("\") Then NewFileName = Path.Combine(NewFileName, globalExName & ".cfg") Else NewFileName = Path.Combine(NewFileName, ExName & ".cfg")
-    ' This local Total hides the form's Total field, so every row of Pdetails is written, not only
-    ' the number loaded.
-    Total = CByte(Pdetails.GetLength(0))
+    ' The exercise file that Module1.OpenExercise and LoadFile read: nine header lines, then one
+    ' line per item.
+    NewFileName = FileInDirectory(FilesHome)
+    ' This local Total takes the form's Total, so only the items loaded are written.
+    Total = Me.Total
     Dim fileReader As String = File.ReadAllText(NewFileName)
 
     Text = Nothing
     For Position = 1 To after - 1
         strLine = ReadLine(leftOf("Line", Position), fileReader)
+        'So the settings hold their value immediately without saving the file
+        If Position = 6 Then strLine = Attempts & "," & R2L
+        If Position = 7 Then strLine = Previews          'Previews
+        If Position = 8 Then strLine = Dtype            'The divine type
         Text = Text & strLine & vbCrLf
     Next Position
     For Position = 0 To Total - 1
-        tempLine = Nothing
-        ' When SaveAstrics gives 0 for the slot, the image name is left out and only "*" is
-        ' written.
-        If SaveAstrics(Position + 1) = 0 Then
-            Text = Text & tempLine & "*"
-        Else
-            Text = Text & tempLine & Pdetails(Position, 0) & "*"
-        End If
-
-        ' Empty fields are saved as "xxxx", the same placeholder LoadFile leaves unconverted.
-        If Pdetails(Position, 1) = Nothing Then Text = Text & "xxxx" Else Text = Text & Pdetails(Position, 1)
-        If Pdetails(Position, 2) = Nothing Then Text = Text & "xxxx" Else Text = Text & Pdetails(Position, 2)
-        If Pdetails(Position, 3) = Nothing Then Text = Text & "xxxx" Else Text = Text & Pdetails(Position, 3)
-        If Pdetails(Position, 4) = Nothing Then Text = Text & "xxxx" Else Text = Text & Pdetails(Position, 4)
-        If Pdetails(Position, 5) = Nothing Then Text = Text & "xxxx" Else Text = Text & Pdetails(Position, 5)
-        Text = Text & Pdetails(Position, 6) & Pdetails(Position, 7) & "*" & Pdetails(Position, 8) & vbCrLf
+        ' Nine comma-separated columns; the free texts of columns 1, 2 and 6 to 8 go through
+        ' removeCRLF, which LoadFile's restoreCRLF undoes.
+        Text = Text & String.Join(",", {Pdetails(Position, 0), removeCRLF(Pdetails(Position, 1)), removeCRLF(Pdetails(Position, 2)), Pdetails(Position, 3), Pdetails(Position, 4), Pdetails(Position, 5), removeCRLF(Pdetails(Position, 6)), removeCRLF(Pdetails(Position, 7)), removeCRLF(Pdetails(Position, 8))}) & vbCrLf
     Next Position
 
-    'now process default lines
-    'So the settings hold their value immediately without saving the file
-    Text = Text & Attempts & "," & R2L & vbCrLf
-    Text = Text & Previews & vbCrLf          'Previews
-    Text = Text & Dtype & vbCrLf            'The divine type
-    ' Index 0 is read but never written, and index 9 reads key "A" instead, so 13 lesson lines are
-    ' appended.
-    For ExIndex = 0 To 14 - 1   'Add the other lessons' details
-        Ex = ReadLine(rightOf("Exercise", CStr(ExIndex)), ExercisesContent)
-        If ExIndex = 9 Then
-            Ex = ReadLine(rightOf("Exercise", "A"), ExercisesContent)
-        End If
-        If ExIndex <> 0 Then Text = Text & Ex & vbCrLf
-    Next ExIndex
-    ' Replaces the whole file with the rebuilt text.
+    ' Replaces the whole file with the rebuilt text; exercise files are kept read-only.
+    File.SetAttributes(NewFileName, FileAttributes.Normal)
     File.WriteAllText(NewFileName, Text)
+    File.SetAttributes(NewFileName, FileAttributes.ReadOnly)
 
     'Update the control panel if props need to change
     Select Case NextAction
@@ -683,7 +661,7 @@ End Sub
         If CounterValue = ThisTextBox.Text Then ChangeCounter()
     End Sub
 
-    Private Sub Timer_Counters_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Timer_Counters_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer_Counters.Tick
         ChangeCounter()
     End Sub
 End Class

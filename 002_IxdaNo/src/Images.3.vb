@@ -217,11 +217,11 @@ Partial Public Class Images
 
 
 
-    Private Sub Button_Teacher_Click(sender As Object, e As EventArgs)
+    Private Sub Button_Teacher_Click(sender As Object, e As EventArgs) Handles Button_Teacher.Click
         SaveFile(4)
     End Sub
 
-    Private Sub Button_Reception_Click(sender As Object, e As EventArgs)
+    Private Sub Button_Reception_Click(sender As Object, e As EventArgs) Handles Button_Reception.Click
         SaveFile(5)
     End Sub
 
@@ -248,7 +248,8 @@ Partial Public Class Images
     End Sub
 
     Private Sub Shared_MouseLeave(sender As Object, e As EventArgs) Handles Details_Button.MouseLeave,
-                    Label_Reload.MouseLeave
+                    Label_Reload.MouseLeave, Button_Next.MouseLeave, Button_Record.MouseLeave, Button_Pause.MouseLeave, Button_Open.MouseLeave, Button_New.MouseLeave, Button_Documents.MouseLeave, Button_Help.MouseLeave, Button_Volume.MouseLeave,
+                    Button_Volume2.MouseLeave, Button_Teacher.MouseLeave, Button_Reception.MouseLeave, Button_Quit.MouseLeave, Button_Start1.MouseLeave, Button_Start2.MouseLeave
 
         Instructions_Shadow.Hide()
         Instructions.Hide()
@@ -436,12 +437,12 @@ Partial Public Class Images
         Instructions.Hide()
     End Sub
 
-    Private Sub Group_Tools_MouseEnter(sender As Object, e As EventArgs)
+    Private Sub Group_Tools_MouseEnter(sender As Object, e As EventArgs) Handles Group_Tools.MouseEnter
         Instructions_Shadow.Hide()
         Instructions.Hide()
     End Sub
 
-    Private Sub Button_Start2_Click(sender As Object, e As EventArgs)
+    Private Sub Button_Start2_Click(sender As Object, e As EventArgs) Handles Button_Start2.Click
         ' The wait cursor doubles as a guard against a second start while one is running.
         If Cursor <> Cursors.WaitCursor Then
             Exercise = True

@@ -31,7 +31,8 @@ Partial Public Class Images
     Dim TheWidth As Integer
     Dim TheHeight As Integer
 
-    Private Sub Shared_MouseEnter2(sender As Object, e As EventArgs) Handles Label_Reload.MouseEnter
+    Private Sub Shared_MouseEnter2(sender As Object, e As EventArgs) Handles Label_Reload.MouseEnter, Button_Next.MouseEnter, Button_Record.MouseEnter, Button_Pause.MouseEnter, Button_Open.MouseEnter, Button_New.MouseEnter, Button_Documents.MouseEnter, Button_Help.MouseEnter, Button_Volume.MouseEnter,
+                    Button_Volume2.MouseEnter, Button_Teacher.MouseEnter, Button_Reception.MouseEnter, Button_Quit.MouseEnter
         ' sender is late-bound, so every control wired here must expose Name, Left, Width and Top.
         If sender.Name = "Button_Record" Then
             TimeDisplay_Shadow.Hide()
@@ -277,7 +278,7 @@ Partial Public Class Images
 
     End Sub
 
-    Private Sub Button_Start1_Click(sender As Object, e As EventArgs)
+    Private Sub Button_Start1_Click(sender As Object, e As EventArgs) Handles Button_Start1.Click
         ' The wait cursor doubles as a busy flag: a second click while starting is ignored.
         ' Nothing here sets the cursor back.
         If Cursor = Cursors.WaitCursor Then Exit Sub
@@ -298,7 +299,7 @@ Partial Public Class Images
         startPhase()
 
     End Sub
-    Private Sub Button_Start1_2_MouseDown(sender As Object, e As MouseEventArgs)
+    Private Sub Button_Start1_2_MouseDown(sender As Object, e As MouseEventArgs) Handles Button_Start1.MouseDown, Button_Start2.MouseDown
         ' Records the form's bounds before the web page panel is shown.
         TheLeft = Left
         TheTop = Top
@@ -311,7 +312,7 @@ Partial Public Class Images
 
     End Sub
 
-    Private Sub Button_Start_MouseEnter1(sender As Object, e As EventArgs)
+    Private Sub Button_Start_MouseEnter1(sender As Object, e As EventArgs) Handles Button_Start1.MouseEnter, Button_Start2.MouseEnter
         Dim LangString As String
 
 

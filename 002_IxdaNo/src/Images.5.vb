@@ -8,7 +8,7 @@ Partial Public Class Images
 
 #Region "Revision"
 
-    Private Sub Timer_Counter_Tick(sender As Object, e As EventArgs)
+    Private Sub Timer_Counter_Tick(sender As Object, e As EventArgs) Handles Timer_Counter.Tick
 
         ' MONITOR THE COUNTER TO START EVENTS
 
@@ -697,7 +697,7 @@ Partial Public Class Images
 #Region "Volume Controls"
 
 
-    Private Sub Button_Volume2_Click(sender As Object, e As EventArgs)
+    Private Sub Button_Volume2_Click(sender As Object, e As EventArgs) Handles Button_Volume2.Click
 
 
         Button_Volume2.Cursor = Cursors.WaitCursor
@@ -717,7 +717,7 @@ Partial Public Class Images
 
 #Region "Lesson Player"
 
-    Private Sub Timer_Restart_Tick(sender As Object, e As EventArgs)
+    Private Sub Timer_Restart_Tick(sender As Object, e As EventArgs) Handles Timer_Restart.Tick
 
 
         ' Disabled on its first tick, so each start of this timer restarts the counter only once.
@@ -730,7 +730,7 @@ Partial Public Class Images
 
     End Sub
 
-    Private Sub Timer_RunSoundPlayer_Tick(sender As Object, e As EventArgs)
+    Private Sub Timer_RunSoundPlayer_Tick(sender As Object, e As EventArgs) Handles Timer_RunSoundPlayer.Tick
 
         ' Stopped on its first tick, so the default sound plays only once per start.
         Timer_RunSoundPlayer.Stop()
@@ -833,7 +833,7 @@ Partial Public Class Images
 
 #Region "Web"
 
-    Private Sub Button_DisplayPage_Click(sender As Object, e As EventArgs)
+    Private Sub Button_DisplayPage_Click(sender As Object, e As EventArgs) Handles Button_DisplayPage.Click
 
         ' The button text switches it between the full-screen page and the reset form.
         If Not (Button_DisplayPage.Text = GetText(230)) Then

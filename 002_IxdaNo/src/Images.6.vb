@@ -118,7 +118,7 @@ Partial Public Class Images
         ResizingWebDoc = False
         Update()
     End Sub
-    Private Sub Button_Volume3_Click(sender As Object, e As EventArgs)
+    Private Sub Button_Volume3_Click(sender As Object, e As EventArgs) Handles Button_Volume3.Click
         Button_Volume3.Cursor = Cursors.WaitCursor
         Volume_Controls.Owner = Me
         Volume_Controls.TopMost = True
@@ -204,7 +204,7 @@ Partial Public Class Images
         Cursor = Cursors.Default
 
     End Sub
-    Private Sub BackgroundWorker_PlayRecord_DoWork(sender As Object, e As DoWorkEventArgs)
+    Private Sub BackgroundWorker_PlayRecord_DoWork(sender As Object, e As DoWorkEventArgs) Handles BackgroundWorker_PlayRecord.DoWork
 
         ' TaskNo 1 plays the recording; any other value converts the Temp recording from .wav to
         ' .mp3 in the same folder.
@@ -218,7 +218,7 @@ Partial Public Class Images
     ''' For TaskNo 1 this asks whether to go on or to record again. For any other TaskNo the
     ''' conversion has ended, and Timer_Loading drives the progress blocks and then plays the MP3.
     ''' </summary>
-    Private Sub BackgroundWorker_PlayRecord_RunWorkerCompleted(sender As Object, e As RunWorkerCompletedEventArgs)
+    Private Sub BackgroundWorker_PlayRecord_RunWorkerCompleted(sender As Object, e As RunWorkerCompletedEventArgs) Handles BackgroundWorker_PlayRecord.RunWorkerCompleted
         If TaskNo = 1 Then
             If Button_Record.Visible Then
                 Application.UseWaitCursor = False
@@ -263,7 +263,7 @@ Partial Public Class Images
     ''' Polls PercentDone. Below 100 it only advances the progress blocks; at 100 it stops itself,
     ''' clears the blocks and plays the MP3 that was produced.
     ''' </summary>
-    Private Sub Timer_Loading_Tick(sender As Object, e As EventArgs)
+    Private Sub Timer_Loading_Tick(sender As Object, e As EventArgs) Handles Timer_Loading.Tick
         If PercentDone < 100 Then
             GetProgress()
         Else
@@ -378,7 +378,11 @@ Partial Public Class Images
         block9.Visible = False
         block10.Visible = False
     End Sub
-    Private Sub Textboxes_MouseEnter(sender As Object, e As EventArgs)
+    Private Sub Textboxes_MouseEnter(sender As Object, e As EventArgs) Handles nom1.MouseEnter, obs1.MouseEnter, rec1.MouseEnter, wri1.MouseEnter, nom2.MouseEnter, obs2.MouseEnter, rec2.MouseEnter, wri2.MouseEnter,
+                    nom3.MouseEnter, obs3.MouseEnter, rec3.MouseEnter, wri3.MouseEnter, nom4.MouseEnter, obs4.MouseEnter, rec4.MouseEnter, wri4.MouseEnter,
+                    nom5.MouseEnter, obs5.MouseEnter, rec5.MouseEnter, wri5.MouseEnter, nom6.MouseEnter, obs6.MouseEnter, rec6.MouseEnter, wri6.MouseEnter,
+                    nom7.MouseEnter, obs7.MouseEnter, rec7.MouseEnter, wri7.MouseEnter, nom8.MouseEnter, obs8.MouseEnter, rec8.MouseEnter, wri8.MouseEnter,
+                    nom9.MouseEnter, obs9.MouseEnter, rec9.MouseEnter, wri9.MouseEnter, nom10.MouseEnter, obs10.MouseEnter, rec10.MouseEnter, wri10.MouseEnter
         ' sender is late bound and must be a control with a Parent. The tooltip is placed 450 to
         ' the right of and 102 below the parent's corner.
         Dim HL As Integer = sender.Parent.Left + ScaleUp(450)
@@ -386,11 +390,15 @@ Partial Public Class Images
         ToLeft = True
         ShowInstructions2("Group1", VL, HL)
     End Sub
-    Private Sub Textboxes_MouseLeave(sender As Object, e As EventArgs)
+    Private Sub Textboxes_MouseLeave(sender As Object, e As EventArgs) Handles nom1.MouseLeave, obs1.MouseLeave, rec1.MouseLeave, wri1.MouseLeave, nom2.MouseLeave, obs2.MouseLeave, rec2.MouseLeave, wri2.MouseLeave,
+                    nom3.MouseLeave, obs3.MouseLeave, rec3.MouseLeave, wri3.MouseLeave, nom4.MouseLeave, obs4.MouseLeave, rec4.MouseLeave, wri4.MouseLeave,
+                    nom5.MouseLeave, obs5.MouseLeave, rec5.MouseLeave, wri5.MouseLeave, nom6.MouseLeave, obs6.MouseLeave, rec6.MouseLeave, wri6.MouseLeave,
+                    nom7.MouseLeave, obs7.MouseLeave, rec7.MouseLeave, wri7.MouseLeave, nom8.MouseLeave, obs8.MouseLeave, rec8.MouseLeave, wri8.MouseLeave,
+                    nom9.MouseLeave, obs9.MouseLeave, rec9.MouseLeave, wri9.MouseLeave, nom10.MouseLeave, obs10.MouseLeave, rec10.MouseLeave, wri10.MouseLeave
         Instructions_Shadow.Hide()
         Instructions.Hide()
     End Sub
-    Private Sub RichTextBox1_GotFocus(sender As Object, e As EventArgs)
+    Private Sub RichTextBox1_GotFocus(sender As Object, e As EventArgs) Handles RichTextBox1.GotFocus
         ' Focus is moved straight to Button_Base, so this box never keeps the focus.
         Button_Base.Focus()
     End Sub

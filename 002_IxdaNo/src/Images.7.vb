@@ -1,5 +1,3 @@
-Imports System.IO
-
 Partial Public Class Images
     Inherits System.Windows.Forms.Form
 
@@ -97,18 +95,18 @@ Partial Public Class Images
     ''' without its folder and extension, so "cat.jpg" gives "cat" and the phase 1 sound "cat1.mp3".
     ''' </summary>
     Private Function RecNameFromImageName(Name As String) As String
-        Return Path.GetFileNameWithoutExtension(Name.Trim)
+        Return IO.Path.GetFileNameWithoutExtension(Name.Trim)
     End Function
 
     ''' <summary>
     ''' Lists the teacher's exercises; the one picked in UserSelectList comes back through OpenFile2.
     ''' </summary>
     Private Sub OpenFile()
-        Dim Folders() As String = Directory.GetDirectories(saverep & language & "\teachers\" & teacher)
+        Dim Folders() As String = IO.Directory.GetDirectories(saverep & language & "\teachers\" & teacher)
         UserSelectList.ListBox_UserSelect.Items.Clear()
         UserSelectList.ListBox_UserSelect.SelectionMode = SelectionMode.One
         For M As Integer = 0 To Folders.Length - 1
-            UserSelectList.ListBox_UserSelect.Items.Add(Path.GetFileName(Folders(M)))
+            UserSelectList.ListBox_UserSelect.Items.Add(IO.Path.GetFileName(Folders(M)))
         Next
         UserSelectList.Text = GetText(84, 1, False)
         UserSelectList.ListType = 3
@@ -476,8 +474,8 @@ Partial Public Class Images
         OpenFileDialog1.Filter = GetText(283, 1, False) & " (*.*)|*.*"
         OpenFileDialog1.InitialDirectory = OpenPersoFolder
         If OpenFileDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub
-        Dim Name As String = Path.GetFileName(OpenFileDialog1.FileName)
-        File.Copy(OpenFileDialog1.FileName, FilesHome & Name, True)
+        Dim Name As String = IO.Path.GetFileName(OpenFileDialog1.FileName)
+        IO.File.Copy(OpenFileDialog1.FileName, FilesHome & Name, True)
         Using Picture As Image = Image.FromFile(OpenFileDialog1.FileName)
             Pdetails(Total, 1) = Picture.Width & "," & Picture.Height
         End Using

@@ -69,11 +69,19 @@ Partial Public Class Images
         MyTitle = e.Title
     End Sub
 
-    Private Sub Shared_GotFocus(sender As Object, e As EventArgs)
+    Private Sub Shared_GotFocus(sender As Object, e As EventArgs) Handles nom1.GotFocus, obs1.GotFocus, rec1.GotFocus, wri1.GotFocus, nom2.GotFocus, obs2.GotFocus, rec2.GotFocus, wri2.GotFocus,
+                    nom3.GotFocus, obs3.GotFocus, rec3.GotFocus, wri3.GotFocus, nom4.GotFocus, obs4.GotFocus, rec4.GotFocus, wri4.GotFocus,
+                    nom5.GotFocus, obs5.GotFocus, rec5.GotFocus, wri5.GotFocus, nom6.GotFocus, obs6.GotFocus, rec6.GotFocus, wri6.GotFocus,
+                    nom7.GotFocus, obs7.GotFocus, rec7.GotFocus, wri7.GotFocus, nom8.GotFocus, obs8.GotFocus, rec8.GotFocus, wri8.GotFocus,
+                    nom9.GotFocus, obs9.GotFocus, rec9.GotFocus, wri9.GotFocus, nom10.GotFocus, obs10.GotFocus, rec10.GotFocus, wri10.GotFocus
         Details_Button.Focus() 'or any other Togglable Control
     End Sub
 
-    Private Sub Shared_MouseDown1(sender As Object, e As MouseEventArgs)
+    Private Sub Shared_MouseDown1(sender As Object, e As MouseEventArgs) Handles nom1.MouseDown, obs1.MouseDown, rec1.MouseDown, wri1.MouseDown, nom2.MouseDown, obs2.MouseDown, rec2.MouseDown, wri2.MouseDown,
+                    nom3.MouseDown, obs3.MouseDown, rec3.MouseDown, wri3.MouseDown, nom4.MouseDown, obs4.MouseDown, rec4.MouseDown, wri4.MouseDown,
+                    nom5.MouseDown, obs5.MouseDown, rec5.MouseDown, wri5.MouseDown, nom6.MouseDown, obs6.MouseDown, rec6.MouseDown, wri6.MouseDown,
+                    nom7.MouseDown, obs7.MouseDown, rec7.MouseDown, wri7.MouseDown, nom8.MouseDown, obs8.MouseDown, rec8.MouseDown, wri8.MouseDown,
+                    nom9.MouseDown, obs9.MouseDown, rec9.MouseDown, wri9.MouseDown, nom10.MouseDown, obs10.MouseDown, rec10.MouseDown, wri10.MouseDown
         Dim grabber As Object = sender
         Dim PName As String = sender.name
         ' The last character of the control name gives the slot number. A name ending in "0" is
@@ -89,7 +97,11 @@ Partial Public Class Images
         grabber.DoDragDrop(grabber, DragDropEffects.Move)
 
     End Sub
-    Private Sub Shared_DragEnter(sender As Object, e As DragEventArgs)
+    Private Sub Shared_DragEnter(sender As Object, e As DragEventArgs) Handles nom1.DragEnter, obs1.DragEnter, rec1.DragEnter, wri1.DragEnter, nom2.DragEnter, obs2.DragEnter, rec2.DragEnter, wri2.DragEnter,
+                    nom3.DragEnter, obs3.DragEnter, rec3.DragEnter, wri3.DragEnter, nom4.DragEnter, obs4.DragEnter, rec4.DragEnter, wri4.DragEnter,
+                    nom5.DragEnter, obs5.DragEnter, rec5.DragEnter, wri5.DragEnter, nom6.DragEnter, obs6.DragEnter, rec6.DragEnter, wri6.DragEnter,
+                    nom7.DragEnter, obs7.DragEnter, rec7.DragEnter, wri7.DragEnter, nom8.DragEnter, obs8.DragEnter, rec8.DragEnter, wri8.DragEnter,
+                    nom9.DragEnter, obs9.DragEnter, rec9.DragEnter, wri9.DragEnter, nom10.DragEnter, obs10.DragEnter, rec10.DragEnter, wri10.DragEnter
         If Instructions.Visible = True Then
             Instructions_Shadow.Hide()
             Instructions.Hide()
@@ -98,7 +110,11 @@ Partial Public Class Images
     End Sub
 
 
-    Private Sub Shared_GiveFeedback(ByVal sender As Object, ByVal e As System.Windows.Forms.GiveFeedbackEventArgs)
+    Private Sub Shared_GiveFeedback(ByVal sender As Object, ByVal e As System.Windows.Forms.GiveFeedbackEventArgs) Handles nom1.GiveFeedback, obs1.GiveFeedback, rec1.GiveFeedback, wri1.GiveFeedback, nom2.GiveFeedback, obs2.GiveFeedback, rec2.GiveFeedback, wri2.GiveFeedback,
+                    nom3.GiveFeedback, obs3.GiveFeedback, rec3.GiveFeedback, wri3.GiveFeedback, nom4.GiveFeedback, obs4.GiveFeedback, rec4.GiveFeedback, wri4.GiveFeedback,
+                    nom5.GiveFeedback, obs5.GiveFeedback, rec5.GiveFeedback, wri5.GiveFeedback, nom6.GiveFeedback, obs6.GiveFeedback, rec6.GiveFeedback, wri6.GiveFeedback,
+                    nom7.GiveFeedback, obs7.GiveFeedback, rec7.GiveFeedback, wri7.GiveFeedback, nom8.GiveFeedback, obs8.GiveFeedback, rec8.GiveFeedback, wri8.GiveFeedback,
+                    nom9.GiveFeedback, obs9.GiveFeedback, rec9.GiveFeedback, wri9.GiveFeedback, nom10.GiveFeedback, obs10.GiveFeedback, rec10.GiveFeedback, wri10.GiveFeedback
 
         ' Without this, WinForms would replace the custom move cursor with its default drag
         ' cursor.
@@ -110,7 +126,11 @@ Partial Public Class Images
         End If
 
     End Sub
-    Private Sub Shared_DragDrop(sender As Object, e As DragEventArgs)
+    Private Sub Shared_DragDrop(sender As Object, e As DragEventArgs) Handles nom1.DragDrop, obs1.DragDrop, rec1.DragDrop, wri1.DragDrop, nom2.DragDrop, obs2.DragDrop, rec2.DragDrop, wri2.DragDrop,
+                    nom3.DragDrop, obs3.DragDrop, rec3.DragDrop, wri3.DragDrop, nom4.DragDrop, obs4.DragDrop, rec4.DragDrop, wri4.DragDrop,
+                    nom5.DragDrop, obs5.DragDrop, rec5.DragDrop, wri5.DragDrop, nom6.DragDrop, obs6.DragDrop, rec6.DragDrop, wri6.DragDrop,
+                    nom7.DragDrop, obs7.DragDrop, rec7.DragDrop, wri7.DragDrop, nom8.DragDrop, obs8.DragDrop, rec8.DragDrop, wri8.DragDrop,
+                    nom9.DragDrop, obs9.DragDrop, rec9.DragDrop, wri9.DragDrop, nom10.DragDrop, obs10.DragDrop, rec10.DragDrop, wri10.DragDrop
         Dim PName As String = sender.name
         Dim length As Integer = PName.Length
         Dim rest As String = PName.Substring(length - 1)

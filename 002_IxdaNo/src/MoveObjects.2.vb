@@ -586,7 +586,7 @@ Partial Public Class MoveObjects
     End Sub
 
 
-    Private Sub MoveObjects_FormClosing(sender As Object, e As FormClosingEventArgs)
+    Private Sub MoveObjects_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
         If Audio_Video.Test Then
             ' The replay button is touched only in test mode, and it is shown only when more than
             ' one attempt is allowed.

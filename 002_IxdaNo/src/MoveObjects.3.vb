@@ -6,7 +6,7 @@ Imports System.Web
 Partial Public Class MoveObjects
     Inherits System.Windows.Forms.Form
 
-    Private Sub MoveObjects_Load(sender As Object, e As EventArgs)
+    Private Sub MoveObjects_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Me.Left = Audio_Video.Left + ScaleUp(590, False)
         Me.Top = Audio_Video.Top + ScaleUp(50, Me.Top <> 0)
         SetButtons()
