@@ -37,19 +37,17 @@ Partial Class RecordingHelp
         Me.Panel_HideServer.Dock = System.Windows.Forms.DockStyle.Fill
         Me.Panel_HideServer.Location = New System.Drawing.Point(0, 0)
         Me.Panel_HideServer.Name = "Panel_HideServer"
-        Me.Panel_HideServer.Size = New System.Drawing.Size(560, 460)
+        Me.Panel_HideServer.Size = New System.Drawing.Size(560, 390)
         Me.Panel_HideServer.TabIndex = 0
         Me.Panel_HideServer.Visible = False
         '
         'Label_HideServer
         '
-        Me.Label_HideServer.AutoSize = True
         Me.Label_HideServer.Font = New System.Drawing.Font("Georgia", 11.25!, System.Drawing.FontStyle.Italic, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label_HideServer.ForeColor = System.Drawing.Color.Black
         Me.Label_HideServer.Location = New System.Drawing.Point(16, 16)
-        Me.Label_HideServer.MaximumSize = New System.Drawing.Size(520, 0)
         Me.Label_HideServer.Name = "Label_HideServer"
-        Me.Label_HideServer.Size = New System.Drawing.Size(0, 18)
+        Me.Label_HideServer.Size = New System.Drawing.Size(528, 300)
         Me.Label_HideServer.TabIndex = 0
         '
         'Button_HideServerClose
@@ -58,7 +56,7 @@ Partial Class RecordingHelp
         Me.Button_HideServerClose.Cursor = System.Windows.Forms.Cursors.Hand
         Me.Button_HideServerClose.Font = New System.Drawing.Font("Georgia", 11.25!, System.Drawing.FontStyle.Italic, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Button_HideServerClose.ForeColor = System.Drawing.Color.White
-        Me.Button_HideServerClose.Location = New System.Drawing.Point(220, 400)
+        Me.Button_HideServerClose.Location = New System.Drawing.Point(220, 330)
         Me.Button_HideServerClose.Name = "Button_HideServerClose"
         Me.Button_HideServerClose.Size = New System.Drawing.Size(120, 36)
         Me.Button_HideServerClose.TabIndex = 1
@@ -68,7 +66,7 @@ Partial Class RecordingHelp
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
-        Me.ClientSize = New System.Drawing.Size(560, 460)
+        Me.ClientSize = New System.Drawing.Size(560, 390)
         Me.Controls.Add(Me.Panel_HideServer)
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedDialog
         Me.MaximizeBox = False

@@ -96,7 +96,7 @@ Partial Class UserSelectList
         Me.Button1.BackColor = System.Drawing.Color.FromArgb(CType(CType(128, Byte), Integer), CType(CType(191, Byte), Integer), CType(CType(255, Byte), Integer))
         Me.Button1.Cursor = System.Windows.Forms.Cursors.Hand
         Me.Button1.Font = New System.Drawing.Font("Georgia", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Button1.Location = New System.Drawing.Point(17, 96)
+        Me.Button1.Location = New System.Drawing.Point(17, 150)
         Me.Button1.Name = "Button1"
         Me.Button1.Size = New System.Drawing.Size(116, 50)
         Me.Button1.TabIndex = 0
@@ -107,7 +107,7 @@ Partial Class UserSelectList
         Me.Button2.BackColor = System.Drawing.Color.FromArgb(CType(CType(128, Byte), Integer), CType(CType(191, Byte), Integer), CType(CType(255, Byte), Integer))
         Me.Button2.Cursor = System.Windows.Forms.Cursors.Hand
         Me.Button2.Font = New System.Drawing.Font("Georgia", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Button2.Location = New System.Drawing.Point(139, 96)
+        Me.Button2.Location = New System.Drawing.Point(139, 150)
         Me.Button2.Name = "Button2"
         Me.Button2.Size = New System.Drawing.Size(116, 50)
         Me.Button2.TabIndex = 1
@@ -118,7 +118,7 @@ Partial Class UserSelectList
         Me.Button3.BackColor = System.Drawing.Color.FromArgb(CType(CType(128, Byte), Integer), CType(CType(191, Byte), Integer), CType(CType(255, Byte), Integer))
         Me.Button3.Cursor = System.Windows.Forms.Cursors.Hand
         Me.Button3.Font = New System.Drawing.Font("Georgia", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Button3.Location = New System.Drawing.Point(261, 96)
+        Me.Button3.Location = New System.Drawing.Point(261, 150)
         Me.Button3.Name = "Button3"
         Me.Button3.Size = New System.Drawing.Size(116, 50)
         Me.Button3.TabIndex = 2
@@ -129,7 +129,7 @@ Partial Class UserSelectList
         Me.Button4.BackColor = System.Drawing.Color.FromArgb(CType(CType(128, Byte), Integer), CType(CType(191, Byte), Integer), CType(CType(255, Byte), Integer))
         Me.Button4.Cursor = System.Windows.Forms.Cursors.Hand
         Me.Button4.Font = New System.Drawing.Font("Georgia", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Button4.Location = New System.Drawing.Point(17, 158)
+        Me.Button4.Location = New System.Drawing.Point(17, 212)
         Me.Button4.Name = "Button4"
         Me.Button4.Size = New System.Drawing.Size(116, 50)
         Me.Button4.TabIndex = 3
@@ -140,7 +140,7 @@ Partial Class UserSelectList
         Me.Button5.BackColor = System.Drawing.Color.FromArgb(CType(CType(128, Byte), Integer), CType(CType(191, Byte), Integer), CType(CType(255, Byte), Integer))
         Me.Button5.Cursor = System.Windows.Forms.Cursors.Hand
         Me.Button5.Font = New System.Drawing.Font("Georgia", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Button5.Location = New System.Drawing.Point(139, 158)
+        Me.Button5.Location = New System.Drawing.Point(139, 212)
         Me.Button5.Name = "Button5"
         Me.Button5.Size = New System.Drawing.Size(116, 50)
         Me.Button5.TabIndex = 4
@@ -151,7 +151,7 @@ Partial Class UserSelectList
         Me.Button6.BackColor = System.Drawing.Color.FromArgb(CType(CType(128, Byte), Integer), CType(CType(191, Byte), Integer), CType(CType(255, Byte), Integer))
         Me.Button6.Cursor = System.Windows.Forms.Cursors.Hand
         Me.Button6.Font = New System.Drawing.Font("Georgia", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Button6.Location = New System.Drawing.Point(261, 158)
+        Me.Button6.Location = New System.Drawing.Point(261, 212)
         Me.Button6.Name = "Button6"
         Me.Button6.Size = New System.Drawing.Size(116, 50)
         Me.Button6.TabIndex = 5
@@ -162,7 +162,7 @@ Partial Class UserSelectList
         Me.Button7.BackColor = System.Drawing.Color.FromArgb(CType(CType(128, Byte), Integer), CType(CType(191, Byte), Integer), CType(CType(255, Byte), Integer))
         Me.Button7.Cursor = System.Windows.Forms.Cursors.Hand
         Me.Button7.Font = New System.Drawing.Font("Georgia", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Button7.Location = New System.Drawing.Point(17, 220)
+        Me.Button7.Location = New System.Drawing.Point(17, 274)
         Me.Button7.Name = "Button7"
         Me.Button7.Size = New System.Drawing.Size(116, 50)
         Me.Button7.TabIndex = 6
@@ -173,7 +173,7 @@ Partial Class UserSelectList
         Me.Button8.BackColor = System.Drawing.Color.FromArgb(CType(CType(128, Byte), Integer), CType(CType(191, Byte), Integer), CType(CType(255, Byte), Integer))
         Me.Button8.Cursor = System.Windows.Forms.Cursors.Hand
         Me.Button8.Font = New System.Drawing.Font("Georgia", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Button8.Location = New System.Drawing.Point(139, 220)
+        Me.Button8.Location = New System.Drawing.Point(139, 274)
         Me.Button8.Name = "Button8"
         Me.Button8.Size = New System.Drawing.Size(116, 50)
         Me.Button8.TabIndex = 7
@@ -184,7 +184,7 @@ Partial Class UserSelectList
         Me.Button9.BackColor = System.Drawing.Color.FromArgb(CType(CType(128, Byte), Integer), CType(CType(191, Byte), Integer), CType(CType(255, Byte), Integer))
         Me.Button9.Cursor = System.Windows.Forms.Cursors.Hand
         Me.Button9.Font = New System.Drawing.Font("Georgia", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Button9.Location = New System.Drawing.Point(261, 220)
+        Me.Button9.Location = New System.Drawing.Point(261, 274)
         Me.Button9.Name = "Button9"
         Me.Button9.Size = New System.Drawing.Size(116, 50)
         Me.Button9.TabIndex = 8
@@ -195,7 +195,7 @@ Partial Class UserSelectList
         Me.Button10.BackColor = System.Drawing.Color.FromArgb(CType(CType(128, Byte), Integer), CType(CType(191, Byte), Integer), CType(CType(255, Byte), Integer))
         Me.Button10.Cursor = System.Windows.Forms.Cursors.Hand
         Me.Button10.Font = New System.Drawing.Font("Georgia", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Button10.Location = New System.Drawing.Point(17, 282)
+        Me.Button10.Location = New System.Drawing.Point(17, 336)
         Me.Button10.Name = "Button10"
         Me.Button10.Size = New System.Drawing.Size(116, 50)
         Me.Button10.TabIndex = 9
@@ -206,7 +206,7 @@ Partial Class UserSelectList
         Me.Button11.BackColor = System.Drawing.Color.FromArgb(CType(CType(128, Byte), Integer), CType(CType(191, Byte), Integer), CType(CType(255, Byte), Integer))
         Me.Button11.Cursor = System.Windows.Forms.Cursors.Hand
         Me.Button11.Font = New System.Drawing.Font("Georgia", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Button11.Location = New System.Drawing.Point(139, 282)
+        Me.Button11.Location = New System.Drawing.Point(139, 336)
         Me.Button11.Name = "Button11"
         Me.Button11.Size = New System.Drawing.Size(116, 50)
         Me.Button11.TabIndex = 10
@@ -217,7 +217,7 @@ Partial Class UserSelectList
         Me.Button12.BackColor = System.Drawing.Color.FromArgb(CType(CType(128, Byte), Integer), CType(CType(191, Byte), Integer), CType(CType(255, Byte), Integer))
         Me.Button12.Cursor = System.Windows.Forms.Cursors.Hand
         Me.Button12.Font = New System.Drawing.Font("Georgia", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Button12.Location = New System.Drawing.Point(261, 282)
+        Me.Button12.Location = New System.Drawing.Point(261, 336)
         Me.Button12.Name = "Button12"
         Me.Button12.Size = New System.Drawing.Size(116, 50)
         Me.Button12.TabIndex = 11
@@ -225,8 +225,7 @@ Partial Class UserSelectList
         '
         'UserSelectList
         '
-        Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
-        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.None
         Me.ClientSize = New System.Drawing.Size(394, 546)
         Me.Controls.Add(Me.Panel_Months)
         Me.Controls.Add(Me.ListBox_UserSelect)

@@ -281,6 +281,8 @@ Partial Public Class Audio_Video
 			Button_PauseRecord.Enabled = True
 			LightOn.Show()
 			RecStart = Environment.TickCount
+			' A new take starts with no time paused.
+			PauseLength = 0
 			StartRecord()
 		Else
 			SoundPlayer.URL = vbNullString

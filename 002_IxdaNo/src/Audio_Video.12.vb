@@ -59,6 +59,8 @@ Partial Public Class Audio_Video
                     ' Taken just before StartRecord, so RecStart marks the moment recording
                     ' begins.
                     RecStart = Environment.TickCount
+                    ' A new take starts with no time paused.
+                    PauseLength = 0
                     StartRecord()
                 ElseIf ActionCode = 0 Then
                     FromStart = False

@@ -31,6 +31,7 @@ Partial Public Class Audio_Video
         Dim res = Await Browser.EvaluateScriptAsync($"tbfunction_pgTBObjSet('sharedActions', 'checkFile', ['{E}','{Pa}','{St}','{FileArg}',null,'{School}'])")
         Return res.Result
     End Function
+
     ''' <summary>
     ''' Asks the page whether the access code of an exercise is valid; the answer is a number
     ''' (Module1.OpenExercise). The code must have at least four "§"-separated parts.
@@ -51,6 +52,7 @@ Partial Public Class Audio_Video
                                                      HttpUtility.JavaScriptStringEncode(School) & "');")
         Return CStr(Response.Result)
     End Function
+
     Private Async Function CreateCode(ByVal E As String, ByVal P As String) As Task(Of String)
         Dim Code As String
         Dim EArg As String = E

@@ -295,6 +295,17 @@ Partial Public Class Audio_Video
     End Sub
 
     ''' <summary>
+    ''' The name of a media file becomes the name of the exercise and of its folder: the characters
+    ''' that CheckForbidden refuses are replaced with "_".
+    ''' </summary>
+    Private Function ReplaceForbidden(ByVal FileName As String) As String
+        For Each Character As Char In "\/:*?""<>|;§"
+            FileName = FileName.Replace(Character, "_"c)
+        Next
+        Return FileName.Trim.TrimEnd("."c)
+    End Function
+
+    ''' <summary>
     ''' RunWorkerCompleted is raised on the thread that started the worker, so LoadPlayer can touch
     ''' the form's controls here.
     ''' </summary>

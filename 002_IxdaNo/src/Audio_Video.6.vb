@@ -97,6 +97,8 @@ Partial Public Class Audio_Video
         ' Environment.TickCount is in milliseconds, so elapsed recording time is a difference of
         ' two TickCount values.
         RecStart = Environment.TickCount
+        ' A new take starts with no time paused.
+        PauseLength = 0
         StartRecord()
     End Sub
     Private Sub ShowWritingTime(MyTime As String)

@@ -623,6 +623,14 @@ Partial Public Class Audio_Video
         End If
     End Sub
 
+    ''' <summary>
+    ''' A document for the students is copied into the exercise folder, where it goes with the
+    ''' exercise.
+    ''' </summary>
+    Private Sub AddDoc(ByVal FilePath As String)
+        File.Copy(FilePath, FilesHome & Path.GetFileName(FilePath), True)
+    End Sub
+
     Private Sub Button_Reception_Click(sender As System.Object, e As System.EventArgs) Handles Button_Reception.Click
         ' In test mode the media goes back to the start before saving.
         If Test Then ResetToStart()

@@ -421,9 +421,20 @@ Partial Public Class Images
         End If
     End Sub
 
+    ''' <summary>
+    ''' Makes a new picture exercise and opens it: a folder of the teacher's under the name asked
+    ''' for, holding the exercise file with its nine header lines and no item yet (Documents adds
+    ''' the pictures). The access-code line is left empty for the code the code server gives.
+    ''' </summary>
     Private Sub Button_New_Click(sender As Object, e As EventArgs) Handles Button_New.Click
-        NewExercise = True
-        Timer_LoadExercise.Start()
+        Dim Name As String = ShowAsk(GetText(186))
+        If Name = "Cancel" OrElse CheckForbidden(Name) <> 1 Then Exit Sub
+        Name = NewName(saverep & language & "\teachers\" & teacher, Name, False)
+        If Name = "Cancel" Then Exit Sub
+        Dim Text As String = String.Join(vbCrLf, {"Médiacours " & language, "images", "1", Name, teacher, "1,0", "1", "1", "code,"}) & vbCrLf
+        IO.Directory.CreateDirectory(saverep & language & "\teachers\" & teacher & "\" & Name)
+        IO.File.WriteAllText(saverep & language & "\teachers\" & teacher & "\" & Name & "\" & Name & ".jrd", Text)
+        LoadFile(Text)
     End Sub
 
     ''' <summary>
@@ -466,7 +477,7 @@ Partial Public Class Images
     ''' its size goes to column 1 and its phases start untimed.
     ''' </summary>
     Private Sub Button_Documents_Click(sender As Object, e As EventArgs) Handles Button_Documents.Click
-        If Total = 0 Or Total > Pdetails.GetUpperBound(0) Then
+        If FileInDirectory(FilesHome) = "" Or Total > Pdetails.GetUpperBound(0) Then
             Beep()
             Exit Sub
         End If

@@ -249,7 +249,7 @@ Partial Class Images
         'InstructionsList
         '
         Me.InstructionsList.FormattingEnabled = True
-        Me.InstructionsList.Items.AddRange(New Object() {"Label_Reload;235", "Button_Next;225", "Button_Record;119", "Button_Pause;200", "Button_Open;194", "Button_New;186", "Button_Documents;236", "Button_Help;10", "Button_Volume;286", "Button_Volume2;286", "Button_Teacher;231", "Button_Reception;228", "Button_Quit;213", "Group1;209"})
+        Me.InstructionsList.Items.AddRange(New Object() {"Label_Reload;235", "Button_Next;55", "Button_Record;119", "Button_Pause;200", "Button_Open;194", "Button_New;186", "Button_Documents;236", "Button_Help;10", "Button_Volume;286", "Button_Volume2;286", "Button_Teacher;231", "Button_Reception;228", "Button_Quit;213", "Group1;209"})
         Me.InstructionsList.Location = New System.Drawing.Point(900, 700)
         Me.InstructionsList.Name = "InstructionsList"
         Me.InstructionsList.Size = New System.Drawing.Size(80, 20)
@@ -890,6 +890,7 @@ Partial Class Images
         Me.Button_Start1.Name = "Button_Start1"
         Me.Button_Start1.Size = New System.Drawing.Size(200, 28)
         Me.Button_Start1.TabIndex = 0
+        Me.Button_Start1.Text = "Presentation"
         Me.Button_Start1.UseVisualStyleBackColor = False
         '
         'Button_Start2
@@ -898,6 +899,7 @@ Partial Class Images
         Me.Button_Start2.Name = "Button_Start2"
         Me.Button_Start2.Size = New System.Drawing.Size(200, 28)
         Me.Button_Start2.TabIndex = 1
+        Me.Button_Start2.Text = "Exercise"
         Me.Button_Start2.UseVisualStyleBackColor = False
         '
         'Label_System

@@ -97,8 +97,8 @@ Partial Public Class Start
         If ListBox_Names.Items(0) <> " " & GetText(42, 1) Then GoTo TeachersList
         Sleep(500)
         Dim lastyear As String = GetLastYear()
-        ' Uses the teacher chosen on an earlier click; teacher is only reassigned further down,
-        ' once the folders are prepared.
+        ' The folders below and the password removal (right click) are for the name clicked.
+        teacher = CStr(ListBox_Names.SelectedItem).Trim
         If Directory.Exists(saverep & language & "\teachers\" & teacher & "\" & CurrentYear) = False Then
             Directory.CreateDirectory(saverep & language & "\teachers\" & teacher & "\" & CurrentYear)
         End If
@@ -199,7 +199,7 @@ Partial Public Class Start
         Else 'Delete the password by right-clicking
             'Master password
             Dim password As String = ReadThisFile(saverep & "mediac.dat")
-            password = psDecrypt(password, "YOUR_DECRYPTION_KEY")
+            password = psDecrypt(password, "ENCRYPTION_KEY_PLACEHOLDER")
             Dim inputpassword As String = ShowAsk(CStr(GetText(277, 0, False)), CStr(GetText(334, 0, False)), "", False, True)
             ' The stored password can be removed only after the master password is typed
             ' correctly.

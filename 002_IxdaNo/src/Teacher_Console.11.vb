@@ -361,12 +361,12 @@ Partial Public Class Teacher_Console
         If MyTitle = "ready" Then
             Timer_CheckLoading.Stop()
             BrowserReady = True
-            If ListToDo = 1 Then ' Common
-                ListBoxCommon_Response()
-            ElseIf ListToDo = 2 Then ' Perso
+            ' The responses clear ListToDo once they have run.
+            If ListToDo = 1 Then ' Perso
                 ListBoxPerso_Response()
+            ElseIf ListToDo = 2 Then ' Common
+                ListBoxCommon_Response()
             End If
-            ListToDo = 0
         End If
     End Sub
 

@@ -562,12 +562,13 @@ Partial Public Class Teacher_Console
     End Sub
 
     Private Sub ListBox_Perso_DragDrop(sender As Object, e As DragEventArgs) Handles ListBox_Perso.DragDrop
+        ' ListToDo 1 names the drop on this list; while the browser is not ready, the loading
+        ' timer runs it later.
+        ListToDo = 1
         If BrowserReady = True Then
             ListBoxPerso_Response()
         Else
-            ' While the browser is not ready, the drop's origin is stored in ListToDo.
             ShowPleaseWait()
-            ListToDo = Provenance
         End If
     End Sub
 
@@ -629,11 +630,11 @@ Partial Public Class Teacher_Console
     End Sub
 
     Private Sub ListBox_Common_DragDrop(sender As Object, e As DragEventArgs) Handles ListBox_Common.DragDrop
+        ListToDo = 2
         If BrowserReady = True Then
             ListBoxCommon_Response()
         Else
             ShowPleaseWait()
-            ListToDo = Provenance
         End If
     End Sub
 

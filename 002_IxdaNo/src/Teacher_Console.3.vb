@@ -68,7 +68,7 @@ Partial Public Class Teacher_Console
     End Sub
 
     Private Sub DeleteStudentPassword()
-        File.Delete(saverep & CurrentYear & "\classes\" & SelectedClass & "\" & Student & "\user.dat")
+        File.Delete(saverep & language & "\" & CurrentYear & "\classes\" & SelectedClass & "\" & Student & "\user.dat")
     End Sub
 
     Private Sub ShowExercises()

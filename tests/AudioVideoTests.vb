@@ -1,0 +1,309 @@
+' Tests of the audio/video editor and player (Audio_Video, with MoveObjects, ShowActions and the
+' recording helpers of Module1). Each test lays out an audio exercise as the console leaves it
+' (subject, teacher, data folder, the exercise accepted by the access-code check) and drives the
+' editor through its own buttons; the stand-in player plays nothing aloud but keeps its position.
+
+Public Class AudioVideoTests
+    Implements IDisposable
+
+    ' Lesson.jrd as Create_JRD writes it (one value a line): a 40 s WAV, two attempts, two previews,
+    ' display type 2, the code the page gave, four triggers (a text zone from 5 s to 8 s, a 4 s pause
+    ' with a text at 12 s, a student recording at 16 s) and the three objects on the scale.
+    Private Const Code As String = "CODE-GIVEN-BY-THE-PAGE"
+    Private Shared ReadOnly Lesson As String() = {
+        "#NewFile Properties ENGLISH_Stretch=0", "audio", "Lesson", "40000", "2", "2", "2",
+        "ENGLISH,Smith\Lesson\Lesson.wav", "ENGLISH,Smith\Lesson\", "#Field Properties",
+        "0:10", "0:20", "0:30", "0:40", "40000", "#System Variables", Code, "4", "AUDIO", "-", "-",
+        "0", "40000", "#Triggers",
+        "5000,1,Hello¤ world,3000,", "8000,1,,,", "12000,2,4000,,Pause¶text", "16000,4,,1,2",
+        "#Objects",
+        "R,1$2,152,8805,49,755,,field p3,60,62.5625,100",
+        "F,p3,267,8790,Pause,,rectangle 1$2,,3,300,87.4375,100",
+        "F,r4,333,8790,Record,,,,3,120,62.5625,100"}
+
+    Private ReadOnly D As New DataFolder
+    Private ReadOnly ExFolder As String = Path.Combine(D.Root, "ENGLISH/teachers/Smith/Lesson")
+
+    Public Sub New()
+        ' What Start and the console leave behind the licence check.
+        IxdaNo.Module1.language = "ENGLISH"
+        IxdaNo.Module1.DefaultLanguage = "ENGLISH"
+        IxdaNo.Module1.teacher = "Smith"
+        IxdaNo.Module1.ComputerName = "PC1"
+        IxdaNo.Module1.ExName = Nothing
+        IxdaNo.Module1.IsVideo = False
+        IxdaNo.Module1.NewExercise = False
+        Directory.CreateDirectory(Path.Combine(D.Root, "machines2/PC1"))
+        Directory.CreateDirectory(Path.Combine(D.Root, "ENGLISH/teachers/COMMON_RESOURCES/media_audio"))
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Ui.Run(Sub()
+                   IxdaNo.Module1.Transitioning = True
+                   For Each F As Form In Application.OpenForms.Cast(Of Form).ToList()
+                       If F.Modal Then F.Close()
+                   Next
+                   With IxdaNo.My.MyProject.Forms
+                       .MoveObjects = Nothing
+                       .ShowActions = Nothing
+                       .UserSelectList = Nothing
+                       .Audio_Video = Nothing
+                   End With
+                   IxdaNo.Module1.Transitioning = False
+               End Sub)
+        D.Dispose()
+    End Sub
+
+    ' The editor; only on the UI thread (default instances belong to their thread).
+    Private Shared ReadOnly Property AV As IxdaNo.Audio_Video
+        Get
+            Return IxdaNo.My.MyProject.Forms.Audio_Video
+        End Get
+    End Property
+
+    ' A silent WAV file (the stand-in player takes its length from it).
+    Private Shared Sub MakeWav(FileName As String, Seconds As Integer)
+        Directory.CreateDirectory(Path.GetDirectoryName(FileName))
+        Using W As New NAudio.Wave.WaveFileWriter(FileName, New NAudio.Wave.WaveFormat(8000, 16, 1))
+            W.Write(New Byte(Seconds * 16000 - 1) {}, 0, Seconds * 16000)
+        End Using
+    End Sub
+
+    ' Lesson opened as the console hands it on once its code is accepted (OpenExercise leaves the
+    ' text in HoldEx and "name|code" in HoldCode), loaded and ready to play.
+    Private Sub Open(Optional Lines As String() = Nothing)
+        Dim Text As String = String.Join(vbCrLf, If(Lines, Lesson))
+        MakeWav(Path.Combine(ExFolder, "Lesson.wav"), 40)
+        File.WriteAllText(Path.Combine(ExFolder, "Lesson.jrd"), Text)
+        IxdaNo.Module1.HoldCode = "Lesson|" & Code
+        Ui.Run(Sub()
+                   AV.LoadFile(Text)
+                   AV.Show()
+               End Sub)
+        Assert.True(Ui.WaitFor(Function() AV.Button_Play.Enabled))
+    End Sub
+
+    Private Function Saved() As String()
+        Return File.ReadAllLines(Path.Combine(ExFolder, "Lesson.jrd")).Select(Function(L) L.Trim).Where(Function(L) L <> "").ToArray()
+    End Function
+
+    ' Raises a control's event as the control does (OnMouseUp, OnKeyDown...).
+    Private Shared Sub Raise(C As Control, OnEvent As String, E As EventArgs)
+        GetType(Control).GetMethod(OnEvent, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(C, {E})
+    End Sub
+
+    ' The text of the modal dialog in front, once there is one.
+    Private Shared Function Dialog() As String
+        Dim Texts As String = Nothing
+        Ui.WaitFor(Function()
+                       Dim F = Application.OpenForms.Cast(Of Form).LastOrDefault(Function(x) x.Modal AndAlso x.Visible)
+                       If F Is Nothing Then Return False
+                       Texts = String.Join(" ", Ui.FindAll(Of Control)(F).Select(Function(c) c.Text))
+                       Return True
+                   End Function)
+        Return Texts
+    End Function
+
+    Private Shared Function T(Id As Integer, Optional Table As Integer = 0) As String
+        Return IxdaNo.Module1.GetText(Id, Table, False)
+    End Function
+
+    ' Drags the marker to x (what Button_ChangePos' MouseMove does), then lets it go.
+    Private Shared Sub DragMarkerTo(X As Integer)
+        Ui.Run(Sub()
+                   AV.Marker.Left = X
+                   Raise(AV.Button_ChangePos, "OnMouseUp", New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0))
+               End Sub)
+        Assert.True(Ui.WaitFor(Function() AV.MyPlayer.playState = WMPLib.WMPPlayState.wmppsPaused))
+    End Sub
+
+    ' Ctrl while the media plays: the editor stops at the marker for a new action.
+    Private Shared Sub PressCtrl()
+        Ui.Run(Sub() Raise(AV, "OnKeyDown", New KeyEventArgs(Keys.ControlKey Or Keys.Control)))
+    End Sub
+
+    ' ---- Rules the jobs rest on ----
+
+    <Fact>
+    Public Sub JrdReadBackAndSavedAgainKeepsItsLayout()
+        Open()
+        Ui.Run(Sub()
+                   Assert.Equal("Hello, world", AV.GetTrigger(1, 3))
+                   Assert.Equal("Pause" & vbCrLf & "text", AV.GetTrigger(3, 5))
+                   Assert.Equal({"R1$2;;Fp3;", "Fp3;R1$2;;3", "Fr4;;;3"}, AV.ObjectList.Items.Cast(Of String))
+                   Assert.Equal(152, AV.Controls("R1$2").Left)
+                   Assert.Equal(49, AV.Controls("R1$2").Width)
+                   Assert.Equal("Pause", AV.Controls("Fp3").Text)
+                   AV.SetTrigger(4, 4, "7")
+                   AV.SaveFile(0)
+               End Sub)
+        ' Saving renumbers the student recordings in trigger order (field 4 of a type-4 trigger).
+        Assert.Equal(Lesson, Saved())
+        Assert.True(File.GetAttributes(Path.Combine(ExFolder, "Lesson.jrd")).HasFlag(FileAttributes.ReadOnly))
+    End Sub
+
+    <Fact>
+    Public Sub TimesAndScalePositionsConvertBothWays()
+        Open()
+        Ui.Run(Sub()
+                   ' 40 s over the 657 px scale from x 70: the quarter marks and the end.
+                   Assert.Equal({"0:10", "0:20", "0:30", "0:40"}, {AV.QuarterTime.Text, AV.HalfTime.Text, AV.ThreeQuarterTime.Text, AV.FullTime.Text})
+                   AV.Button_GoEnd.PerformClick()
+                   ' Go to end shows the marker 1 s before the end: 70 + 39000 * 657 / 40000 = 710.6.
+                   Assert.Equal(711, AV.Marker.Left)
+               End Sub)
+        ' x 399 is (399 - 70) * 40000 / 657 = 20030 ms.
+        DragMarkerTo(399)
+        Assert.InRange(Ui.Run(Function() AV.MyPlayer.Ctlcontrols.currentPosition), 20.03, 20.4)
+    End Sub
+
+    <Fact>
+    Public Sub NewActionsOnlyAfterTheLastTriggerAndOffTheObjects()
+        Open()
+        ' Before the last trigger (16 s): message 314, and play goes on.
+        DragMarkerTo(250)
+        Ui.Run(Sub() AV.Button_Play.PerformClick())
+        PressCtrl()
+        Assert.Contains(T(314), Dialog())
+        Ui.Answer("OK")
+        Assert.True(Ui.WaitFor(Function() AV.MyPlayer.playState = WMPLib.WMPPlayState.wmppsPlaying))
+        ' After it, but on the record label r4 (x 333 to 342): message 150.
+        Ui.Run(Sub() AV.Button_Pause.PerformClick())
+        DragMarkerTo(338)
+        Ui.Run(Sub() AV.Button_Play.PerformClick())
+        PressCtrl()
+        Assert.Contains(T(150), Dialog())
+        Ui.Answer("OK")
+        Assert.True(Ui.WaitFor(Function() Ui.AnswersLeft() = 0))
+        Assert.Equal(4, Saved().Count(Function(L) L Like "*,*,*,*,*" AndAlso Char.IsDigit(L(0))))
+    End Sub
+
+    <Fact>
+    Public Sub NoMoreThan99Actions()
+        Open(Lesson.Take(17).Concat({"99"}).Concat(Lesson.Skip(18).Take(6)).
+             Concat(Enumerable.Range(1, 99).Select(Function(n) n * 100 & ",1,,,")).Concat({"#Objects"}).ToArray())
+        DragMarkerTo(500)
+        Ui.Run(Sub() AV.Button_Play.PerformClick())
+        PressCtrl()
+        Assert.Contains("Too many actions!", Dialog())
+        Ui.Answer("")
+    End Sub
+
+    ' ---- Jobs ----
+
+    <Fact>
+    Public Sub PlayPauseGoToStart()
+        Open()
+        Ui.Run(Sub() AV.Button_Play.PerformClick())
+        ' The marker follows the media (1 px is 61 ms).
+        Assert.True(Ui.WaitFor(Function() AV.Marker.Left > 75 AndAlso AV.Button_Pause.Enabled))
+        Ui.Run(Sub() AV.Button_Pause.PerformClick())
+        Ui.Run(Sub()
+                   Assert.Equal(WMPLib.WMPPlayState.wmppsPaused, AV.MyPlayer.playState)
+                   AV.Button_GoStart.PerformClick()
+                   Assert.Equal(70, AV.Marker.Left)
+                   Assert.Equal(WMPLib.WMPPlayState.wmppsStopped, AV.MyPlayer.playState)
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub DetailsChangeTheDisplayTypeAndAreSaved()
+        Open()
+        Ui.Answer("OK")     ' the Details window is modal: OK takes the choices
+        Ui.Run(Sub()
+                   AddHandler IxdaNo.My.MyProject.Forms.MoveObjects.Shown, Sub() IxdaNo.My.MyProject.Forms.MoveObjects.CheckBox_NoPlayerButtons.PerformClick()
+                   AV.Button_Details.PerformClick()
+               End Sub)
+        ' No player buttons, tasks shown: display type 1 (line 6).
+        Assert.Equal("1", Saved()(6))
+    End Sub
+
+    <Fact>
+    Public Sub DeleteTheLastActionThenAll()
+        Open()
+        Ui.Answer(T(190))
+        Ui.Run(Sub()
+                   AddHandler IxdaNo.My.MyProject.Forms.MoveObjects.Shown, Sub() IxdaNo.My.MyProject.Forms.MoveObjects.Button_DeleteLastAction.PerformClick()
+                   AV.Button_Delete.PerformClick()
+               End Sub)
+        Ui.Run(Sub() Assert.Empty(AV.Controls.Find("Fr4", False)))
+        Assert.Equal("3", Saved()(17))
+    End Sub
+
+    <Fact>
+    Public Sub TrimTheStartAndTheEnd()
+        Open()
+        Ui.Run(Sub() AV.SetMediaLength())
+        Assert.Contains(T(239), Dialog())
+        Ui.Answer("OK")
+        Ui.Run(Sub()
+                   AV.Button_Plus10.PerformClick()
+                   AV.Button_Minus0_5.PerformClick()
+               End Sub)
+        Ui.Answer(T(190))       ' keep this start
+        Ui.Answer("OK")         ' now the end
+        Ui.Run(Sub() AV.Button_ConfirmLength.PerformClick())
+        Assert.True(Ui.WaitFor(Function() AV.Button_Last3Seconds.Visible AndAlso AV.MyPlayer.playState = WMPLib.WMPPlayState.wmppsPaused))
+        Ui.Run(Sub()
+                   AV.Button_Minus1.PerformClick()
+                   AV.Button_ConfirmLength.PerformClick()
+               End Sub)
+        Dim Lines = Saved()
+        Assert.Equal({"9500", "38000"}, {Lines(21), Lines(22)})
+    End Sub
+
+    <Fact>
+    Public Sub OpenFromTheEditorsListIsCheckedThenLoaded()
+        MakeWav(Path.Combine(ExFolder, "Lesson.wav"), 40)
+        File.WriteAllText(Path.Combine(ExFolder, "Lesson.jrd"), String.Join(vbCrLf, Lesson))
+        Ui.Run(Sub() AV.Show())
+        ' The page says it is ready.
+        Ui.Run(Sub() CType(GetType(IxdaNo.Audio_Video).GetField("_Browser", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(AV), CefSharp.WinForms.ChromiumWebBrowser).Load("ready"))
+        Ui.Run(Sub()
+                   AddHandler IxdaNo.My.MyProject.Forms.UserSelectList.Shown, Sub()
+                                                                             Dim L = IxdaNo.My.MyProject.Forms.UserSelectList.ListBox_UserSelect
+                                                                             L.SelectedItem = "Lesson"
+                                                                             Raise(L, "OnClick", EventArgs.Empty)
+                                                                         End Sub
+                   AV.Button_Open.PerformClick()
+               End Sub)
+        ' A code the page does not know is refused (535) ...
+        Assert.Contains(T(535), Dialog())
+        Ui.Answer("OK")
+        ' ... and an accepted one opens the exercise.
+        Ui.Run(Sub()
+                   IxdaNo.Module1.Returns = "2," & Path.Combine(ExFolder, "Lesson.jrd")
+                   IxdaNo.Module1.OpenExercise2(1)
+               End Sub)
+        Assert.True(Ui.WaitFor(Function() AV.Button_Play.Enabled AndAlso AV.Controls.Find("Fr4", False).Length = 1))
+    End Sub
+
+    <Fact>
+    Public Sub NewAudioExerciseFromAFile()
+        Dim Source As String = Path.Combine(D.Root, "incoming/Song.wav")
+        MakeWav(Source, 30)
+        Ui.Run(Sub() AV.Show())
+        Ui.Answer(T(220, 1))                        ' a file, not a link
+        Ui.Answer(T(389))                           ' from the course folder
+        Ui.Answer("Open", Source)
+        Ui.Answer("OK")                             ' copied into ...\Smith\Song
+        Ui.Answer("OK") : Ui.Answer("OK")           ' notices 500 and 169
+        Ui.Run(Sub() AV.Button_New.PerformClick())
+        Assert.True(Ui.WaitFor(Function() File.Exists(Path.Combine(D.Root, "ENGLISH/teachers/Smith/Song/Song.jrd")), 20))
+        Assert.True(File.Exists(Path.Combine(D.Root, "ENGLISH/teachers/Smith/Song/Song.wav")))
+        Dim Lines = File.ReadAllLines(Path.Combine(D.Root, "ENGLISH/teachers/Smith/Song/Song.jrd"))
+        Assert.Equal("30000", Lines(3))
+    End Sub
+
+    <Fact>
+    Public Sub DocumentsAreCopiedIntoTheExercise()
+        Open()
+        Dim Doc As String = Path.Combine(D.Root, "incoming/words.txt")
+        Directory.CreateDirectory(Path.GetDirectoryName(Doc))
+        File.WriteAllText(Doc, "words")
+        Ui.Answer("Open", Doc)
+        Ui.Run(Sub() AV.Button_Documents.PerformClick())
+        Assert.True(File.Exists(Path.Combine(ExFolder, "words.txt")))
+    End Sub
+
+End Class

@@ -1,0 +1,346 @@
+' Tests of the teacher console (Teacher_Console): one test per job of the console, through its own
+' buttons, lists and drops, then the rules the jobs rest on. Each test starts behind the licence
+' check and the teacher's password, with the module state Start leaves, on a data folder of its own:
+' subject English, teacher Smith, school year 2024_25, classes 5A (students Annie and Bobby) and 5B,
+' a personal lesson Lesson1 given to 5A, a common exercise Shared1.
+
+Imports TC = IxdaNo.Teacher_Console
+
+Public Class TeacherConsoleTests
+    Implements IDisposable
+
+    Private Const Year As String = "2024_25"
+    Private ReadOnly D As New DataFolder
+    Private Const S As String = "English\"
+    Private Const Ann As String = S & Year & "\classes\5A\Annie\"
+
+    Public Sub New()
+        D.Write("grade.dat", "1")
+        D.Write("month1.dat", "8")
+        D.Write("start.dat", "English")
+        Directory.CreateDirectory(Path.Combine(D.Root, "machines2", "PC1"))
+        D.Write(S & "teachers\Smith\" & Year & "\classes.rep", "5A" & vbCrLf & "5B")
+        D.Write(S & "teachers\Smith\Lesson1\Lesson1.jrd", Jrd("Lesson1", "Smith"))
+        D.Write(S & "teachers\Smith\Lesson1\Lesson1.mp3", "")
+        D.Write(S & "teachers\Smith\Lesson1\Lesson1.ctr", Year & vbCrLf & "Smith - 5A")
+        D.Write(S & "teachers\COMMON_RESOURCES\Shared1\Shared1.jrd", Jrd("Shared1", "Jones"))
+        D.Write(S & "teachers\COMMON_RESOURCES\Shared1\Shared1.mp3", "")
+        Directory.CreateDirectory(Path.Combine(D.Root, "English", "teachers", "COMMON_RESOURCES", "media_audio"))
+        D.Write(S & Year & "\classes\5A\Lesson1.mdc", "x")
+        ' Annie did Ex1 (written task 1 graded 14, recording 1 not yet) and Ex2 (graded 10).
+        D.Write(Ann & "do.hen", IxdaNo.Module1.psEncrypt("24.0", "X1Annie") & vbCrLf & "Ex1,14.0" & vbCrLf & "Ex2,10.0")
+        D.Write(Ann & "Ex1\sol.hen", Sol({"r,14.0", "Grammar,14,20"}))
+        D.Write(Ann & "Ex1\Text 1.rtf", "{\rtf1 Annie's text}")
+        D.Write(Ann & "Ex1\Recording 1.mp3", "")
+        D.Write(Ann & "Ex2\sol.hen", "")
+        D.Write(Ann & "user.dat", "x")
+        Directory.CreateDirectory(Path.Combine(D.Root, "English", Year, "classes", "5A", "Bobby"))
+        Directory.CreateDirectory(Path.Combine(D.Root, "English", Year, "classes", "5B", "Chris"))
+        IxdaNo.Module1.language = "English"
+        IxdaNo.Module1.teacher = "Smith"
+        IxdaNo.Module1.CurrentYear = Year
+        IxdaNo.Module1.GradeSystem = 1
+        IxdaNo.Module1.DefaultLanguage = "ENGLISH"
+        IxdaNo.Module1.ComputerName = "PC1"
+        IxdaNo.Module1.IsMaster = True
+        IxdaNo.Module1.School = "School"
+        IxdaNo.Module1.TheSeparator = "."
+        IxdaNo.Module1.Transitioning = False
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Ui.Run(Sub()
+                   With IxdaNo.My.MyProject.Forms
+                       If .Teacher_Console IsNot Nothing Then .Teacher_Console.Busy = False
+                       .Teacher_Console = Nothing
+                       .Exercise_Viewer = Nothing
+                       .Teacher_Viewer = Nothing
+                   End With
+               End Sub)
+        D.Dispose()
+    End Sub
+
+    ' An audio exercise file: non-empty lines, kind on line 1, name on line 2, media path on 7,
+    ' folder on 8, access code on 16.
+    Private Shared Function Jrd(Name As String, Author As String) As String
+        Return String.Join(vbCrLf, {"Branelio", "audio", Name, "-", "-", "-", "-",
+                                    "English," & Author & "\" & Name & "\" & Name & ".mp3", "English,School\" & Name & "\",
+                                    "-", "-", "-", "-", "-", "-", "-", "***§1§2§3"})
+    End Function
+
+    ' A sol.hen with the encrypted total on line 0 and the given lines from line 9 on.
+    Private Shared Function Sol(Lines() As String) As String
+        Return "total" & New String(CChar(vbLf), 9).Replace(vbLf, vbCrLf) & String.Join(vbCrLf, Lines)
+    End Function
+
+    Private Function Console() As TC
+        Return Ui.Run(Function()
+                          Dim C As TC = IxdaNo.My.MyProject.Forms.Teacher_Console
+                          C.Show()
+                          Return C
+                      End Function)
+    End Function
+
+    Private Shared Sub Raise(Target As Control, Method As String, Args As EventArgs)
+        GetType(Control).GetMethod(Method, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Target, {Args})
+    End Sub
+
+    Private Shared Sub Click(Target As Control, Index As Integer, Optional Button As MouseButtons = MouseButtons.Left)
+        Dim R As Drawing.Rectangle = DirectCast(Target, ListBox).GetItemRectangle(Index)
+        Raise(Target, "OnMouseDown", New MouseEventArgs(Button, 1, R.X + 2, R.Y + 2, 0))
+    End Sub
+
+    ' Drags item Index of a list onto Target as the mouse does: the hover that names the item, the
+    ' press that starts the drag, the drop, and the release of the button that ends Mono's drag loop.
+    Private Shared Sub Drag(Source As ListBox, Index As Integer, Target As Control, Optional Button As MouseButtons = MouseButtons.Left)
+        Ui.Run(Sub()
+                   Dim R As Drawing.Rectangle = Source.GetItemRectangle(Index)
+                   Raise(Source, "OnMouseMove", New MouseEventArgs(MouseButtons.None, 0, R.X + 2, R.Y + 2, 0))
+                   Dim T As New Timer With {.Interval = 100}
+                   AddHandler T.Tick, Sub()
+                                          T.Stop()
+                                          Dim E As New DragEventArgs(New DataObject(Source), 0, 0, 0, DragDropEffects.Move, DragDropEffects.Move)
+                                          DirectCast(Target, IDropTarget).OnDragEnter(E)
+                                          DirectCast(Target, IDropTarget).OnDragDrop(E)
+                                          Dim X As Type = GetType(Form).Assembly.GetType("System.Windows.Forms.XplatUI")
+                                          Dim Up As Object = [Enum].ToObject(GetType(Form).Assembly.GetType("System.Windows.Forms.Msg"), If(Button = MouseButtons.Left, &H202, &H205))
+                                          X.GetMethod("PostMessage", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static).Invoke(Nothing, {Source.Handle, Up, IntPtr.Zero, IntPtr.Zero})
+                                      End Sub
+                   T.Start()
+                   Raise(Source, "OnMouseDown", New MouseEventArgs(Button, 1, R.X + 2, R.Y + 2, 0))
+               End Sub)
+    End Sub
+
+    Private Function Items(List As ListBox) As String()
+        Return Ui.Run(Function() List.Items.Cast(Of Object).Select(Function(i) CStr(i)).ToArray)
+    End Function
+
+    Private Function Full(Relative As String) As String
+        Return Path.Combine(D.Root, Relative.Replace("\", "/"))
+    End Function
+
+    ' The page of the access-code checks has loaded (its title is "ready"); it runs no script here.
+    Private Sub PageReady(C As TC)
+        Ui.Run(Sub() C.Panel_Browser.Controls.OfType(Of CefSharp.WinForms.ChromiumWebBrowser).First.Load("ready"))
+        Threading.Thread.Sleep(1500)
+    End Sub
+
+    ' --- Jobs ---
+
+    <Fact>
+    Public Sub StartUp_ListsTheTeachersLessonsClassesAndStudents()
+        Dim C = Console()
+        Assert.Equal({"Lesson1"}, Items(C.ListBox_Perso))
+        Assert.Equal({"Shared1"}, Items(C.ListBox_Common))
+        Assert.Equal({"5A", "5B"}, Items(C.ListBox_Classes))
+        Assert.Equal({"Annie", "Bobby"}, Items(C.ListBox_ClassList))
+        Assert.Equal({"Lesson1"}, Items(C.ListBox_Class))
+        Assert.True(Ui.Run(Function() C.Button_OpenClass.Enabled And C.Panel_Overlay1.Visible))
+        Assert.Equal("5A", IxdaNo.Module1.SelectedClass)
+    End Sub
+
+    <Fact>
+    Public Sub Quit_AsksWhileBusyAndClosesOtherwise()
+        Dim C = Console()
+        Ui.Run(Sub() C.Busy = True)
+        Ui.Answer("OK")
+        Ui.Run(Sub() C.Button_Quit.PerformClick())
+        Assert.True(Ui.Run(Function() C.Visible))
+        Ui.Run(Sub() C.Busy = False)
+        Ui.Run(Sub() C.Button_Quit2.PerformClick())
+        Assert.True(Ui.Run(Function() C.IsDisposed Or Not C.Visible))
+    End Sub
+
+    <Fact>
+    Public Sub Reception_ClosesTheConsoleAndShowsStart()
+        Dim C = Console()
+        ' Start's own start-up ends at its licence check here, which is answered.
+        Ui.Answer("OK") : Ui.Answer("OK")
+        Ui.Run(Sub() C.Button_Reception.PerformClick())
+        Assert.True(Ui.Run(Function() C.IsDisposed Or Not C.Visible))
+        Assert.True(IxdaNo.Module1.Transitioning)
+    End Sub
+
+    <Fact>
+    Public Sub Overlays_GoToTheClassesAndBack()
+        Dim C = Console()
+        Ui.Run(Sub() C.Button_Access.PerformClick())
+        Assert.True(Ui.Run(Function() C.Panel_Overlay2.Visible And Not C.Panel_Overlay1.Visible And C.Timer_ClassList.Enabled))
+        Ui.Run(Sub() C.Button_Back.PerformClick())
+        Assert.True(Ui.Run(Function() C.Panel_Overlay1.Visible And Not C.Panel_Overlay2.Visible))
+    End Sub
+
+    <Fact>
+    Public Sub AddClass_MakesItsFolderAndListsIt()
+        Dim C = Console()
+        Ui.Answer("OK", "6C") : Ui.Answer("Yes")
+        Ui.Run(Sub() C.Button_AddClass.PerformClick())
+        Assert.True(D.Exists(S & Year & "\classes\6C"))
+        Assert.Equal("5A" & vbCrLf & "5B" & vbCrLf & "6C", D.Read(S & "teachers\Smith\" & Year & "\classes.rep"))
+        Assert.Contains("6C", Items(C.ListBox_Classes))
+    End Sub
+
+    <Fact>
+    Public Sub Classes_SelectShowsItsStudentsAndRightClickDeletesIt()
+        Dim C = Console()
+        Ui.Run(Sub()
+                   C.ListBox_Classes.SelectedIndex = 1
+                   Click(C.ListBox_Classes, 1)
+               End Sub)
+        Assert.Equal({"Chris"}, Items(C.ListBox_ClassList))
+        Assert.Empty(Items(C.ListBox_Class))
+        Ui.Answer("Yes")
+        Ui.Run(Sub() Click(C.ListBox_Classes, 0, MouseButtons.Right))
+        Assert.Equal("5B", D.Read(S & "teachers\Smith\" & Year & "\classes.rep"))
+        Assert.Equal({"5B"}, Items(C.ListBox_Classes))
+    End Sub
+
+    <Fact>
+    Public Sub Students_ExercisesDeletionAndPassword()
+        Dim C = Console()
+        Ui.Answer("close")
+        Ui.Run(Sub() Click(C.ListBox_ClassList, 0))
+        Dim Shown = Ui.Run(Function() IxdaNo.My.MyProject.Forms.Exercise_Viewer.ListView_Exercises.Items.Cast(Of ListViewItem).Select(Function(i) i.Text & "=" & i.SubItems(1).Text).ToArray)
+        Assert.Equal({"Ex1=14.0", "Ex2=10.0"}, Shown)
+        Ui.Answer("Delete the password") : Ui.Answer("OK")
+        Ui.Run(Sub() Click(C.ListBox_ClassList, 0, MouseButtons.Right))
+        Assert.False(D.Exists(Ann & "user.dat"))
+        Ui.Answer("Delete") : Ui.Answer("Continue")
+        Ui.Run(Sub() Click(C.ListBox_ClassList, 0, MouseButtons.Right))
+        Assert.False(D.Exists(Ann))
+        Assert.Equal({"Bobby"}, Items(C.ListBox_ClassList))
+    End Sub
+
+    <Fact>
+    Public Sub AssignLesson_DropOnTheClassWritesTheClassFileAndRecord()
+        Dim C = Console()
+        Ui.Run(Sub()
+                   C.ListBox_Classes.SelectedIndex = 1
+                   Click(C.ListBox_Classes, 1)
+               End Sub)
+        Drag(C.ListBox_Perso, 0, C.ListBox_Class)
+        Assert.True(File.GetAttributes(Full(S & Year & "\classes\5B\Lesson1.mdc")).HasFlag(FileAttributes.ReadOnly))
+        Assert.Equal(Year & vbCrLf & "Smith - 5A" & vbCrLf & "Smith - 5B", D.Read(S & "teachers\Smith\Lesson1\Lesson1.ctr"))
+        Assert.Equal({"Lesson1"}, Items(C.ListBox_Class))
+    End Sub
+
+    <Fact>
+    Public Sub Bin_TakesALessonBackFromTheClass()
+        Dim C = Console()
+        Ui.Answer("Yes")
+        Drag(C.ListBox_Class, 0, C.Bin)
+        Assert.False(D.Exists(S & Year & "\classes\5A\Lesson1.mdc"))
+        Assert.DoesNotContain("5A", D.Read(S & "teachers\Smith\Lesson1\Lesson1.ctr"))
+        Assert.Empty(Items(C.ListBox_Class))
+    End Sub
+
+    <Fact>
+    Public Sub CommonToPerso_CopiesTheExercise()
+        Dim C = Console()
+        PageReady(C)
+        Drag(C.ListBox_Common, 0, C.ListBox_Perso)
+        Assert.True(Ui.WaitFor(Function() Not C.Busy AndAlso C.ListBox_Perso.Items.Contains("Shared1"), 10))
+        Assert.True(D.Exists(S & "teachers\Smith\Shared1\Shared1.jrd"))
+    End Sub
+
+    <Fact>
+    Public Sub PersoToCommonAndOpen_AreRefusedWithoutTheAccessCode()
+        Dim C = Console()
+        PageReady(C)
+        Ui.Answer("OK")
+        Drag(C.ListBox_Perso, 0, C.ListBox_Common)
+        Assert.True(Ui.WaitFor(Function() Ui.AnswersLeft = 0, 5))
+        Assert.False(D.Exists(S & "teachers\COMMON_RESOURCES\Lesson1"))
+        Ui.Answer("OK")
+        Drag(C.ListBox_Perso, 0, C.ListBox_Perso)
+        Assert.True(Ui.WaitFor(Function() Ui.AnswersLeft = 0, 5))
+        Assert.True(Ui.Run(Function() C.Visible))
+    End Sub
+
+    <Fact>
+    Public Sub Hover_ShowsTheNameBesideTheList()
+        Dim C = Console()
+        Ui.Run(Sub()
+                   Dim R = C.ListBox_Common.GetItemRectangle(0)
+                   Raise(C.ListBox_Common, "OnMouseMove", New MouseEventArgs(MouseButtons.None, 0, R.X + 2, R.Y + 2, 0))
+               End Sub)
+        Assert.Equal("Shared1", Ui.Run(Function() If(C.DisplayName.Visible, C.DisplayName.Text, "")))
+        Ui.Run(Sub() Raise(C.ListBox_Common, "OnMouseLeave", EventArgs.Empty))
+        Assert.False(Ui.Run(Function() C.DisplayName.Visible))
+    End Sub
+
+    <Fact>
+    Public Sub OpenClass_MarksItOpenOnThisComputerAndClosesIt()
+        Dim C = Console()
+        Dim Marker As String = "machines2\PC1\English_5A.ope"
+        Ui.Answer("Yes")
+        Ui.Run(Sub() C.Button_OpenClass.PerformClick())
+        Assert.True(File.GetAttributes(Full(Marker)).HasFlag(FileAttributes.ReadOnly))
+        Assert.Equal({"5A"}, Items(C.ListBox_Open))
+        Ui.Answer("Yes")
+        Ui.Run(Sub() C.Button_OpenClass.PerformClick())
+        Assert.False(D.Exists(Marker))
+    End Sub
+
+    <Fact>
+    Public Sub Network_ShowsTheNetworkViewer()
+        Dim C = Console()
+        Ui.Answer("close")
+        Ui.Run(Sub() C.Button_Network.PerformClick())
+        Assert.Contains(IxdaNo.Module1.GetText(225, 0, False), Ui.Run(Function() IxdaNo.My.MyProject.Forms.Network_Viewer.Text))
+    End Sub
+
+    <Fact>
+    Public Sub Results_ReportTheStudentsGradesAndAverage()
+        Dim C = Console()
+        Ui.Answer("Student") : Ui.Answer("close")
+        Ui.Run(Sub() C.Button_Results.PerformClick())
+        Dim Report As String = Ui.Run(Function() IxdaNo.My.MyProject.Forms.Teacher_Viewer.RichTextBox1.Text)
+        Assert.Contains("Annie", Report)
+        Assert.Matches("Ex1\.+14\.0", Report)
+        Assert.Contains("12.0", Report)
+    End Sub
+
+    <Fact>
+    Public Sub NewProject_OpensTheAudioEditor()
+        Dim C = Console()
+        Ui.Answer("Audio")
+        Ui.Run(Sub() C.Button_NewProject.PerformClick())
+        Assert.True(Ui.Run(Function() IxdaNo.My.MyProject.Forms.Audio_Video.Visible))
+        Assert.False(IxdaNo.Module1.IsVideo)
+        Ui.Run(Sub() IxdaNo.My.MyProject.Forms.Audio_Video = Nothing)
+    End Sub
+
+    <Fact>
+    Public Sub StudentWork_GradingAWrittenTaskSavesSolAndDoHen()
+        Dim C = Console()
+        IxdaNo.Module1.SelectedExercise = "Ex2"
+        D.Write(Ann & "Ex2\Text 1.rtf", "{\rtf1 x}")
+        Ui.Run(Sub()
+                   C.Button_Access.PerformClick()
+                   C.Transition(5)
+               End Sub)
+        Assert.Equal({"Text 1"}, Ui.Run(Function() C.ListView_WrittenWork.Items.Cast(Of ListViewItem).Select(Function(i) i.Text).ToArray))
+        ' No scheme yet: one criterion line is named by clicking on it.
+        D.Write(S & "teachers\Smith\sscheme.hen", String.Join(vbCrLf, Enumerable.Repeat("", 10)) & vbCrLf & "Spelling")
+        Ui.Run(Sub()
+                   C.ListView_WrittenWork.Items(0).Selected = True
+                   Raise(C.ListView_WrittenWork, "OnClick", EventArgs.Empty)
+                   C.Timer_Play_Display.Stop()
+               End Sub)
+        Assert.True(Ui.Run(Function() C.Panel_Overlay4.Visible))
+        Assert.Equal("Spelling", Ui.Run(Function() C.Label1.Text))
+        Ui.Run(Sub()
+                   Raise(C, "OnKeyPress", New KeyPressEventArgs("1"c))
+                   Raise(C, "OnKeyPress", New KeyPressEventArgs("6"c))
+               End Sub)
+        Assert.Equal("16", Ui.Run(Function() C.Label_Grade1.Text))
+        Ui.Run(Sub() C.Button_Grade.PerformClick())
+        Dim SolLines = D.Read(Ann & "Ex2\sol.hen").Split({vbCrLf}, StringSplitOptions.None)
+        Assert.Equal("r,16.0", SolLines(9))
+        Assert.Equal("Spelling,16,20", SolLines(10))
+        Assert.Contains("Ex2,16.0", D.Read(Ann & "do.hen"))
+        Assert.True(Ui.Run(Function() C.Panel_Overlay3.Visible And C.ListView_WrittenWork.Items(0).SubItems(1).Text = "16.0"))
+    End Sub
+
+End Class
