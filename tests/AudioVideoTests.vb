@@ -211,7 +211,7 @@ Public Class AudioVideoTests
         Open()
         Ui.Answer("OK")     ' the Details window is modal: OK takes the choices
         Ui.Run(Sub()
-                   AddHandler IxdaNo.My.MyProject.Forms.MoveObjects.Shown, Sub() IxdaNo.My.MyProject.Forms.MoveObjects.CheckBox_NoPlayerButtons.PerformClick()
+                   AddHandler IxdaNo.My.MyProject.Forms.MoveObjects.Shown, Sub() Raise(IxdaNo.My.MyProject.Forms.MoveObjects.CheckBox_NoPlayerButtons, "OnClick", EventArgs.Empty)
                    AV.Button_Details.PerformClick()
                End Sub)
         ' No player buttons, tasks shown: display type 1 (line 6).

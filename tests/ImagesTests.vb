@@ -42,8 +42,6 @@ Public Class ImagesTests
                           Dim F = IxdaNo.My.MyProject.Forms.Images
                           F.LoadFile(Text)
                           F.Show()
-                          F.Timer_Counter.Interval = 50
-                          F.Timer_Restart.Interval = 100
                           Return F
                       End Function)
     End Function
@@ -230,26 +228,40 @@ Public Class ImagesTests
         Ui.Run(Sub() Assert.False(F.Buttons1.Visible))
     End Sub
 
-    ' Phase timing: a timed phase counts its seconds plus 2 (one less when its sound plays first),
-    ' observe, then record (the light comes on), then write (the pad opens); the round then ends.
+    ' Phase timing: a timed phase counts its seconds plus 2, one less when its sound plays first
+    ' (the counter then starts when the sound ends); observe, record (the light comes on), write
+    ' (the pad opens), then the round ends.
     <Fact>
     Public Sub ExercisePhasesCountTheirTimes()
         Dim F = Editor("dog.png,30¤20,,5,4,3,The dog.,Say dog.,Write dog.")
-        File.Copy(Path.Combine(Path.GetDirectoryName(ExFile), "dog.png"), Path.Combine(Path.GetDirectoryName(ExFile), "dog3.mp3"))
+        Dim Wav = Path.Combine(D.Root, "s.wav")
+        Using W As New NAudio.Wave.WaveFileWriter(Wav, New NAudio.Wave.WaveFormat(8000, 16, 1))
+            W.Write(New Byte(15999) {}, 0, 16000)
+        End Using
+        IxdaNo.Module1.ConvertToMP3(Wav, Path.Combine(Path.GetDirectoryName(ExFile), "dog3.mp3"))
         Dim Seen As New List(Of String)
+        Dim Light, Pad As Boolean
         Ui.Run(Sub()
-                   AddHandler F.CounterDisplay.TextChanged, Sub() Seen.Add(F.TimeLeft_Phase.Text & "|" & F.CounterDisplay.Text & "|" & F.LightOn.Visible)
+                   AddHandler F.CounterDisplay.TextChanged, Sub()
+                                                                Seen.Add(F.CounterDisplay.Text)
+                                                                Light = Light Or F.LightOn.Visible
+                                                                Pad = Pad Or IxdaNo.My.MyProject.Forms.Pad.Visible
+                                                            End Sub
                    F.Button_Start2.PerformClick()
                End Sub)
-        Assert.True(Ui.WaitFor(Function() F.Buttons1.Visible, 30))
-        Dim Rec = IxdaNo.Module1.GetText(119) & " " & IxdaNo.Module1.GetText(98)
-        Dim Wri = IxdaNo.Module1.GetText(106) & " " & IxdaNo.Module1.GetText(98)
-        Dim Ends = IxdaNo.Module1.GetText(149) & " " & IxdaNo.Module1.GetText(98)
-        Assert.Equal(Rec & "|0:06|False", Seen(0))
-        Assert.Contains(Wri & "|0:05|True", Seen)
-        Assert.Contains(Ends & "|0:03|False", Seen)
-        Assert.DoesNotContain(Ends & "|0:04|False", Seen)
-        Assert.Equal(Ends & "|0:00|False", Seen.Last())
+        Assert.True(Ui.WaitFor(Function() F.Buttons1.Visible, 40))
+        Assert.Equal("0:06 0:05 0:04 0:03 0:02 0:01 0:00 0:05 0:04 0:03 0:02 0:01 0:00 0:03 0:02 0:01 0:00", String.Join(" ", Seen))
+        Assert.True(Light And Pad)
+    End Sub
+
+    <Fact>
+    Public Sub NextEndsAnUntimedPhase()
+        Dim F = Editor("cat.png,32¤24,,xxxx,,,Look.,,")
+        Ui.Run(Sub() F.Button_Start2.PerformClick())
+        Assert.True(Ui.WaitFor(Function() F.Button_Next.Enabled))
+        Ui.Run(Sub() Assert.Equal(IxdaNo.Module1.GetText(77), F.TimeDisplay.Text))
+        Ui.Run(Sub() F.Button_Next.PerformClick())
+        Assert.True(Ui.WaitFor(Function() F.Buttons1.Visible, 10))
     End Sub
 
     <Fact>
@@ -263,19 +275,20 @@ Public Class ImagesTests
         Threading.Thread.Sleep(400)
         Ui.Answer(IxdaNo.Module1.GetText(190))
         Ui.Run(Sub() F.Button_Record.PerformClick())
-        Dim Wav = Path.Combine(D.Root, "machines2/PC1/" & IxdaNo.Module1.Temp & ".wav")
-        Assert.True(New FileInfo(Wav).Length > 44)
+        Dim Take = Path.Combine(D.Root, "machines2/PC1/" & IxdaNo.Module1.Temp)
+        Assert.True(New FileInfo(Take & ".wav").Length > 44)
         ' "Yes, keep it": the phase goes on and the round ends.
         Assert.True(Ui.WaitFor(Function() F.Buttons1.Visible, 20))
-        ' In a presentation the recording is converted and played in the player panel.
+        ' Outside an exercise the recording is converted to MP3 and played in the player panel.
         Ui.Run(Sub()
                    F.Exercise = False
-                   F.Button_Record.PerformClick()
-                   F.Button_Record.PerformClick()
+                   Raise(F.Button_Record, "OnClick", EventArgs.Empty)
+                   Raise(F.Button_Record, "OnClick", EventArgs.Empty)
                End Sub)
         Assert.True(Ui.WaitFor(Function() F.Panel_Player.Visible, 20))
+        Take = Path.Combine(D.Root, "machines2/PC1/" & IxdaNo.Module1.Temp)
+        Assert.True(File.Exists(Take & ".mp3"))
         Ui.Run(Sub() Assert.EndsWith(IxdaNo.Module1.Temp & ".mp3", F.SoundPlayer.URL))
-        Assert.True(File.Exists(Path.ChangeExtension(Path.Combine(D.Root, "machines2/PC1/" & IxdaNo.Module1.Temp & ".wav"), ".mp3")))
     End Sub
 
     <Fact>

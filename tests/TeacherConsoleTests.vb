@@ -343,4 +343,108 @@ Public Class TeacherConsoleTests
         Assert.True(Ui.Run(Function() C.Panel_Overlay3.Visible And C.ListView_WrittenWork.Items(0).SubItems(1).Text = "16.0"))
     End Sub
 
+    ' --- Rules the jobs rest on ---
+
+    ' The task grade is the mean of its criteria: points scaled to /20, /10 or /30, letters and
+    ' German or US grades averaged through their converter lists.
+    <Theory>
+    <InlineData(1, "14", "15", "14.5")>
+    <InlineData(3, "7", "8", "7.5")>
+    <InlineData(5, "20", "25", "22.5")>
+    <InlineData(2, "B+", "A-", "B+")>
+    <InlineData(4, "2", "1-", "2+")>
+    <InlineData(6, "B", "A", "A-")>
+    Public Sub GradeConverters_AverageEachGradingSystem(System As Byte, Grade1 As String, Grade2 As String, Mean As String)
+        IxdaNo.Module1.GradeSystem = System
+        D.Write(S & "teachers\Smith\sscheme.hen", String.Join(vbCrLf, Enumerable.Repeat("", 20)) & vbCrLf & "Spelling" & vbCrLf & "Style")
+        D.Write(Ann & "Ex2\Text 1.rtf", "x")
+        Dim C = GradeTask("Ex2")
+        Ui.Run(Sub()
+                   C.Label_Grade1.Text = Grade1
+                   C.Label_Grade2.Text = Grade2
+                   C.Button_Grade.PerformClick()
+               End Sub)
+        Assert.Equal("r," & Mean, D.Read(Ann & "Ex2\sol.hen").Split({vbCrLf}, StringSplitOptions.None)(9))
+        Assert.Contains("Ex2," & Mean, D.Read(Ann & "do.hen"))
+    End Sub
+
+    ' sol.hen line 0 holds the total of the task grades, do.hen line 0 the total of the exercise
+    ' grades; the student's list warns when do.hen's total does not match its lines.
+    <Fact>
+    Public Sub Totals_OfSolHenAndDoHen()
+        D.Write(S & "teachers\Smith\rscheme.hen", String.Join(vbCrLf, Enumerable.Repeat("", 10)) & vbCrLf & "Accent")
+        Dim C = GradeTask("Ex1", True)
+        Ui.Run(Sub()
+                   C.Label_Grade1.Text = "12"
+                   C.Button_Grade.PerformClick()
+               End Sub)
+        Dim SolLines = D.Read(Ann & "Ex1\sol.hen").Split({vbCrLf}, StringSplitOptions.None)
+        Assert.Equal("26", IxdaNo.Module1.psDecrypt(SolLines(0), "X1Annie"))
+        Assert.Equal("e,12.0", SolLines(19))
+        Dim DoLines = D.Read(Ann & "do.hen").Split({vbCrLf}, StringSplitOptions.None)
+        Assert.Equal("23", IxdaNo.Module1.psDecrypt(DoLines(0), "X1Annie"))
+        Assert.Contains("Ex1,13.0", DoLines)
+        ' A do.hen whose total was changed by hand is reported.
+        D.Write(Ann & "do.hen", IxdaNo.Module1.psEncrypt("30.0", "X1Annie") & vbCrLf & "Ex1,14.0" & vbCrLf & "Ex2,10.0")
+        Ui.Answer("OK") : Ui.Answer("close")
+        Ui.Run(Sub()
+                   C.Panel_Overlay3.Hide()
+                   Click(C.ListBox_ClassList, 0)
+               End Sub)
+        Assert.Equal(0, Ui.AnswersLeft)
+    End Sub
+
+    ' The first class of a new school year makes the teacher's year folder and deletes last year's;
+    ' a class name already used this year (by any teacher) is refused.
+    <Fact>
+    Public Sub ClassFolders_AndTheYearRollOver()
+        Directory.Delete(Full(S & "teachers\Smith\" & Year), True)
+        D.Write(S & "teachers\Smith\2023_24\classes.rep", "4A")
+        Dim C = Console()
+        Ui.Answer("OK", "5A") : Ui.Answer("Yes") : Ui.Answer("OK")
+        Ui.Run(Sub() C.Button_AddClass.PerformClick())
+        Assert.Equal(0, Ui.AnswersLeft)
+        Assert.False(D.Exists(S & "teachers\Smith\" & Year & "\classes.rep"))
+        Ui.Answer("OK", "6C") : Ui.Answer("Yes")
+        Ui.Run(Sub() C.Button_AddClass.PerformClick())
+        Assert.Equal("6C", D.Read(S & "teachers\Smith\" & Year & "\classes.rep"))
+        Assert.False(D.Exists(S & "teachers\Smith\2023_24"))
+        Assert.True(D.Exists(S & Year & "\classes\6C"))
+    End Sub
+
+    ' Only personal lessons go to a class; a class lesson goes nowhere but the bin; a personal
+    ' lesson another teacher uses this year stays out of the bin.
+    <Fact>
+    Public Sub DragAndDrop_ProvenanceRules()
+        Dim C = Console()
+        Ui.Answer("OK")
+        Drag(C.ListBox_Common, 0, C.ListBox_Class)
+        Assert.Equal(0, Ui.AnswersLeft)
+        Drag(C.ListBox_Class, 0, C.ListBox_Class)
+        Drag(C.ListBox_Class, 0, C.ListBox_Common)
+        Assert.Equal({"Lesson1"}, Items(C.ListBox_Class))
+        Assert.Equal({"Shared1"}, Items(C.ListBox_Common))
+        Assert.False(D.Exists(S & Year & "\classes\5A\Shared1.mdc"))
+        D.Write(S & "teachers\Smith\Lesson1\Lesson1.ctr", Year & vbCrLf & "Smith - 5A" & vbCrLf & "Jones - 6B")
+        Ui.Answer("OK")
+        Drag(C.ListBox_Perso, 0, C.Bin)
+        Assert.Equal(0, Ui.AnswersLeft)
+        Assert.True(D.Exists(S & "teachers\Smith\Lesson1\Lesson1.jrd"))
+    End Sub
+
+    ' Opens the console on the grading screen of the first task of Annie's exercise.
+    Private Function GradeTask(Exercise As String, Optional Recording As Boolean = False) As TC
+        IxdaNo.Module1.SelectedExercise = Exercise
+        Dim C = Console()
+        Ui.Run(Sub()
+                   C.Button_Access.PerformClick()
+                   C.Transition(5)
+                   Dim List As ListView = If(Recording, C.ListView_Recordings, C.ListView_WrittenWork)
+                   List.Items(0).Selected = True
+                   Raise(List, "OnClick", EventArgs.Empty)
+                   C.Timer_Play_Display.Stop()
+               End Sub)
+        Return C
+    End Function
+
 End Class

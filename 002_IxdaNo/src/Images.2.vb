@@ -383,9 +383,11 @@ Sub LoadFile(ByVal ContentsOfFile As String)
                 Attempts = CByte(AnArray(0).Trim())
                 R2L = CByte(AnArray(1).Trim())
             End If
+            Tcounter.Text = Attempts
         End If
         If Line = 6 Then
             Previews = CByte(ChangeSpeed.Trim())  'Line 7 is number of previews
+            Dcounter.Text = Previews
         End If
         If Line = 7 Then                      'Line 8 is the type of divine method
             Dtype = CByte(ChangeSpeed.Trim())
@@ -574,7 +576,7 @@ Dim Ex As String
             Button_Animation_Click()
         Case 2
             loadTranscribe()                     'loads the writing practice window
-        Case 3
+        Case 3, 5
             loadSummary()                      'loads the end summary window
         Case 4
             loadAudio()                      'loads the audio practice

@@ -354,8 +354,10 @@ Partial Public Class Images
 
 #Region "Buttons"
 
+    ' In an exercise Next ends the phase the learner has finished, as keeping a recording does:
+    ' the counter goes on and, at zero, moves to the next phase.
     Private Sub Button_Next_Click(sender As Object, e As EventArgs) Handles Button_Next.Click
-        NewImageOrFolder(False)
+        If Exercise Then Timer_Counter.Start() Else NewImageOrFolder(False)
     End Sub
 
     ''' <summary>
