@@ -4,8 +4,6 @@
 ' without one). It runs no script: ExecuteScriptAsync does nothing and EvaluateScriptAsync answers
 ' unsuccessful with no result, so every check that asks the page (exercise access codes) refuses.
 
-Imports System.Runtime.CompilerServices
-
 Namespace CefSharp
 
     Public Class CefSettings

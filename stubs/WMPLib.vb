@@ -4,8 +4,6 @@
 ' playing, the position advances with the clock, and at the end of the media the player reports
 ' MediaEnded and then Stopped (media of unknown length plays until stopped). The duration of a WAV or MP3 file is read with NAudio.Core's readers.
 
-Imports NAudio.Wave
-
 Namespace WMPLib
 
     Public Enum WMPPlayState

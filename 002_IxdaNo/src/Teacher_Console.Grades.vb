@@ -1,5 +1,3 @@
-Imports System.IO
-
 Partial Public Class Teacher_Console
     Inherits System.Windows.Forms.Form
 
