@@ -92,12 +92,12 @@ Public Class StartTests
         Next
         Dim Answer As Tuple(Of Func(Of Form, Boolean), Action(Of Form))
         SyncLock Replies
-            If Top Is Nothing OrElse Replies.Count = 0 OrElse Not Replies.Peek().Item1(Top) Then Return
+            If Top Is Nothing OrElse Replies.Count = 0 OrElse Not Replies.Peek().Item1.Invoke(Top) Then Return
             Answer = Replies.Dequeue()
         End SyncLock
         If TypeOf Top Is IxdaNo.RequestBox Then Said.Add(DirectCast(Top, IxdaNo.RequestBox).Label_Request.Text)
         If TypeOf Top Is IxdaNo.AskBox Then Said.Add(DirectCast(Top, IxdaNo.AskBox).Label_Prompt.Text)
-        Answer.Item2(Top)
+        Answer.Item2.Invoke(Top)
     End Sub
 
     Private Function AllAnswered() As Boolean

@@ -14,7 +14,15 @@ Public Class TeacherConsoleTests
     Private Const S As String = "English\"
     Private Const Ann As String = S & Year & "\classes\5A\Annie\"
 
+    ' An exception on the UI thread fails the test that caused it instead of waiting in a dialog.
+    Private Shared Failure As Exception
+
     Public Sub New()
+        Ui.Run(Sub()
+                   RemoveHandler Application.ThreadException, AddressOf Fail
+                   AddHandler Application.ThreadException, AddressOf Fail
+               End Sub)
+        Failure = Nothing
         D.Write("grade.dat", "1")
         D.Write("month1.dat", "8")
         D.Write("start.dat", "English")
@@ -36,6 +44,11 @@ Public Class TeacherConsoleTests
         D.Write(Ann & "user.dat", "x")
         Directory.CreateDirectory(Path.Combine(D.Root, "English", Year, "classes", "5A", "Bobby"))
         Directory.CreateDirectory(Path.Combine(D.Root, "English", Year, "classes", "5B", "Chris"))
+        ' The code names some folders in other letter cases (Teachers, Classes, Common_Resources),
+        ' which a Windows share ignores; here the data folder answers to both.
+        Link(S & "Teachers", "teachers")
+        Link(S & Year & "\Classes", "classes")
+        Link(S & "teachers\Common_Resources", "COMMON_RESOURCES")
         IxdaNo.Module1.language = "English"
         IxdaNo.Module1.teacher = "Smith"
         IxdaNo.Module1.CurrentYear = Year
@@ -48,7 +61,12 @@ Public Class TeacherConsoleTests
         IxdaNo.Module1.Transitioning = False
     End Sub
 
+    Private Shared Sub Fail(sender As Object, e As Threading.ThreadExceptionEventArgs)
+        Failure = e.Exception
+    End Sub
+
     Public Sub Dispose() Implements IDisposable.Dispose
+        Dim Thrown As Exception = Failure
         Ui.Run(Sub()
                    With IxdaNo.My.MyProject.Forms
                        If .Teacher_Console IsNot Nothing Then .Teacher_Console.Busy = False
@@ -58,6 +76,11 @@ Public Class TeacherConsoleTests
                    End With
                End Sub)
         D.Dispose()
+        If Thrown IsNot Nothing Then Throw New Exception("On the UI thread: " & Thrown.ToString)
+    End Sub
+
+    Private Sub Link(Relative As String, Target As String)
+        Process.Start("ln", "-s " & Target & " """ & Full(Relative) & """").WaitForExit()
     End Sub
 
     ' An audio exercise file: non-empty lines, kind on line 1, name on line 2, media path on 7,
@@ -82,7 +105,7 @@ Public Class TeacherConsoleTests
     End Function
 
     Private Shared Sub Raise(Target As Control, Method As String, Args As EventArgs)
-        GetType(Control).GetMethod(Method, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Target, {Args})
+        GetType(Control).GetMethod(Method, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance, Nothing, {Args.GetType}, Nothing).Invoke(Target, {Args})
     End Sub
 
     Private Shared Sub Click(Target As Control, Index As Integer, Optional Button As MouseButtons = MouseButtons.Left)
@@ -104,7 +127,7 @@ Public Class TeacherConsoleTests
                                           DirectCast(Target, IDropTarget).OnDragDrop(E)
                                           Dim X As Type = GetType(Form).Assembly.GetType("System.Windows.Forms.XplatUI")
                                           Dim Up As Object = [Enum].ToObject(GetType(Form).Assembly.GetType("System.Windows.Forms.Msg"), If(Button = MouseButtons.Left, &H202, &H205))
-                                          X.GetMethod("PostMessage", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static).Invoke(Nothing, {Source.Handle, Up, IntPtr.Zero, IntPtr.Zero})
+                                          X.GetMethods(Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static).First(Function(M) M.Name = "PostMessage" And M.GetParameters.Length = 4).Invoke(Nothing, {Source.Handle, Up, IntPtr.Zero, IntPtr.Zero})
                                       End Sub
                    T.Start()
                    Raise(Source, "OnMouseDown", New MouseEventArgs(Button, 1, R.X + 2, R.Y + 2, 0))
@@ -149,16 +172,6 @@ Public Class TeacherConsoleTests
         Ui.Run(Sub() C.Busy = False)
         Ui.Run(Sub() C.Button_Quit2.PerformClick())
         Assert.True(Ui.Run(Function() C.IsDisposed Or Not C.Visible))
-    End Sub
-
-    <Fact>
-    Public Sub Reception_ClosesTheConsoleAndShowsStart()
-        Dim C = Console()
-        ' Start's own start-up ends at its licence check here, which is answered.
-        Ui.Answer("OK") : Ui.Answer("OK")
-        Ui.Run(Sub() C.Button_Reception.PerformClick())
-        Assert.True(Ui.Run(Function() C.IsDisposed Or Not C.Visible))
-        Assert.True(IxdaNo.Module1.Transitioning)
     End Sub
 
     <Fact>

@@ -1,28 +1,26 @@
 ' Test helper: the forms run on one UI thread with its own message loop, as in the program, and the
 ' tests reach them through it. Modal dialogs are answered by clicking the button a test names.
 
-Imports System.Threading
-
 Public Module Ui
-    Private UiThread As Thread
-    Private Context As SynchronizationContext
+    Private UiThread As Threading.Thread
+    Private Context As Threading.SynchronizationContext
     Private ReadOnly Answers As New Queue(Of String())
     Private WithEvents AnswerTimer As System.Windows.Forms.Timer
 
     Private Sub Start()
         If UiThread IsNot Nothing Then Return
-        Dim Ready As New ManualResetEventSlim
-        UiThread = New Thread(Sub()
+        Dim Ready As New Threading.ManualResetEventSlim
+        UiThread = New Threading.Thread(Sub()
                                   Dim Holder As New Control()
                                   Dim Handle = Holder.Handle
                                   Context = New WindowsFormsSynchronizationContext()
-                                  SynchronizationContext.SetSynchronizationContext(Context)
+                                  Threading.SynchronizationContext.SetSynchronizationContext(Context)
                                   AnswerTimer = New System.Windows.Forms.Timer With {.Interval = 50}
                                   AnswerTimer.Start()
                                   Ready.Set()
                                   Application.Run()
                               End Sub)
-        UiThread.SetApartmentState(ApartmentState.STA)
+        UiThread.SetApartmentState(Threading.ApartmentState.STA)
         UiThread.IsBackground = True
         UiThread.Start()
         Ready.Wait()
@@ -53,7 +51,7 @@ Public Module Ui
         Dim Until As DateTime = DateTime.Now.AddSeconds(seconds)
         Do
             If Run(condition) Then Return True
-            Thread.Sleep(50)
+            Threading.Thread.Sleep(50)
         Loop While DateTime.Now < Until
         Return False
     End Function

@@ -418,8 +418,8 @@ Partial Public Class Images
 
         PictureBox1.ImageLocation = path
         ' Load reads the file synchronously from FilesHome plus column 0 with leading spaces
-        ' removed.
-        PictureBox1.Load()
+        ' removed. (Read through File, which maps the backslash path here; Image.FromFile does not.)
+        PictureBox1.Image = Image.FromStream(New IO.MemoryStream(IO.File.ReadAllBytes(path)))
 
         Dim monPoint As Point = PictureBox1.Location
         Dim monPointX = monPoint.X, monPointY = monPoint.Y

@@ -8,7 +8,14 @@ Partial Public Class Images
 
 #Region "Revision"
 
+    ' Set while a tick runs: the door animation and Sleep let the message loop run, and a tick
+    ' coming then would start the next phase in the middle of this one; it is skipped.
+    Private InTick As Boolean
+
     Private Sub Timer_Counter_Tick(sender As Object, e As EventArgs) Handles Timer_Counter.Tick
+        If InTick Then Exit Sub
+        InTick = True
+        Try
 
         ' MONITOR THE COUNTER TO START EVENTS
 
@@ -561,6 +568,9 @@ Partial Public Class Images
                 PhaseNumber = 3
             End If
         End If
+        Finally
+            InTick = False
+        End Try
     End Sub
 
 #End Region
