@@ -33,6 +33,8 @@ Public Class AudioVideoTests
         IxdaNo.Module1.ExName = Nothing
         IxdaNo.Module1.IsVideo = False
         IxdaNo.Module1.NewExercise = False
+        IxdaNo.Module1.ScaleW = 1
+        IxdaNo.Module1.ScaleH = 1
         Directory.CreateDirectory(Path.Combine(D.Root, "machines2/PC1"))
         Directory.CreateDirectory(Path.Combine(D.Root, "ENGLISH/teachers/COMMON_RESOURCES/media_audio"))
     End Sub
@@ -48,6 +50,9 @@ Public Class AudioVideoTests
                        .ShowActions = Nothing
                        .UserSelectList = Nothing
                        .Audio_Video = Nothing
+                       .Teacher_Console = Nothing
+                       .Start = Nothing
+                       .Volume_Controls = Nothing
                    End With
                    IxdaNo.Module1.Transitioning = False
                End Sub)
@@ -115,6 +120,17 @@ Public Class AudioVideoTests
                    Raise(AV.Button_ChangePos, "OnMouseUp", New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0))
                End Sub)
         Assert.True(Ui.WaitFor(Function() AV.MyPlayer.playState = WMPLib.WMPPlayState.wmppsPaused))
+    End Sub
+
+    ' Clicks a button from the UI loop, so that the test goes on while the modal dialog it opens is
+    ' shown; the answers to the dialogs it opens are queued in the same turn.
+    Private Shared Sub ClickLater(Target As Func(Of Button), ParamArray Answers() As String)
+        Ui.Run(Sub() AV.BeginInvoke(New MethodInvoker(Sub()
+                                                          For Each A In Answers
+                                                              Ui.Answer(A)
+                                                          Next
+                                                          Target().PerformClick()
+                                                      End Sub)))
     End Sub
 
     ' Ctrl while the media plays: the editor stops at the marker for a new action.
@@ -191,6 +207,145 @@ Public Class AudioVideoTests
 
     ' ---- Jobs ----
 
+    ' Runs the action on the form once it is shown (a modal form holds the UI loop).
+    Private Shared Sub WhenShown(F As Form, Action As Action)
+        Dim Handler As EventHandler = Nothing
+        Handler = Sub()
+                      RemoveHandler F.Shown, Handler
+                      F.BeginInvoke(Action)
+                  End Sub
+        AddHandler F.Shown, Handler
+    End Sub
+
+    Private Shared Function Row(Lines As String(), N As Integer) As String()
+        Return Lines(23 + N).Split(","c)
+    End Function
+
+    <Fact>
+    Public Sub MoveAnObjectLater()
+        Open()
+        Ui.Run(Sub() AV.BeginInvoke(New MethodInvoker(Sub() Raise(AV.Controls("Fr4"), "OnMouseDown", New MouseEventArgs(MouseButtons.Left, 1, 2, 2, 0)))))
+        Assert.True(Ui.WaitFor(Function() IxdaNo.My.MyProject.Forms.MoveObjects.Visible))
+        Ui.Run(Sub()
+                   Dim Later = IxdaNo.My.MyProject.Forms.MoveObjects.Button_Later10FO
+                   Raise(Later, "OnMouseDown", New MouseEventArgs(MouseButtons.Left, 1, 2, 2, 0))
+                   Raise(Later, "OnMouseUp", New MouseEventArgs(MouseButtons.Left, 1, 2, 2, 0))
+                   IxdaNo.My.MyProject.Forms.MoveObjects.Button_CloseWindow.PerformClick()
+               End Sub)
+        ' One step of 0.1 s is 2 px on this scale; the record task (trigger 4) starts there now.
+        Dim Lines = Saved()
+        Assert.Equal("F,r4,335,8790,Record,,,,3,120,62.5625,100", Lines(31))
+        Assert.Equal(((335 - 70) * 40000 \ 657).ToString, Row(Lines, 4)(0))
+    End Sub
+
+    <Fact>
+    Public Sub AddATextZoneAtTheMarker()
+        Open()
+        DragMarkerTo(500)
+        Ui.Run(Sub() AV.Button_Play.PerformClick())
+        Ui.Answer("1")                                  ' ShowActions: a text zone starts here
+        PressCtrl()
+        Assert.True(Ui.WaitFor(Function() IxdaNo.My.MyProject.Forms.Pad.Visible))
+        Ui.Run(Sub() IxdaNo.My.MyProject.Forms.Pad.RichTextBox1.Text = "Listen")
+        ClickLater(Function() IxdaNo.My.MyProject.Forms.Pad.Button_ClosePad, T(190), "OK")
+        ' The media plays on until Ctrl marks the end of the zone.
+        Assert.True(Ui.WaitFor(Function() AV.MyPlayer.playState = WMPLib.WMPPlayState.wmppsPlaying AndAlso Ui.AnswersLeft() = 0))
+        Threading.Thread.Sleep(800)
+        Ui.Answer("1")                                  ' nothing more
+        Ui.Answer("OK")
+        PressCtrl()
+        Assert.True(Ui.WaitFor(Function() Saved()(17) = "6"))
+        Dim Lines = Saved()
+        Assert.Equal({"1", "Listen"}, Row(Lines, 5).Skip(1).Take(2))
+        Assert.InRange(CInt(Row(Lines, 5)(3)), 600, 2000)
+        Assert.Equal("1", Row(Lines, 6)(1))
+        Assert.StartsWith("R,5$6,", Lines.Last())
+    End Sub
+
+    <Fact>
+    Public Sub TeacherRecordingBecomesAnMp3()
+        Open()
+        DragMarkerTo(500)
+        Ui.Run(Sub() AV.Button_Play.PerformClick())
+        Ui.Answer("3") : Ui.Answer(T(180)) : Ui.Answer("OK")  ' a sound, no time limit, start
+        PressCtrl()
+        Assert.True(Ui.WaitFor(Function() AV.Button_StopRecord.Visible AndAlso AV.LightOn.Visible))
+        Threading.Thread.Sleep(1000)
+        ' Stop: the take is played back, kept, converted, and nothing follows.
+        ClickLater(Function() AV.Button_StopRecord, T(190), "1", "OK")
+        Assert.True(Ui.WaitFor(Function() File.Exists(Path.Combine(ExFolder, "r5.mp3")) AndAlso Saved()(17) = "5", 20))
+        Assert.Single(Directory.GetFiles(Path.Combine(D.Root, "machines2/PC1"), "*.wav"))
+        Dim Trigger = Row(Saved(), 5)
+        Assert.Equal({"3", "r5"}, Trigger.Skip(1).Take(2))
+        Assert.InRange(CInt(Trigger(3)), 900, 3000)
+    End Sub
+
+    <Fact>
+    Public Sub TestRunShowsTextsAndRecordsTheStudent()
+        Dim Quick = Lesson.Take(24).Concat({"1000,1,Hello¤ world,1000,", "2000,1,,,", "2500,2,500,,Speak", "3000,4,,1,", "#Objects"}).ToArray()
+        Quick(17) = "4"
+        Open(Quick)
+        Ui.Run(Sub() AV.Button_Test.PerformClick())
+        Ui.Run(Sub() AV.Button_Start2.PerformClick())
+        Assert.True(Ui.WaitFor(Function() AV.Panel_TextDisplay.Visible AndAlso AV.Label1.Text = "Hello, world"))
+        ' The pause leads to the student's recording (no time limit): a take of 8 s is converted
+        ' and played back to the student.
+        Ui.Answer("OK")
+        Assert.True(Ui.WaitFor(Function() AV.Button_StopRecord.Visible AndAlso AV.LightOn.Visible))
+        Threading.Thread.Sleep(8500)
+        Ui.Run(Sub() AV.Button_StopRecord.PerformClick())
+        Assert.True(Ui.WaitFor(Function() AV.Panel_Player.Visible, 20))
+        Assert.NotEmpty(Directory.GetFiles(Path.Combine(D.Root, "machines2/PC1"), "*.mp3"))
+    End Sub
+
+    <Fact>
+    Public Sub VolumeAndHelp()
+        Open()
+        Ui.Run(Sub() AV.Button_Volume.PerformClick())
+        Ui.Run(Sub() Assert.True(IxdaNo.My.MyProject.Forms.Volume_Controls.Visible))
+        Ui.Run(Sub() AV.Button_Volume.PerformClick())
+        Ui.Run(Sub() Assert.False(IxdaNo.My.MyProject.Forms.Volume_Controls.Visible))
+        Ui.Run(Sub() AV.BeginInvoke(New MethodInvoker(Sub() AV.Button_Help2.PerformClick())))
+        ' The English section of the editor's help text.
+        Assert.Contains("Make an exercise from an audio or video file", Dialog())
+        Ui.Answer("OK")
+        Assert.True(Ui.WaitFor(Function() Ui.AnswersLeft() = 0))
+    End Sub
+
+    <Fact>
+    Public Sub BackToTheConsoleSaves()
+        Open()
+        Ui.Run(Sub()
+                   AV.SetTrigger(1, 3, "Back")
+                   AV.Button_Back2.PerformClick()
+               End Sub)
+        Assert.Equal("5000,1,Back,3000,", Saved()(24))
+        Ui.Run(Sub() Assert.True(IxdaNo.My.MyProject.Forms.Teacher_Console.Visible))
+    End Sub
+
+    <Fact>
+    Public Sub ReceptionSavesAndLeaves()
+        Open()
+        Dim Editor = Ui.Run(Function() AV)
+        Ui.Run(Sub()
+                   AV.SetTrigger(1, 3, "Reception")
+                   AV.Button_Reception.PerformClick()
+               End Sub)
+        Assert.Equal("5000,1,Reception,3000,", Saved()(24))
+        ' The editor gives way to Start (whose own licence check ends it here).
+        Assert.True(Editor.IsDisposed)
+    End Sub
+
+    <Fact>
+    Public Sub QuitSavesAndCloses()
+        Open()
+        Dim Editor = Ui.Run(Function() AV)
+        Ui.Run(Sub() AV.SetTrigger(1, 3, "Changed"))
+        Ui.Run(Sub() AV.Button_Quit.PerformClick())
+        Assert.Equal("5000,1,Changed,3000,", Saved()(24))
+        Assert.True(Editor.IsDisposed)
+    End Sub
+
     <Fact>
     Public Sub PlayPauseGoToStart()
         Open()
@@ -221,13 +376,17 @@ Public Class AudioVideoTests
     <Fact>
     Public Sub DeleteTheLastActionThenAll()
         Open()
-        Ui.Answer(T(190))
-        Ui.Run(Sub()
-                   AddHandler IxdaNo.My.MyProject.Forms.MoveObjects.Shown, Sub() IxdaNo.My.MyProject.Forms.MoveObjects.Button_DeleteLastAction.PerformClick()
-                   AV.Button_Delete.PerformClick()
-               End Sub)
-        Ui.Run(Sub() Assert.Empty(AV.Controls.Find("Fr4", False)))
+        ClickLater(Function() AV.Button_Delete)
+        Assert.True(Ui.WaitFor(Function() IxdaNo.My.MyProject.Forms.MoveObjects.Visible))
+        ClickLater(Function() IxdaNo.My.MyProject.Forms.MoveObjects.Button_DeleteLastAction, T(190))
+        ' The record label r4 and its trigger go; the window closes and the exercise is saved.
+        Assert.True(Ui.WaitFor(Function() AV.Controls.Find("Fr4", False).Length = 0 AndAlso Not IxdaNo.My.MyProject.Forms.MoveObjects.Visible))
         Assert.Equal("3", Saved()(17))
+        ClickLater(Function() AV.Button_Delete)
+        Assert.True(Ui.WaitFor(Function() IxdaNo.My.MyProject.Forms.MoveObjects.Visible))
+        ClickLater(Function() IxdaNo.My.MyProject.Forms.MoveObjects.Button_DeleteAll, T(190))
+        Assert.True(Ui.WaitFor(Function() AV.ObjectList.Items.Count = 0))
+        Assert.Equal("0", Saved()(17))
     End Sub
 
     <Fact>
@@ -282,17 +441,16 @@ Public Class AudioVideoTests
     Public Sub NewAudioExerciseFromAFile()
         Dim Source As String = Path.Combine(D.Root, "incoming/Song.wav")
         MakeWav(Source, 30)
-        Ui.Run(Sub() AV.Show())
-        Ui.Answer(T(220, 1))                        ' a file, not a link
-        Ui.Answer(T(389))                           ' from the course folder
-        Ui.Answer("Open", Source)
-        Ui.Answer("OK")                             ' copied into ...\Smith\Song
-        Ui.Answer("OK") : Ui.Answer("OK")           ' notices 500 and 169
-        Ui.Run(Sub() AV.Button_New.PerformClick())
-        Assert.True(Ui.WaitFor(Function() File.Exists(Path.Combine(D.Root, "ENGLISH/teachers/Smith/Song/Song.jrd")), 20))
+        Ui.Run(Sub()
+                   AV.Show()
+                   AV.OpenFileDialog3.FileName = Source     ' the file picked in the dialog
+               End Sub)
+        ClickLater(Function() AV.Button_New, T(220, 1), T(389), "Open", "OK", "OK", "OK", "OK")
+        ' A file from the course folder, named Song, copied into Smith\Song; the player measures it.
+        Dim Jrd As String = Path.Combine(D.Root, "ENGLISH/teachers/Smith/Song/Song.jrd")
+        Assert.True(Ui.WaitFor(Function() File.Exists(Jrd), 20))
         Assert.True(File.Exists(Path.Combine(D.Root, "ENGLISH/teachers/Smith/Song/Song.wav")))
-        Dim Lines = File.ReadAllLines(Path.Combine(D.Root, "ENGLISH/teachers/Smith/Song/Song.jrd"))
-        Assert.Equal("30000", Lines(3))
+        Assert.Equal({"audio", "Song", "30000"}, File.ReadAllLines(Jrd).Skip(1).Take(3))
     End Sub
 
     <Fact>
@@ -301,8 +459,12 @@ Public Class AudioVideoTests
         Dim Doc As String = Path.Combine(D.Root, "incoming/words.txt")
         Directory.CreateDirectory(Path.GetDirectoryName(Doc))
         File.WriteAllText(Doc, "words")
-        Ui.Answer("Open", Doc)
-        Ui.Run(Sub() AV.Button_Documents.PerformClick())
+        Ui.Answer("OK")                 ' notice 282
+        Ui.Answer("Open")
+        Ui.Run(Sub()
+                   AV.OpenFileDialog1.FileName = Doc     ' the file picked in the dialog
+                   AV.Button_Documents.PerformClick()
+               End Sub)
         Assert.True(File.Exists(Path.Combine(ExFolder, "words.txt")))
     End Sub
 

@@ -64,7 +64,22 @@ Public Class ImagesTests
         Return New DragEventArgs(New DataObject(Target), 0, 0, 0, DragDropEffects.Move, DragDropEffects.Move)
     End Function
 
+    ' True while a Timer_Counter tick runs: its door animation lets the message loop run, and what a
+    ' test does then would happen in the middle of the tick.
+    Private Shared Function InTick(F As IxdaNo.Images) As Boolean
+        Return CBool(Field(F, "InTick").GetValue(F))
+    End Function
+
     Public Sub Dispose() Implements IDisposable.Dispose
+        ' A run still going is stopped between two ticks, as Escape stops it: a tick cut off by the
+        ' form's end would go on afterwards and start its timers again.
+        Ui.WaitFor(Function()
+                       For Each F In Application.OpenForms.OfType(Of IxdaNo.Images).ToList()
+                           If InTick(F) Then Return False
+                           F.ResetToStart()
+                       Next
+                       Return True
+                   End Function)
         Ui.Run(Sub()
                    IxdaNo.Module1.Transitioning = True
                    For Each F As Form In Application.OpenForms.Cast(Of Form).ToList()
@@ -231,7 +246,7 @@ Public Class ImagesTests
     ' Phase timing: a timed phase counts its seconds plus 2, one less when its sound plays first
     ' (the counter then starts when the sound ends); observe, record (the light comes on), write
     ' (the pad opens), then the round ends.
-    <Fact(Skip:="Fails here: after the record phase the counter starts again at 0:05 and the round does not end (see h12's report)")>
+    <Fact(Skip:="Waits for the player stand-in to give MP3 files their length (stubs/WMPLib.vb, asked of the lead in requests.txt)")>
     Public Sub ExercisePhasesCountTheirTimes()
         Dim F = Editor("dog.png,30¤20,,5,4,3,The dog.,Say dog.,Write dog.")
         Dim Wav = Path.Combine(D.Root, "s.wav")
@@ -254,7 +269,7 @@ Public Class ImagesTests
         Assert.True(Light And Pad)
     End Sub
 
-    <Fact(Skip:="Passes alone; after the other tests a Timer_Counter tick fails in ShowMyText and ends the runner (see h12's report)")>
+    <Fact>
     Public Sub NextEndsAnUntimedPhase()
         Dim F = Editor("cat.png,32¤24,,xxxx,,,Look.,,")
         Ui.Run(Sub() F.Button_Start2.PerformClick())
@@ -291,7 +306,7 @@ Public Class ImagesTests
         Ui.Run(Sub() Assert.EndsWith(IxdaNo.Module1.Temp & ".mp3", F.SoundPlayer.URL))
     End Sub
 
-    <Fact(Skip:="Fails here: DisplayPicture disables Button_DisplayPage for a web item and nothing enables it again (see h12's report)")>
+    <Fact>
     Public Sub WebItemIsShownReducedThenFullScreen()
         Dim F = Editor()
         Ui.Run(Sub()
@@ -302,8 +317,14 @@ Public Class ImagesTests
                    Assert.True(W.Visible)
                    Assert.Equal("www.example.test/page.html", W.Browser.Address)
                    Assert.Equal(IxdaNo.Module1.ScaleUp(436), W.Width)
+               End Sub)
+        ' Full screen and the item settings are given back once the page has loaded.
+        Assert.True(Ui.WaitFor(Function() F.Button_DisplayPage.Enabled AndAlso IxdaNo.My.MyProject.Forms.Exploitation.Enabled))
+        Ui.Run(Sub()
+                   Dim W = IxdaNo.My.MyProject.Forms.WebTool
                    F.Button_DisplayPage.PerformClick()
                    Assert.Equal(IxdaNo.Module1.GetText(230), F.Button_DisplayPage.Text)
+                   Assert.Equal(Screen.PrimaryScreen.Bounds.Width, W.Width)
                    F.Button_DisplayPage.PerformClick()
                    Assert.Equal(IxdaNo.Module1.ScaleUp(436), W.Width)
                End Sub)
@@ -336,7 +357,7 @@ Public Class ImagesTests
     Public Sub EscapeStopsTheRun()
         Dim F = Editor()
         Ui.Run(Sub() F.Button_Start1.PerformClick())
-        Assert.True(Ui.WaitFor(Function() F.Nombre = 1))
+        Assert.True(Ui.WaitFor(Function() F.Nombre = 1 AndAlso Not InTick(F)))
         Ui.Run(Sub()
                    Raise(F, "OnKeyDown", New KeyEventArgs(Keys.Escape))
                    Assert.True(F.Buttons1.Visible)
@@ -345,7 +366,7 @@ Public Class ImagesTests
                End Sub)
     End Sub
 
-    <Fact(Skip:="Fails here: Transition(1) reloads HoldEx, which LoadFile has cleared, and the editor stays open (see h12's report)")>
+    <Fact>
     Public Sub TeacherButtonSavesAndOpensTheAudioEditor()
         Dim F = Editor()
         Ui.Run(Sub()
@@ -353,7 +374,7 @@ Public Class ImagesTests
                    IxdaNo.Module1.Attempts = 5
                    F.Button_Teacher.PerformClick()
                End Sub)
-        Assert.True(Ui.WaitFor(Function() F.IsDisposed OrElse Not F.Visible))
+        Assert.True(Ui.WaitFor(Function() F.IsDisposed AndAlso IxdaNo.My.MyProject.Forms.Audio_Video.Visible))
         Assert.Equal("5,0", Lines()(5))
     End Sub
 

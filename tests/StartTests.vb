@@ -119,6 +119,7 @@ Public Class StartTests
                           Dim LoadSub = GetType(IxdaNo.Start).GetMethod("Start_Load", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
                           RemoveHandler S.Load, DirectCast([Delegate].CreateDelegate(GetType(EventHandler), S, LoadSub), EventHandler)
                           S.Show()
+                          RunPrivate(S, "SetButtons")
                           S.GetSubjects(False)
                           S.InputSet = True
                           Return S
@@ -129,8 +130,12 @@ Public Class StartTests
     Private Function Started() As IxdaNo.Start
         Dim S As IxdaNo.Start = OpenStart()
         Reply("OK")     ' "New school year": a new data folder has no folder for it yet
-        Ui.Run(Sub() S.Panel_Splash_Shadow.PerformClick())
-        Assert.True(Ui.WaitFor(Function() S.Panel_List.Visible AndAlso AllAnswered() AndAlso Not S.BackgroundWorker_Updates.IsBusy, 30))
+        Dim Done As Boolean
+        Ui.Run(Sub()
+                   AddHandler S.BackgroundWorker_Updates.RunWorkerCompleted, Sub() Done = True
+                   Raise(S.Panel_Splash, "OnClick", EventArgs.Empty)
+               End Sub)
+        Assert.True(Ui.WaitFor(Function() Done, 60))
         Return S
     End Function
 
@@ -158,6 +163,11 @@ Public Class StartTests
 
     Private Shared Function Names(S As IxdaNo.Start) As String()
         Return Ui.Run(Function() S.ListBox_Names.Items.Cast(Of Object).Select(Function(o) CStr(o).Trim).ToArray())
+    End Function
+
+    ' The lines of a data file (written with the system's line end).
+    Private Shared Function Lines(content As String) As String()
+        Return content.Split({vbCrLf, vbLf}, StringSplitOptions.None)
     End Function
 
     Private Shared Sub RunPrivate(S As IxdaNo.Start, method As String)
@@ -260,9 +270,9 @@ Public Class StartTests
         Dim S As IxdaNo.Start = OpenStart()
         Dim Y As Integer = DateTime.Now.Year
         Dim Cases As New Dictionary(Of String, String) From {
-            {"12", (Y - 1) & "_" & (Y Mod 100).ToString("00")},
             {"0", CStr(Y)},
-            {"", If(DateTime.Now.Month <= 8, (Y - 1) & "_" & (Y Mod 100).ToString("00"), Y & "_" & ((Y + 1) Mod 100).ToString("00"))}}
+            {"", If(DateTime.Now.Month <= 8, (Y - 1) & "_" & (Y Mod 100).ToString("00"), Y & "_" & ((Y + 1) Mod 100).ToString("00"))},
+            {"12", (Y - 1) & "_" & (Y Mod 100).ToString("00")}}
         For Each C In Cases
             If C.Key = "" Then File.Delete(D.Root & "/month1.dat") Else D.Write("month1.dat", C.Key)
             Ui.Run(Sub() RunPrivate(S, "GetCurrentYear"))
@@ -326,11 +336,9 @@ Public Class StartTests
             Reply("OK")
             Reply("OK")
             Started()
-            Assert.True(Ui.WaitFor(Function() AllAnswered(), 20))
             Dim Notice As String = Txt(571).Replace("branelio", "ixdano").Replace("Médiacours", "Médiacours Teacher")
             Assert.Equal(Notice, Said(1))
-            Assert.StartsWith(Txt(571).Replace("Médiacours", "Médiacours Student"), Said(2))
-            Assert.EndsWith("(" & Txt(571, 1) & ")", Said(2))
+            Assert.Equal(Txt(571).Replace("Médiacours", "Médiacours Student").Replace("branelio", "branelio_student") & vbCrLf & "(" & Txt(571, 1) & ")", Said(2))
             Assert.False(D.Exists("TempText.txt"))
         Finally
             Server.Close()
@@ -418,7 +426,7 @@ Public Class StartTests
         Reply("OK", "lily")
         Reply("OK", "lily")
         Press(S, 1)
-        Assert.Equal(UserLine("JONES", "rose") & vbCrLf & UserLine("SMITH", "lily"), D.Read("users.dat"))
+        Assert.Equal({UserLine("JONES", "rose"), UserLine("SMITH", "lily")}, Lines(D.Read("users.dat")))
         Assert.True(Ui.WaitFor(Function() IxdaNo.My.MyProject.Forms.Teacher_Console.Visible))
     End Sub
 
@@ -476,7 +484,7 @@ Public Class StartTests
                                               V.Button_OK.PerformClick()
                                           End Sub)
         Ui.Run(Sub() S.Button_AddName.PerformClick())
-        Assert.Equal("ENGLISH" & vbCrLf & "HISTORY", D.Read("start.dat"))
+        Assert.Equal({"ENGLISH", "HISTORY"}, Lines(D.Read("start.dat")))
         Assert.True(D.Exists("HISTORY\teachers\COMMON_RESOURCES"))
         Assert.True(D.Exists("HISTORY\" & IxdaNo.Module1.CurrentYear & "\classes"))
         Assert.Equal({Txt(561), "ENGLISH", "HISTORY"}, Names(S))

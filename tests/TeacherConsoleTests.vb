@@ -4,8 +4,6 @@
 ' subject English, teacher Smith, school year 2024_25, classes 5A (students Annie and Bobby) and 5B,
 ' a personal lesson Lesson1 given to 5A, a common exercise Shared1.
 
-Imports TC = IxdaNo.Teacher_Console
-
 Public Class TeacherConsoleTests
     Implements IDisposable
 
@@ -23,6 +21,7 @@ Public Class TeacherConsoleTests
                    AddHandler Application.ThreadException, AddressOf Fail
                End Sub)
         Failure = Nothing
+        Ui.ClearAnswers()
         D.Write("grade.dat", "1")
         D.Write("month1.dat", "8")
         D.Write("start.dat", "English")
@@ -37,18 +36,13 @@ Public Class TeacherConsoleTests
         D.Write(S & Year & "\classes\5A\Lesson1.mdc", "x")
         ' Annie did Ex1 (written task 1 graded 14, recording 1 not yet) and Ex2 (graded 10).
         D.Write(Ann & "do.hen", IxdaNo.Module1.psEncrypt("24.0", "X1Annie") & vbCrLf & "Ex1,14.0" & vbCrLf & "Ex2,10.0")
-        D.Write(Ann & "Ex1\sol.hen", Sol({"r,14.0", "Grammar,14,20"}))
+        D.Write(Ann & "Ex1\sol.hen", Sol(2, "r,14.0", "Grammar,14,20"))
         D.Write(Ann & "Ex1\Text 1.rtf", "{\rtf1 Annie's text}")
         D.Write(Ann & "Ex1\Recording 1.mp3", "")
-        D.Write(Ann & "Ex2\sol.hen", "")
+        D.Write(Ann & "Ex2\sol.hen", Sol(1, "r,10.0"))
         D.Write(Ann & "user.dat", "x")
         Directory.CreateDirectory(Path.Combine(D.Root, "English", Year, "classes", "5A", "Bobby"))
         Directory.CreateDirectory(Path.Combine(D.Root, "English", Year, "classes", "5B", "Chris"))
-        ' The code names some folders in other letter cases (Teachers, Classes, Common_Resources),
-        ' which a Windows share ignores; here the data folder answers to both.
-        Link(S & "Teachers", "teachers")
-        Link(S & Year & "\Classes", "classes")
-        Link(S & "teachers\Common_Resources", "COMMON_RESOURCES")
         IxdaNo.Module1.language = "English"
         IxdaNo.Module1.teacher = "Smith"
         IxdaNo.Module1.CurrentYear = Year
@@ -67,20 +61,21 @@ Public Class TeacherConsoleTests
 
     Public Sub Dispose() Implements IDisposable.Dispose
         Dim Thrown As Exception = Failure
+        Ui.ClearAnswers()
         Ui.Run(Sub()
+                   For Each F As Form In Application.OpenForms.Cast(Of Form).Where(Function(x) x.Modal).ToList
+                       F.Close()
+                   Next
                    With IxdaNo.My.MyProject.Forms
                        If .Teacher_Console IsNot Nothing Then .Teacher_Console.Busy = False
                        .Teacher_Console = Nothing
                        .Exercise_Viewer = Nothing
                        .Teacher_Viewer = Nothing
+                       .Pad = Nothing
                    End With
                End Sub)
         D.Dispose()
         If Thrown IsNot Nothing Then Throw New Exception("On the UI thread: " & Thrown.ToString)
-    End Sub
-
-    Private Sub Link(Relative As String, Target As String)
-        Process.Start("ln", "-s " & Target & " """ & Full(Relative) & """").WaitForExit()
     End Sub
 
     ' An audio exercise file: non-empty lines, kind on line 1, name on line 2, media path on 7,
@@ -91,15 +86,27 @@ Public Class TeacherConsoleTests
                                     "-", "-", "-", "-", "-", "-", "-", "***§1§2§3"})
     End Function
 
-    ' A sol.hen with the encrypted total on line 0 and the given lines from line 9 on.
-    Private Shared Function Sol(Lines() As String) As String
-        Return "total" & New String(CChar(vbLf), 9).Replace(vbLf, vbCrLf) & String.Join(vbCrLf, Lines)
+    ' A sol.hen as the student's program leaves it: the encrypted total on line 0, ten lines per task
+    ' (the given lines from line 9 on), ten more at the end, each line ended.
+    Private Shared Function Sol(Tasks As Integer, ParamArray Lines() As String) As String
+        Dim All(Tasks * 10 + 9) As String
+        All(0) = "total"
+        Lines.CopyTo(All, 9)
+        Return String.Join(vbCrLf, All) & vbCrLf
     End Function
 
-    Private Function Console() As TC
+    ' The lines of a data file, whichever line ends it was written with.
+    Private Function Lines(Relative As String) As String()
+        Return D.Read(Relative).Split({vbCrLf, vbLf}, StringSplitOptions.None)
+    End Function
+
+    ' The console as the teacher reaches it; with Classes, on its classes panel (Button_Access),
+    ' where the class buttons are.
+    Private Function Console(Optional Classes As Boolean = True) As IxdaNo.Teacher_Console
         Return Ui.Run(Function()
-                          Dim C As TC = IxdaNo.My.MyProject.Forms.Teacher_Console
+                          Dim C As IxdaNo.Teacher_Console = IxdaNo.My.MyProject.Forms.Teacher_Console
                           C.Show()
+                          If Classes Then C.Button_Access.PerformClick()
                           Return C
                       End Function)
     End Function
@@ -114,7 +121,8 @@ Public Class TeacherConsoleTests
     End Sub
 
     ' Drags item Index of a list onto Target as the mouse does: the hover that names the item, the
-    ' press that starts the drag, the drop, and the release of the button that ends Mono's drag loop.
+    ' press that starts the drag, the drop, and the Escape that ends Mono's drag loop (a release over the
+    ' screen would drop a second time where the pointer is).
     Private Shared Sub Drag(Source As ListBox, Index As Integer, Target As Control, Optional Button As MouseButtons = MouseButtons.Left)
         Ui.Run(Sub()
                    Dim R As Drawing.Rectangle = Source.GetItemRectangle(Index)
@@ -126,8 +134,8 @@ Public Class TeacherConsoleTests
                                           DirectCast(Target, IDropTarget).OnDragEnter(E)
                                           DirectCast(Target, IDropTarget).OnDragDrop(E)
                                           Dim X As Type = GetType(Form).Assembly.GetType("System.Windows.Forms.XplatUI")
-                                          Dim Up As Object = [Enum].ToObject(GetType(Form).Assembly.GetType("System.Windows.Forms.Msg"), If(Button = MouseButtons.Left, &H202, &H205))
-                                          X.GetMethods(Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static).First(Function(M) M.Name = "PostMessage" And M.GetParameters.Length = 4).Invoke(Nothing, {Source.Handle, Up, IntPtr.Zero, IntPtr.Zero})
+                                          Dim KeyDown As Object = [Enum].ToObject(GetType(Form).Assembly.GetType("System.Windows.Forms.Msg"), &H100)
+                                          X.GetMethods(Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static).First(Function(M) M.Name = "PostMessage" And M.GetParameters.Length = 4).Invoke(Nothing, {Source.Handle, KeyDown, New IntPtr(Keys.Escape), IntPtr.Zero})
                                       End Sub
                    T.Start()
                    Raise(Source, "OnMouseDown", New MouseEventArgs(Button, 1, R.X + 2, R.Y + 2, 0))
@@ -143,7 +151,7 @@ Public Class TeacherConsoleTests
     End Function
 
     ' The page of the access-code checks has loaded (its title is "ready"); it runs no script here.
-    Private Sub PageReady(C As TC)
+    Private Sub PageReady(C As IxdaNo.Teacher_Console)
         Ui.Run(Sub() C.Panel_Browser.Controls.OfType(Of CefSharp.WinForms.ChromiumWebBrowser).First.Load("ready"))
         Threading.Thread.Sleep(1500)
     End Sub
@@ -152,7 +160,7 @@ Public Class TeacherConsoleTests
 
     <Fact>
     Public Sub StartUp_ListsTheTeachersLessonsClassesAndStudents()
-        Dim C = Console()
+        Dim C = Console(False)
         Assert.Equal({"Lesson1"}, Items(C.ListBox_Perso))
         Assert.Equal({"Shared1"}, Items(C.ListBox_Common))
         Assert.Equal({"5A", "5B"}, Items(C.ListBox_Classes))
@@ -176,7 +184,7 @@ Public Class TeacherConsoleTests
 
     <Fact>
     Public Sub Overlays_GoToTheClassesAndBack()
-        Dim C = Console()
+        Dim C = Console(False)
         Ui.Run(Sub() C.Button_Access.PerformClick())
         Assert.True(Ui.Run(Function() C.Panel_Overlay2.Visible And Not C.Panel_Overlay1.Visible And C.Timer_ClassList.Enabled))
         Ui.Run(Sub() C.Button_Back.PerformClick())
@@ -215,7 +223,7 @@ Public Class TeacherConsoleTests
         Ui.Run(Sub() Click(C.ListBox_ClassList, 0))
         Dim Shown = Ui.Run(Function() IxdaNo.My.MyProject.Forms.Exercise_Viewer.ListView_Exercises.Items.Cast(Of ListViewItem).Select(Function(i) i.Text & "=" & i.SubItems(1).Text).ToArray)
         Assert.Equal({"Ex1=14.0", "Ex2=10.0"}, Shown)
-        Ui.Answer("Delete the password") : Ui.Answer("OK")
+        Ui.Answer(IxdaNo.Module1.GetText(179, 0, False)) : Ui.Answer("OK")
         Ui.Run(Sub() Click(C.ListBox_ClassList, 0, MouseButtons.Right))
         Assert.False(D.Exists(Ann & "user.dat"))
         Ui.Answer("Delete") : Ui.Answer("Continue")
@@ -324,32 +332,40 @@ Public Class TeacherConsoleTests
         Ui.Run(Sub() IxdaNo.My.MyProject.Forms.Audio_Video = Nothing)
     End Sub
 
+    ' The student's exercise screen lists the tasks; a written task opens in Pad to be read and
+    ' corrected (kept as .cor), then its grade is typed and saved with Button_Grade.
     <Fact>
-    Public Sub StudentWork_GradingAWrittenTaskSavesSolAndDoHen()
-        Dim C = Console()
-        IxdaNo.Module1.SelectedExercise = "Ex2"
+    Public Sub StudentWork_CorrectAndGradeAWrittenTask()
         D.Write(Ann & "Ex2\Text 1.rtf", "{\rtf1 x}")
-        Ui.Run(Sub()
-                   C.Button_Access.PerformClick()
-                   C.Transition(5)
-               End Sub)
-        Assert.Equal({"Text 1"}, Ui.Run(Function() C.ListView_WrittenWork.Items.Cast(Of ListViewItem).Select(Function(i) i.Text).ToArray))
-        ' No scheme yet: one criterion line is named by clicking on it.
         D.Write(S & "teachers\Smith\sscheme.hen", String.Join(vbCrLf, Enumerable.Repeat("", 10)) & vbCrLf & "Spelling")
-        Ui.Run(Sub()
-                   C.ListView_WrittenWork.Items(0).Selected = True
-                   Raise(C.ListView_WrittenWork, "OnClick", EventArgs.Empty)
-                   C.Timer_Play_Display.Stop()
-               End Sub)
-        Assert.True(Ui.Run(Function() C.Panel_Overlay4.Visible))
+        IxdaNo.Module1.SelectedExercise = "Ex2"
+        Dim C = Console()
+        Ui.Run(Sub() C.Transition(5))
+        Assert.Equal({"Text 1"}, Ui.Run(Function() C.ListView_WrittenWork.Items.Cast(Of ListViewItem).Select(Function(i) i.Text).ToArray))
+        Dim Pad = Ui.Run(Function() IxdaNo.My.MyProject.Forms.Pad)
+        Ui.Answer("OK")
+        Ui.Run(Sub() C.BeginInvoke(Sub()
+                                       C.ListView_WrittenWork.Items(0).Selected = True
+                                       Raise(C.ListView_WrittenWork, "OnClick", EventArgs.Empty)
+                                   End Sub))
+        Threading.Thread.Sleep(3000)
+        System.Console.WriteLine("DBG " & Ui.Run(Function() C.Panel_Overlay4.Visible & " " & C.Button_DisplayText.Visible & " " & Pad.Visible & " " & Pad.Modal & " " & Ui.AnswersLeft & " " & String.Join(",", Application.OpenForms.Cast(Of Form).Select(Function(f) f.Name & ":" & f.Visible & ":" & f.Modal))))
+        Assert.True(Ui.WaitFor(Function() Pad.Modal And Pad.Visible))
         Assert.Equal("Spelling", Ui.Run(Function() C.Label1.Text))
+        Ui.Run(Sub() Pad.RichTextBox1.AppendText(" corrected"))
+        Ui.Run(Sub() System.Console.WriteLine("DBG3 " & Pad.NoConfirmation & Pad.Correction & Pad.FileToSave & Pad.Button_ClosePad.CanSelect))
+        Ui.Run(Sub() Pad.Button_ClosePad.PerformClick())
+        Threading.Thread.Sleep(3000)
+        System.Console.WriteLine("DBG2 " & D.Exists(Ann & "Ex2\Text 1.cor") & If(Failure Is Nothing, "", Failure.ToString) & Ui.Run(Function() Pad.Visible & " " & Ui.AnswersLeft & " " & String.Join(",", Application.OpenForms.Cast(Of Form).Select(Function(f) f.Name & ":" & f.Visible & ":" & f.Modal)) & String.Join(",", Ui.FindAll(Of Button)(Pad).Select(Function(b) b.Text & b.Visible))))
+        Assert.True(Ui.WaitFor(Function() Not Pad.Visible))
+        Assert.Contains("corrected", D.Read(Ann & "Ex2\Text 1.cor"))
         Ui.Run(Sub()
                    Raise(C, "OnKeyPress", New KeyPressEventArgs("1"c))
                    Raise(C, "OnKeyPress", New KeyPressEventArgs("6"c))
                End Sub)
         Assert.Equal("16", Ui.Run(Function() C.Label_Grade1.Text))
         Ui.Run(Sub() C.Button_Grade.PerformClick())
-        Dim SolLines = D.Read(Ann & "Ex2\sol.hen").Split({vbCrLf}, StringSplitOptions.None)
+        Dim SolLines = Lines(Ann & "Ex2\sol.hen")
         Assert.Equal("r,16.0", SolLines(9))
         Assert.Equal("Spelling,16,20", SolLines(10))
         Assert.Contains("Ex2,16.0", D.Read(Ann & "do.hen"))
@@ -377,7 +393,7 @@ Public Class TeacherConsoleTests
                    C.Label_Grade2.Text = Grade2
                    C.Button_Grade.PerformClick()
                End Sub)
-        Assert.Equal("r," & Mean, D.Read(Ann & "Ex2\sol.hen").Split({vbCrLf}, StringSplitOptions.None)(9))
+        Assert.Equal("r," & Mean, Lines(Ann & "Ex2\sol.hen")(9))
         Assert.Contains("Ex2," & Mean, D.Read(Ann & "do.hen"))
     End Sub
 
@@ -391,10 +407,10 @@ Public Class TeacherConsoleTests
                    C.Label_Grade1.Text = "12"
                    C.Button_Grade.PerformClick()
                End Sub)
-        Dim SolLines = D.Read(Ann & "Ex1\sol.hen").Split({vbCrLf}, StringSplitOptions.None)
+        Dim SolLines = Lines(Ann & "Ex1\sol.hen")
         Assert.Equal("26", IxdaNo.Module1.psDecrypt(SolLines(0), "X1Annie"))
         Assert.Equal("e,12.0", SolLines(19))
-        Dim DoLines = D.Read(Ann & "do.hen").Split({vbCrLf}, StringSplitOptions.None)
+        Dim DoLines = Lines(Ann & "do.hen")
         Assert.Equal("23", IxdaNo.Module1.psDecrypt(DoLines(0), "X1Annie"))
         Assert.Contains("Ex1,13.0", DoLines)
         ' A do.hen whose total was changed by hand is reported.
@@ -445,18 +461,20 @@ Public Class TeacherConsoleTests
         Assert.True(D.Exists(S & "teachers\Smith\Lesson1\Lesson1.jrd"))
     End Sub
 
-    ' Opens the console on the grading screen of the first task of Annie's exercise.
-    Private Function GradeTask(Exercise As String, Optional Recording As Boolean = False) As TC
+    ' Opens the console on the grading screen of the first task of Annie's exercise, once the task
+    ' has been read (Pad closed) or listened to.
+    Private Function GradeTask(Exercise As String, Optional Recording As Boolean = False) As IxdaNo.Teacher_Console
         IxdaNo.Module1.SelectedExercise = Exercise
+        D.Write(S & "teachers\Smith\NoShow.dat", "marker")
         Dim C = Console()
-        Ui.Run(Sub()
-                   C.Button_Access.PerformClick()
-                   C.Transition(5)
-                   Dim List As ListView = If(Recording, C.ListView_Recordings, C.ListView_WrittenWork)
-                   List.Items(0).Selected = True
-                   Raise(List, "OnClick", EventArgs.Empty)
-                   C.Timer_Play_Display.Stop()
-               End Sub)
+        Ui.Run(Sub() C.Transition(5))
+        If Not Recording Then Ui.Answer("Close")
+        Ui.Run(Sub() C.BeginInvoke(Sub()
+                                       Dim List As ListView = If(Recording, C.ListView_Recordings, C.ListView_WrittenWork)
+                                       List.Items(0).Selected = True
+                                       Raise(List, "OnClick", EventArgs.Empty)
+                                   End Sub))
+        Assert.True(Ui.WaitFor(Function() C.Panel_Overlay4.Visible And Not C.Timer_Play_Display.Enabled And Ui.AnswersLeft = 0 And Not IxdaNo.My.MyProject.Forms.Pad.Visible))
         Return C
     End Function
 

@@ -13,6 +13,12 @@ Public Module Ui
         UiThread = New Threading.Thread(Sub()
                                   Dim Holder As New Control()
                                   Dim Handle = Holder.Handle
+                                  Application.SetUnhandledExceptionMode(UnhandledExceptionMode.CatchException)
+                                  AddHandler Application.ThreadException, Sub(sender, e)
+                                                                               SyncLock Errors
+                                                                                   Errors.Add(e.Exception)
+                                                                               End SyncLock
+                                                                           End Sub
                                   Context = New WindowsFormsSynchronizationContext()
                                   Threading.SynchronizationContext.SetSynchronizationContext(Context)
                                   AnswerTimer = New System.Windows.Forms.Timer With {.Interval = 50}
@@ -26,17 +32,33 @@ Public Module Ui
         Ready.Wait()
     End Sub
 
-    ' Runs the action on the UI thread and waits for it; its exception comes back to the test.
-    Public Sub Run(action As Action)
+    ' Exceptions that reached the UI thread's message loop (from handlers and Async Subs), in order.
+    Public ReadOnly Errors As New List(Of Exception)
+
+    ' Runs the action on the UI thread and waits for it; its exception comes back to the test. When a
+    ' dialog that nobody answers holds the UI thread, the modal dialogs are closed and the test fails.
+    Public Sub Run(action As Action, Optional seconds As Double = 60)
         Start()
         Dim Failure As Exception = Nothing
-        Context.Send(Sub()
+        Dim Done As New Threading.ManualResetEventSlim
+        Context.Post(Sub()
                          Try
                              action()
                          Catch ex As Exception
                              Failure = ex
+                         Finally
+                             Done.Set()
                          End Try
                      End Sub, Nothing)
+        If Not Done.Wait(TimeSpan.FromSeconds(seconds)) Then
+            Context.Post(Sub()
+                             For Each F As Form In Application.OpenForms.Cast(Of Form).Where(Function(x) x.Modal).ToList()
+                                 F.Close()
+                             Next
+                         End Sub, Nothing)
+            Done.Wait(TimeSpan.FromSeconds(10))
+            Throw New TimeoutException("The UI thread was still busy after " & seconds & " s (a dialog left unanswered?)")
+        End If
         If Failure IsNot Nothing Then Throw New Exception("On the UI thread: " & Failure.Message, Failure)
     End Sub
 
@@ -61,6 +83,13 @@ Public Module Ui
     Public Sub Answer(caption As String, Optional typed As String = Nothing)
         SyncLock Answers
             Answers.Enqueue({caption, typed})
+        End SyncLock
+    End Sub
+
+    ' Drops the answers a test queued and no dialog took, so they don't click through the next test.
+    Public Sub ClearAnswers()
+        SyncLock Answers
+            Answers.Clear()
         End SyncLock
     End Sub
 

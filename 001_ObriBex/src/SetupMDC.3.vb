@@ -197,10 +197,9 @@ Partial Public Class SetupMDC
 
                     testy = testy.Trim
                     Dim re2() As String
-                    ' vbCrLf is a String passed where Split expects Char, so VB narrows it to its
-                    ' first character. The split happens on CR alone, each later part starts with
-                    ' LF, and the Trim below removes it.
-                    re2 = testy.Split(vbCrLf)
+                    ' Split on CR and on LF (a file written under Mono ends its lines with LF
+                    ' alone), blank lines dropped.
+                    re2 = testy.Split(vbCrLf.ToCharArray, StringSplitOptions.RemoveEmptyEntries)
                     Dim b As String
                     For a As Integer = 0 To re2.GetUpperBound(0)
                         b = re2(a)
@@ -281,8 +280,8 @@ Partial Public Class SetupMDC
             Dim KeepThis As String
             KeepThis = ReadThisFile(saverep & "start.dat", False)
             Dim re1() As String
-            ' Split uses CR only, so each entry keeps a leading LF until Trim removes it.
-            re1 = KeepThis.Split(vbCrLf)
+            ' Split on CR and on LF (a file written under Mono ends its lines with LF alone), blank lines dropped.
+            re1 = KeepThis.Split(vbCrLf.ToCharArray, StringSplitOptions.RemoveEmptyEntries)
 
             For a As Integer = 0 To re1.GetUpperBound(0)
                 UserSelectList.ListBox_UserSelect.Items.Add(re1(a).Trim)
@@ -375,9 +374,9 @@ Partial Public Class SetupMDC
 
 
                         Dim re() As String
-                        ' Split uses CR only; the Trim on each part removes the LF left at its
-                        ' start.
-                        re = Res.Split(vbCrLf)
+                        ' Split on CR and on LF (a file written under Mono ends its lines with
+                        ' LF alone), blank lines dropped.
+                        re = Res.Split(vbCrLf.ToCharArray, StringSplitOptions.RemoveEmptyEntries)
                         For a As Integer = 0 To re.GetUpperBound(0)
 
                             ListBox_Sorter.Items.Add(re(a).Trim)

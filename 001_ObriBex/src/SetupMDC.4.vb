@@ -387,9 +387,8 @@ Partial Public Class SetupMDC
         If File.Exists(saverep & "start.dat") = False Then Exit Sub
         strPath = ReadThisFile(saverep & "start.dat", False)
 
-        ' With a String argument, vbCrLf is converted to its first character, so this splits on CR
-        ' alone. The Trim removes the LF left at the start of each following line.
-        Dim st() As String = strPath.Split(vbCrLf)
+        ' Split on CR and on LF (a file written under Mono ends its lines with LF alone), blank lines dropped.
+        Dim st() As String = strPath.Split(vbCrLf.ToCharArray, StringSplitOptions.RemoveEmptyEntries)
         Dim i As Integer
         For i = 0 To st.GetUpperBound(0)
             UserSelectList.ListBox_UserSelect.Items.Add(st(i).Trim())
@@ -408,7 +407,7 @@ Partial Public Class SetupMDC
         Dim subject As String
         Dim stsave As String
         Dim stdir As String
-        Dim star() As String = (ReadThisFile(saverep & "start.dat", False)).Split(vbCrLf)
+        Dim star() As String = (ReadThisFile(saverep & "start.dat", False)).Split(vbCrLf.ToCharArray, StringSplitOptions.RemoveEmptyEntries)
         subject = ListBox_Sorter.Items.Item(0)
         Dim builder As New StringBuilder
         stdir = saverep & subject

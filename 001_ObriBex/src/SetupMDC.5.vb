@@ -86,7 +86,7 @@ Partial Public Class SetupMDC
         If File.Exists(saverep & "start.dat") Then
             Dim Classeinst As String
             Classeinst = ReadThisFile(saverep & "start.dat", False)
-            Dim classes = Classeinst.Split(New [Char]() {ControlChars.Cr})
+            Dim classes = Classeinst.Split(vbCrLf.ToCharArray, StringSplitOptions.RemoveEmptyEntries)
             Dim aClass As String
             Dim LastYear As String
             LastYear = GetLastYear()
@@ -106,7 +106,7 @@ Partial Public Class SetupMDC
             End If
 
             For Each aClass In classes
-                ' Trimming strips the LF left behind by splitting CR-LF text on CR only.
+                ' Trimming strips the spaces left around a name.
                 aClass = aClass.Trim
                 If Not Directory.Exists(saverep & aClass & "\" & CurrentYear) Then
                     Directory.CreateDirectory(saverep & aClass & "\" & CurrentYear)
@@ -343,7 +343,7 @@ Partial Public Class SetupMDC
             FilContent = ReadThisFile(saverep & "users.dat", False)
             ' Each line holds an encrypted name as its first ';'-separated field. Names are
             ' decrypted only for display.
-            Dim Lignes() = FilContent.Split(New [Char]() {ControlChars.Cr})
+            Dim Lignes() = FilContent.Split(vbCrLf.ToCharArray, StringSplitOptions.RemoveEmptyEntries)
             Dim Ligne As String
             For Each Ligne In Lignes
                 Dim li = Ligne.Trim
@@ -374,7 +374,7 @@ Partial Public Class SetupMDC
         If File.Exists(saverep & "users.dat") Then
             Dim FilContent As String
             FilContent = ReadThisFile(saverep & "users.dat", False)
-            Dim Lignes() = FilContent.Split(New [Char]() {ControlChars.Cr})
+            Dim Lignes() = FilContent.Split(vbCrLf.ToCharArray, StringSplitOptions.RemoveEmptyEntries)
             Dim NewUserDat As String
             Dim Sb As New StringBuilder()
             Dim Saveteacher As String

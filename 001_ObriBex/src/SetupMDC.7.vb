@@ -24,9 +24,8 @@ Partial Public Class SetupMDC
             Next i
             RepStr2 = RepBuild.ToString
             RepStr2 = RepStr2.Trim
-            ' Split takes only the first character of vbCrLf, so every name after the first keeps
-            ' a leading line feed; the Trim calls where RepList is used remove it.
-            RepList = RepStr2.Split(vbCrLf)
+            ' Split on CR and on LF: AppendLine ends the lines with LF alone under Mono.
+            RepList = RepStr2.Split(vbCrLf.ToCharArray, StringSplitOptions.RemoveEmptyEntries)
             ' Cleared so the school names collected above do not count as teacher names already
             ' listed.
             RepBuild.Length = 0

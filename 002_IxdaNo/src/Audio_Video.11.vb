@@ -431,6 +431,8 @@ Partial Public Class Audio_Video
 		If LastWindowState = 1 Then WindowState = FormWindowState.Maximized Else WindowState = FormWindowState.Normal
 		' The doors are closed when the form opens; OpenDoors and CloseDoors compare with this width.
 		ClosedDoorSize = LeftDoor.Width
+		' No countdown is running (the value StartPlayer and Transition(1) also set).
+		MyCountDown = -5000
 		SetButtons()
 	End Sub
 

@@ -60,7 +60,7 @@ Partial Public Class Audio_Video
             EArg = EArg.Replace("'", "\'")
         End If
         Dim res = Await Browser.EvaluateScriptAsync($"tbfunction_pgTBObjSet('sharedActions', 'getCode', ['{EArg}','{School}', null, null])")
-        Code = res.Result
+        Code = res.Result & ""
         ' Spaces and line breaks are stripped so the code fits on one line of the exercise file.
         Code = Code.Replace(" ", "")
         Code = Code.Replace(vbCr, "")

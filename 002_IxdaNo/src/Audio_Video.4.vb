@@ -231,7 +231,7 @@ Partial Public Class Audio_Video
                         ' Walks back from the end to the last backslash, counting the name length
                         ' in x. For "C:\m\song" n starts at 8, stops at 4, x = 4, so the name is
                         ' "song". x is a Byte, so a name over 255 characters overflows.
-                        Do While SourceFilePath(n) <> "\"
+                        Do While SourceFilePath(n) <> Path.DirectorySeparatorChar
                             n = n - 1
                             x = x + 1
                         Loop

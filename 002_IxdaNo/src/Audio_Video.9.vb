@@ -571,7 +571,7 @@ Partial Public Class Audio_Video
         Dim ShowUI As FileIO.UIOption
         ShowUI = FileIO.UIOption.AllDialogs
         Try
-            My.Computer.FileSystem.CopyFile(NewFileName, MediaHome, ShowUI)
+            FileIO.FileSystem.CopyFile(NewFileName, MediaHome, ShowUI)
         Catch ex As Exception
             MsgBox("Error: The file was not copied.")
             Directory.Delete(FilesHome)

@@ -637,8 +637,9 @@ Partial Public Class Images
             Audio_Video.SetToAudioOrVideo()
 
             ' An existing exercise is reloaded into the editor from HoldEx. A new one has its name
-            ' cleared instead.
-            If NewExercise = False Then
+            ' cleared instead, as has this picture exercise when no other was opened (LoadFile
+            ' cleared HoldEx), so the audio editor starts empty.
+            If NewExercise = False And HoldEx <> Nothing Then
                 Audio_Video.LoadFile(HoldEx)
             Else
                 ExName = ""

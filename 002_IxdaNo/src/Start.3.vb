@@ -181,6 +181,8 @@ Partial Public Class Start
         End Try
 InvalidDir:
         ComputerName = My.Computer.Registry.GetValue("HKEY_LOCAL_MACHINE\system\currentcontrolset\control\computername\computername", "computername", Nothing)
+        ' A registry without this Windows key (Mono) still has the computer's name.
+        If ComputerName = Nothing Then ComputerName = Environment.MachineName
 
         If ValidDate = True Then
             ShowRequest(GetText(447, 0, False), "&OK", "", "", False, 0)

@@ -55,7 +55,7 @@ Partial Class Start
                     Dim tmpListRes As String
                     tmpListRes = tmpList.ToString
                     tmpListRes = tmpListRes.Trim
-                    Dim tmpListActive() As String = tmpListRes.Split(vbCr)
+                    Dim tmpListActive() As String = tmpListRes.Split(vbCrLf.ToCharArray, StringSplitOptions.RemoveEmptyEntries)
                     tmpList.Length = 0
                     Label_Test.Text = Nothing
                     UserSelectList.ListBox_UserSelect.Items.Clear()
@@ -293,7 +293,11 @@ Partial Class Start
                 Dim WindowsList() As ManagedWinapi.Windows.SystemWindow
                 Dim VolWin As ManagedWinapi.Windows.SystemWindow = Nothing
                 Dim VLabel As String = x.GetString("Volume", "VolWindowName", Nothing)
-                Process_Win7Record.Start()
+                ' Where there is no Windows sound panel to open, the message below still says what to do.
+                Try
+                    Process_Win7Record.Start()
+                Catch Ex As Exception
+                End Try
                 Dim tmpMsg As String = GetText(31, 1, False)
                 tmpMsg = tmpMsg.Replace("$", DeviceRequired & "...")
                 tmpMsg = tmpMsg.Replace("£", VLabel)

@@ -934,8 +934,8 @@ Partial Public Class Teacher_Console
                 If ItemParts.Length > 1 Then
                     Existing = ItemParts(1).Trim
                     OriginalFolder = ItemParts(0).Trim
-                    StrAccess = saverep & Existing & "\teachers\Common_Resources\" & OriginalFolder
-                    ExFile = FileInDirectory(saverep & Existing & "\teachers\Common_Resources\" & OriginalFolder)
+                    StrAccess = saverep & Existing & "\teachers\COMMON_RESOURCES\" & OriginalFolder
+                    ExFile = FileInDirectory(saverep & Existing & "\teachers\COMMON_RESOURCES\" & OriginalFolder)
                     FoundCode = GetCode(ExFile)
                     Result = Await CheckCode(FoundCode, OriginalFolder)
                     ' Result 2 and Result 0 each refuse the item with their own message. Any

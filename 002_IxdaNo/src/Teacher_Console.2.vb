@@ -452,7 +452,7 @@ Partial Public Class Teacher_Console
 
             ' vbCrLf is turned into a single Char here (the carriage return), so each entry keeps
             ' a trailing line feed, which Trim removes.
-            Contents = Files.Split(vbCrLf)
+            Contents = Files.Split(vbLf)
 
             For k = 0 To Contents.Length - 1
                 Fichier = Contents(k).Trim
@@ -470,7 +470,7 @@ Partial Public Class Teacher_Console
             getClassList(SelectedClass)
 
             Try
-                Dim Classe() As String = Directory.GetFiles(saverep & language & "\" & CurrentYear & "\Classes\" & Contents2, "*.mdc")
+                Dim Classe() As String = Directory.GetFiles(saverep & language & "\" & CurrentYear & "\classes\" & Contents2, "*.mdc")
                 Dim Temp As String
 
                 If Not Classe.Length = 0 Then
@@ -504,7 +504,7 @@ Partial Public Class Teacher_Console
         ListBox_Perso.Items.Clear()
         Dim Fich As String = ""
 
-        Dim Dirlist() As String = Directory.GetDirectories(saverep & language & "\Teachers\" & teacher)
+        Dim Dirlist() As String = Directory.GetDirectories(saverep & language & "\teachers\" & teacher)
 
         If Dirlist.Length > 0 Then
             For k = 0 To Dirlist.Length - 1

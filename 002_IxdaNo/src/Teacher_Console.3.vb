@@ -101,7 +101,7 @@ Partial Public Class Teacher_Console
             If Ligne <> Nothing Then
                 ' Splitting on the first character of vbNewLine leaves a line feed at the start of
                 ' each following piece, so every use below trims the piece first.
-                Suivi = Ligne.Split(CType(vbNewLine, Char))
+                Suivi = Ligne.Split(CType(vbLf, Char))
             End If
 
             For a As Integer = 0 To SUDadas.Length - 1
@@ -370,7 +370,7 @@ Partial Public Class Teacher_Console
             CheckFilePerso = saverep & language & "\teachers\" & teacher & "\" & PersoName & "\" & PersoName & ".ctr"
             If File.Exists(CheckFilePerso) Then
                 Ligne = CStr(ReadThisFile(CheckFilePerso))
-                TeachCes = Ligne.Split(CType(vbNewLine, Char))
+                TeachCes = Ligne.Split(CType(vbLf, Char))
                 ' A record from another year is replaced by the current year alone, so earlier
                 ' assignment lines are dropped.
                 If TeachCes(0).Trim <> CurrentYear Then

@@ -88,7 +88,7 @@ ContinueEraseCommon:
                 ClassData = ClassData.Trim
                 ' Splitting on CR alone leaves the LF at the start of each piece, so every piece
                 ' is trimmed before use.
-                Dim breaks() As String = ClassData.Split(CChar(vbCrLf))
+                Dim breaks() As String = ClassData.Split(CChar(vbLf))
                 ' Only a .ctr whose first line is the current year and that has at least one entry
                 ' can block the deletion.
                 If breaks(0).Trim = CurrentYear And breaks.Length > 1 Then
@@ -145,7 +145,7 @@ ContinueEraseCommon:
                 If ClassData <> Nothing Then
                     ' Lines are tested untrimmed. Every line containing SelectedClass anywhere is
                     ' dropped, including names that merely contain it.
-                    Dim Breaks() As String = ClassData.Split(CChar(vbCrLf))
+                    Dim Breaks() As String = ClassData.Split(CChar(vbLf))
                     For i = 0 To Breaks.Length - 1
                         If InStr(Breaks(i), SelectedClass) = 0 Then
                             SB.AppendLine(Breaks(i).Trim)
@@ -157,7 +157,7 @@ ContinueEraseCommon:
                     ' "teacher - class" entry after it.
                     WriteThisFile(Filer, CurrentYear & vbCrLf & teacher & " - " & SelectedClass, False)
                 End If
-                Dim Other As String = saverep & language & "\" & CurrentYear & "\Classes\" & SelectedClass & "\" & resource & ".mdc"
+                Dim Other As String = saverep & language & "\" & CurrentYear & "\classes\" & SelectedClass & "\" & resource & ".mdc"
                 If File.Exists(Other) Then
                     File.SetAttributes(Other, FileAttributes.Normal)
                     File.Delete(Other)
@@ -181,7 +181,7 @@ ContinueEraseCommon:
             Dim ClassDir As String = ""
             getClassList(SelectedClass)
             ListBox_Class.Items.Clear()
-            Dim files() As String = Directory.GetFiles(saverep & language & "\" & CurrentYear & "\Classes\" & SelectedClass, "*.mdc")
+            Dim files() As String = Directory.GetFiles(saverep & language & "\" & CurrentYear & "\classes\" & SelectedClass, "*.mdc")
             ' Length is compared with Nothing, which here means 0, so nothing is listed for an
             ' empty folder.
             If files.Length <> Nothing Then
@@ -215,10 +215,10 @@ ContinueEraseCommon:
                     Next
                     ClassList = SB.ToString
                     If CBool(ClassList <> Nothing) Then
-                        ' AppendLine leaves a trailing CRLF, removed two characters at a time.
+                        ' AppendLine leaves a trailing line break (CRLF, or LF under Mono), removed a character at a time.
                         ' Example: "A" CR LF "B" CR LF becomes "A" CR LF "B".
                         While ClassList(ClassList.Length - 1) = Chr(10) Or ClassList(ClassList.Length - 1) = Chr(13)
-                            ClassList = ClassList.Substring(0, ClassList.Length - 2)
+                            ClassList = ClassList.Substring(0, ClassList.Length - 1)
                         End While
                         WriteThisFile(ClassFile, ClassList, False)
                         ListBox_Classes.SuspendLayout()

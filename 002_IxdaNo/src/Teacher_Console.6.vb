@@ -198,7 +198,7 @@ Partial Public Class Teacher_Console
         Dim LineArray2(ChunkNum) As String
         If File.Exists(SolFileName) Then
             ViewLine1 = ReadThisFile(SolFileName)
-            LineArray2 = ViewLine1.Split(vbCrLf)
+            LineArray2 = ViewLine1.Split(vbLf)
         End If
 
         ' The "r," or "e," prefix marks the line as a summary. The completeness count below
@@ -333,7 +333,7 @@ Partial Public Class Teacher_Console
             checkvalue = False
             If ViewLine1 <> Nothing Then
                 ListBox_Spare.Items.Clear()
-                LineArray2 = ViewLine1.Split(vbCrLf)
+                LineArray2 = ViewLine1.Split(vbLf)
                 ' Starts at 1 to skip the encrypted total. A line containing "name," is replaced
                 ' in place with the new grade.
                 For Counter = 1 To LineArray2.Length - 1

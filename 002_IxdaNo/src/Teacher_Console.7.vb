@@ -44,7 +44,7 @@ Partial Public Class Teacher_Console
                 If Not thecontents = Nothing Then
                     ' AppendLine writes CR+LF, so splitting on CR alone leaves a leading LF on
                     ' every later line; the Trim at write time strips it again.
-                    M = thecontents.Split(Chr(13))
+                    M = thecontents.Split(Chr(10))
                 Else
                     ReDim M(100)
                 End If

@@ -98,7 +98,7 @@ Partial Public Class Teacher_Console
                         ' Lines are split on carriage return only, so each piece after the first
                         ' keeps its line feed, and the Trim below removes it. The loop starts at
                         ' 1, so the first line is never read as a score.
-                        Dim lines = file.Split(Chr(13))
+                        Dim lines = file.Split(Chr(10))
                         Dim sbViewer As New System.Text.StringBuilder
                         Dim sbPrint As New System.Text.StringBuilder
                         Dim Txt As String = ""
@@ -300,7 +300,7 @@ Partial Public Class Teacher_Console
                     ' A student whose file reads as empty is listed by name only and left out of
                     ' the class average.
                     If file <> Nothing Then
-                        Dim lines = file.Split(Chr(13))
+                        Dim lines = file.Split(Chr(10))
                         Dim FinalResult As Double = 0
                         Dim Score As String
                         Dim NrStudentExercices As Integer = 0

@@ -69,7 +69,7 @@ Partial Public Class Teacher_Console
         If Content = Nothing Then
             SolLines = New String() {}
         Else
-            SolLines = Content.Split(vbCr)
+            SolLines = Content.Split(vbLf)
         End If
 
         ' Written task k has its summary on line k*10-1; recordings follow the written tasks.
@@ -87,7 +87,7 @@ Partial Public Class Teacher_Console
         ' do.hen lines are "exercise,grade" after the encrypted total on line 0.
         Content = ReadThisFile(saverep & language & "\" & CurrentYear & "\classes\" & SelectedClass & "\" & Student & "\do.hen")
         If Content <> Nothing Then
-            DoLines = Content.Split(vbCr)
+            DoLines = Content.Split(vbLf)
             For k As Integer = 1 To DoLines.Length - 1
                 If DoLines(k).Trim.StartsWith(SelectedExercise & ",") Then
                     Label_Grade.Text = DoLines(k).Trim.Substring(SelectedExercise.Length + 1).Replace(".", TheSeparator)
@@ -189,7 +189,7 @@ Partial Public Class Teacher_Console
         If Content = Nothing Then
             SolLines = New String() {}
         Else
-            SolLines = Content.Split(vbCr)
+            SolLines = Content.Split(vbLf)
         End If
         For Line As Integer = Summary + 1 To Summary + 9
             If Line > SolLines.Length - 1 Then Exit For
@@ -204,7 +204,7 @@ Partial Public Class Teacher_Console
             ' The fullest page of the scheme whose criteria are all written.
             Content = ReadThisFile(SchemeFile)
             If Content <> Nothing Then
-                SchemeLines = Content.Split(vbCr)
+                SchemeLines = Content.Split(vbLf)
                 For Lines As Integer = 9 To 1 Step -1
                     Dim Complete As Boolean = True
                     For k As Integer = 1 To Lines

@@ -35,15 +35,18 @@ Partial Public Class WebTool
     End Sub
 
     ''' <summary>
-    ''' Waits for the page, then gives the cursor back and plays the sound Images handed over: the
-    ''' untimed phase through Images.SoundPlayer, a timed one through Images.SoundPlayer2, whose
-    ''' handlers go on with the lesson.
+    ''' Waits for the page, then gives back the cursor and the controls held back while it loads,
+    ''' and plays the sound Images handed over: the untimed phase through Images.SoundPlayer, a
+    ''' timed one through Images.SoundPlayer2, whose handlers go on with the lesson.
     ''' </summary>
     Private Sub Timer_Progress_Tick(sender As Object, e As EventArgs) Handles Timer_Progress.Tick
         If Not PageLoaded Then Exit Sub
         Timer_Progress.Stop()
         PageLoaded = False
         Images.Cursor = Cursors.Default
+        ' DisplayPicture holds the full-screen button and the item settings back while the page loads.
+        Images.Button_DisplayPage.Enabled = True
+        Exploitation.Enabled = True
         If FileToPlay <> Nothing Then
             PlayStarted = True
             If IsLimited Then Images.StartSoundPlayer2(FileToPlay) Else Images.StartSoundPlayer(FileToPlay)
