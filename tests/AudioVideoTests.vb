@@ -40,6 +40,14 @@ Public Class AudioVideoTests
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
+        ' Answers a failed test left queued go to empty dialogs, not to the next test's.
+        Do While Ui.AnswersLeft() > 0
+            Ui.Run(Sub()
+                       Using Spare As New Form
+                           Spare.ShowDialog()
+                       End Using
+                   End Sub)
+        Loop
         Ui.Run(Sub()
                    IxdaNo.Module1.Transitioning = True
                    For Each F As Form In Application.OpenForms.Cast(Of Form).ToList()
@@ -120,6 +128,8 @@ Public Class AudioVideoTests
                    Raise(AV.Button_ChangePos, "OnMouseUp", New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0))
                End Sub)
         Assert.True(Ui.WaitFor(Function() AV.MyPlayer.playState = WMPLib.WMPPlayState.wmppsPaused))
+        ' The media waits at the marker (Lesson: 40 s over 657 px from x 70).
+        Assert.InRange(Ui.Run(Function() AV.MyPlayer.Ctlcontrols.currentPosition), (X - 70) * 40 / 657 - 0.1, (X - 70) * 40 / 657 + 0.5)
     End Sub
 
     ' Clicks a button from the UI loop, so that the test goes on while the modal dialog it opens is
@@ -129,7 +139,7 @@ Public Class AudioVideoTests
                                                           For Each A In Answers
                                                               Ui.Answer(A)
                                                           Next
-                                                          Target().PerformClick()
+                                                          Raise(Target(), "OnClick", EventArgs.Empty)
                                                       End Sub)))
     End Sub
 
@@ -451,6 +461,9 @@ Public Class AudioVideoTests
         Assert.True(Ui.WaitFor(Function() File.Exists(Jrd), 20))
         Assert.True(File.Exists(Path.Combine(D.Root, "ENGLISH/teachers/Smith/Song/Song.wav")))
         Assert.Equal({"audio", "Song", "30000"}, File.ReadAllLines(Jrd).Skip(1).Take(3))
+        ' The editor then waits for the teacher (no writing task, no countdown).
+        Threading.Thread.Sleep(1000)
+        Ui.Run(Sub() Assert.True(AV.Visible AndAlso AV.Button_Play.Enabled AndAlso AV.MyPlayer.playState <> WMPLib.WMPPlayState.wmppsPlaying))
     End Sub
 
     <Fact>

@@ -165,7 +165,13 @@ Public Class ImagesTests
 
     <Fact>
     Public Sub NewExerciseMakesAnEmptyExerciseFile()
-        Dim F = Editor()
+        Lay()
+        ' The console's new picture exercise opens the editor empty and uncovered.
+        Dim F = Ui.Run(Function()
+                           IxdaNo.My.MyProject.Forms.Teacher_Console.NewExercise(1)
+                           Return IxdaNo.My.MyProject.Forms.Images
+                       End Function)
+        Ui.Run(Sub() Assert.True(F.Visible And Not F.FrontDoor.Visible))
         Ui.Answer("OK", "Birds")
         Ui.Run(Sub() F.Button_New.PerformClick())
         Dim NewFile = Path.Combine(D.Root, "ENGLISH/teachers/T1/Birds/Birds.jrd")

@@ -16,7 +16,7 @@ Public Class SetupTests
     Private WithEvents Replier As Timer
     ' Application.Exit (gate, refused licence, close checks) must not end the tests' own message
     ' loop: this form refuses it.
-    Private ReadOnly Keeper As New Form
+    Private Keeper As Form
     Private S As ObriBex.SetupMDC
 
     Public Sub New()
@@ -30,8 +30,9 @@ Public Class SetupTests
         IxdaNo.Module1.GetCurrentYear(8)
         Settings(D.Root & "\")
         PutBeside("MWA_vol.ini", "[Volume]" & vbCrLf & "InputVol=60")
-        AddHandler Keeper.FormClosing, Sub(o, e) e.Cancel = e.CloseReason = CloseReason.ApplicationExitCall
         Ui.Run(Sub()
+                   Keeper = New Form
+                   AddHandler Keeper.FormClosing, Sub(o, e) e.Cancel = e.CloseReason = CloseReason.ApplicationExitCall
                    Keeper.Show()
                    Replier = New Timer With {.Interval = 40}
                    Replier.Start()

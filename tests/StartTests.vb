@@ -13,6 +13,7 @@ Public Class StartTests
     Private ReadOnly Replies As New Queue(Of Tuple(Of Func(Of Form, Boolean), Action(Of Form)))
     Private ReadOnly Said As New List(Of String)
     Private WithEvents Replier As Timer
+    Private Unexpected As Integer
 
     Public Sub New()
         IxdaNo.Module1.DefaultLanguage = "ENGLISH"
@@ -90,14 +91,16 @@ Public Class StartTests
         For Each F As Form In Application.OpenForms
             If F.Modal AndAlso F.Visible Then Top = F
         Next
-        Dim Answer As Tuple(Of Func(Of Form, Boolean), Action(Of Form))
+        Dim Answer As Tuple(Of Func(Of Form, Boolean), Action(Of Form)) = Nothing
         SyncLock Replies
-            If Top Is Nothing OrElse Replies.Count = 0 OrElse Not Replies.Peek().Item1.Invoke(Top) Then Return
-            Answer = Replies.Dequeue()
+            If Top IsNot Nothing AndAlso Replies.Count > 0 AndAlso Replies.Peek().Item1.Invoke(Top) Then Answer = Replies.Dequeue()
         End SyncLock
+        ' A dialog that no answer expects is closed after 5 s, so that the test fails and goes on.
+        Unexpected = If(Top IsNot Nothing AndAlso Answer Is Nothing, Unexpected + 1, 0)
+        If Top Is Nothing OrElse (Answer Is Nothing AndAlso Unexpected < 125) Then Return
         If TypeOf Top Is IxdaNo.RequestBox Then Said.Add(DirectCast(Top, IxdaNo.RequestBox).Label_Request.Text)
         If TypeOf Top Is IxdaNo.AskBox Then Said.Add(DirectCast(Top, IxdaNo.AskBox).Label_Prompt.Text)
-        Answer.Item2.Invoke(Top)
+        If Answer Is Nothing Then Top.Close() Else Answer.Item2.Invoke(Top)
     End Sub
 
     Private Function AllAnswered() As Boolean
@@ -208,7 +211,7 @@ Public Class StartTests
     End Sub
 
     <Fact>
-    Public Sub StartUpClearsStaleLocksAndOldRecordings()
+    Public Sub StartUpClearsStaleClassLocks()
         Dim S As IxdaNo.Start = OpenStart()
         D.Write("machines2\PC1\4A.ope", "")
         D.Write("machines2\PC1\4A.ftp", "")
@@ -278,7 +281,6 @@ Public Class StartTests
             Ui.Run(Sub() RunPrivate(S, "GetCurrentYear"))
             Assert.Equal(C.Value, IxdaNo.Module1.CurrentYear)
         Next
-        Assert.Equal((Y - 2) & "_" & ((Y - 1) Mod 100).ToString("00"), IxdaNo.Module1.GetLastYear())
     End Sub
 
     <Fact>

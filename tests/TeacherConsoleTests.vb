@@ -72,6 +72,8 @@ Public Class TeacherConsoleTests
                        .Exercise_Viewer = Nothing
                        .Teacher_Viewer = Nothing
                        .Pad = Nothing
+                       .Volume_Controls = Nothing
+                       .Help = Nothing
                    End With
                End Sub)
         D.Dispose()
@@ -348,15 +350,13 @@ Public Class TeacherConsoleTests
                                        C.ListView_WrittenWork.Items(0).Selected = True
                                        Raise(C.ListView_WrittenWork, "OnClick", EventArgs.Empty)
                                    End Sub))
-        Threading.Thread.Sleep(3000)
-        System.Console.WriteLine("DBG " & Ui.Run(Function() C.Panel_Overlay4.Visible & " " & C.Button_DisplayText.Visible & " " & Pad.Visible & " " & Pad.Modal & " " & Ui.AnswersLeft & " " & String.Join(",", Application.OpenForms.Cast(Of Form).Select(Function(f) f.Name & ":" & f.Visible & ":" & f.Modal))))
         Assert.True(Ui.WaitFor(Function() Pad.Modal And Pad.Visible))
         Assert.Equal("Spelling", Ui.Run(Function() C.Label1.Text))
-        Ui.Run(Sub() Pad.RichTextBox1.AppendText(" corrected"))
-        Ui.Run(Sub() System.Console.WriteLine("DBG3 " & Pad.NoConfirmation & Pad.Correction & Pad.FileToSave & Pad.Button_ClosePad.CanSelect))
-        Ui.Run(Sub() Pad.Button_ClosePad.PerformClick())
-        Threading.Thread.Sleep(3000)
-        System.Console.WriteLine("DBG2 " & D.Exists(Ann & "Ex2\Text 1.cor") & If(Failure Is Nothing, "", Failure.ToString) & Ui.Run(Function() Pad.Visible & " " & Ui.AnswersLeft & " " & String.Join(",", Application.OpenForms.Cast(Of Form).Select(Function(f) f.Name & ":" & f.Visible & ":" & f.Modal)) & String.Join(",", Ui.FindAll(Of Button)(Pad).Select(Function(b) b.Text & b.Visible))))
+        Ui.Run(Sub()
+                   Pad.RichTextBox1.AppendText(" corrected")
+                   Pad.RichTextBox1.Modified = True
+               End Sub)
+        Ui.Answer("Close")
         Assert.True(Ui.WaitFor(Function() Not Pad.Visible))
         Assert.Contains("corrected", D.Read(Ann & "Ex2\Text 1.cor"))
         Ui.Run(Sub()
@@ -370,6 +370,103 @@ Public Class TeacherConsoleTests
         Assert.Equal("Spelling,16,20", SolLines(10))
         Assert.Contains("Ex2,16.0", D.Read(Ann & "do.hen"))
         Assert.True(Ui.Run(Function() C.Panel_Overlay3.Visible And C.ListView_WrittenWork.Items(0).SubItems(1).Text = "16.0"))
+    End Sub
+
+    ' A recording plays as soon as its task is opened; the waiting message goes once it plays, and
+    ' going back stops it.
+    <Fact>
+    Public Sub Listening_PlaysTheRecordingOfTheTask()
+        D.Write(S & "teachers\Smith\rscheme.hen", String.Join(vbCrLf, Enumerable.Repeat("", 10)) & vbCrLf & "Accent")
+        Dim C = GradeTask("Ex1", True)
+        Assert.EndsWith("Ex1\Recording 1.mp3", Ui.Run(Function() C.SoundPlayer.URL))
+        Assert.True(Ui.WaitFor(Function() Not C.Label_ShowMessage.Visible))
+        Ui.Run(Sub() C.Button_Back4.PerformClick())
+        Assert.True(Ui.Run(Function() C.Panel_Overlay3.Visible And C.SoundPlayer.URL = "" And Not C.SoundPlayer.Visible))
+    End Sub
+
+    ' The arrows beside a grade step it by one point up to the line's maximum, and back down.
+    <Fact>
+    Public Sub Counters_StepTheGradeWithinItsMaximum()
+        D.Write(S & "teachers\Smith\rscheme.hen", String.Join(vbCrLf, Enumerable.Repeat("", 10)) & vbCrLf & "Accent")
+        Dim C = GradeTask("Ex1", True)
+        Dim Press = Sub(B As Control) Raise(B, "OnMouseDown", New MouseEventArgs(MouseButtons.Left, 1, 1, 1, 0))
+        Ui.Run(Sub()
+                   C.Label_Grade1.Text = "19"
+                   Press(C.Button_CounterUp1)
+                   Press(C.Button_CounterUp1)
+               End Sub)
+        Assert.Equal("20", Ui.Run(Function() C.Label_Grade1.Text))
+        Ui.Run(Sub() Press(C.Button_CounterDown1))
+        Assert.Equal("19", Ui.Run(Function() C.Label_Grade1.Text))
+    End Sub
+
+    ' A click on a criterion renames it in the teacher's scheme; a click on its maximum changes it
+    ' and saves the task's grades on the new scale.
+    <Fact>
+    Public Sub Scheme_RenameACriterionAndChangeItsMaximum()
+        D.Write(S & "teachers\Smith\rscheme.hen", String.Join(vbCrLf, Enumerable.Repeat("", 10)) & vbCrLf & "Accent" & vbCrLf)
+        Dim C = GradeTask("Ex1", True)
+        Ui.Answer("OK", "Fluency")
+        Ui.Run(Sub() Raise(C.Label1, "OnClick", EventArgs.Empty))
+        Assert.Equal("Fluency", Lines(S & "teachers\Smith\rscheme.hen")(10))
+        Ui.Run(Sub() C.Label_Grade1.Text = "5")
+        Ui.Answer("OK", "10")
+        Ui.Run(Sub() Raise(C.Label_Total1, "OnClick", EventArgs.Empty))
+        Assert.Equal("e,10.0", Lines(Ann & "Ex1\sol.hen")(19))
+        Assert.Equal("Fluency,5,10", Lines(Ann & "Ex1\sol.hen")(20))
+    End Sub
+
+    <Fact>
+    Public Sub Volume_ShowsTheVolumeWindowOverTheConsole()
+        Dim C = Console(False)
+        Ui.Run(Sub() Raise(C.Button_Volume, "OnClick", EventArgs.Empty))
+        Assert.True(Ui.Run(Function() IxdaNo.My.MyProject.Forms.Volume_Controls.Visible And IxdaNo.My.MyProject.Forms.Volume_Controls.Owner Is C))
+    End Sub
+
+    ' The help shows the English section of the console's help text; the grading screen's help
+    ' shows the number pad.
+    <Fact>
+    Public Sub Help_ShowsTheSectionOfTheUsersLanguage()
+        Dim C = Console(False)
+        Dim Help = Ui.Run(Function() IxdaNo.My.MyProject.Forms.Help)
+        Ui.Run(Sub() C.BeginInvoke(Sub() C.Button_Help.PerformClick()))
+        Threading.Thread.Sleep(2000)
+        System.Console.WriteLine("DBG " & Ui.Run(Function() C.Button_Help.CanSelect & " " & String.Join(",", Application.OpenForms.Cast(Of Form).Select(Function(f) f.Name & ":" & f.Visible & ":" & f.Modal & ":" & (f Is Help)))))
+        Assert.True(Ui.WaitFor(Function() Help.Visible))
+        Assert.Equal(Ui.Run(Function() C.TextBox_Help1.Text.Split("§"c)(1)), Ui.Run(Function() Help.Label_Txt.Text))
+        Ui.Answer("OK")
+        Assert.True(Ui.WaitFor(Function() Not Help.Visible))
+        Ui.Run(Sub() C.BeginInvoke(Sub() Raise(C.Button_Help3, "OnClick", EventArgs.Empty)))
+        Assert.True(Ui.WaitFor(Function() Help.Visible And Help.Panel_NumberPad.Visible))
+        Ui.Answer("OK")
+        Assert.True(Ui.WaitFor(Function() Not Help.Visible))
+    End Sub
+
+    <Fact>
+    Public Sub HoverTips_ShowTheButtonsInstructions()
+        Dim C = Console(False)
+        Ui.Run(Sub() Raise(C.Button_Access, "OnMouseEnter", EventArgs.Empty))
+        Assert.Equal(IxdaNo.Module1.GetText(5, 1, False), Ui.Run(Function() If(C.Instructions.Visible, C.Instructions.Text, "")))
+        Ui.Run(Sub() Raise(C.Button_Access, "OnMouseLeave", EventArgs.Empty))
+        Assert.False(Ui.Run(Function() C.Instructions.Visible))
+    End Sub
+
+    ' No USB drive can be had here: work out, grades in, exercises to the USB drive and the personal
+    ' edition download stop at the drive check with their message, and nothing is copied.
+    <Fact>
+    Public Sub UsbJobs_StopWithoutADrive()
+        Dim C = Console(False)
+        Dim No As String = IxdaNo.Module1.GetText(180, 0, False)
+        Ui.Answer(No) : Ui.Answer("OK")
+        Ui.Run(Sub() Raise(C.Button_WorkOut, "OnClick", EventArgs.Empty))
+        Ui.Answer("OK")
+        Ui.Run(Sub() Raise(C.Button_GradesIn, "OnClick", EventArgs.Empty))
+        Ui.Answer("=>USB") : Ui.Answer(No) : Ui.Answer("OK")
+        Ui.Run(Sub() Raise(C.Button_Exercises, "OnClick", EventArgs.Empty))
+        Ui.Answer("Win 8, Win 10") : Ui.Answer(No) : Ui.Answer("OK")
+        Ui.Run(Sub() Raise(C.Button_Edition, "OnClick", EventArgs.Empty))
+        Assert.Equal(0, Ui.AnswersLeft)
+        Assert.False(Ui.Run(Function() C.Busy))
     End Sub
 
     ' --- Rules the jobs rest on ---

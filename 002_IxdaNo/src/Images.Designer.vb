@@ -220,6 +220,7 @@ Partial Class Images
         Me.FrontDoor.TabIndex = 0
         Me.FrontDoor.TabStop = False
         Me.FrontDoor.UseVisualStyleBackColor = False
+        Me.FrontDoor.Visible = False
         '
         'Instructions
         '
@@ -598,7 +599,7 @@ Partial Class Images
         Me.PhaseDisplay.BackColor = System.Drawing.Color.Transparent
         Me.PhaseDisplay.Font = New System.Drawing.Font("Georgia", 15.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.PhaseDisplay.ForeColor = System.Drawing.Color.White
-        Me.PhaseDisplay.Location = New System.Drawing.Point(260, 280)
+        Me.PhaseDisplay.Location = New System.Drawing.Point(60, 280)
         Me.PhaseDisplay.Name = "PhaseDisplay"
         Me.PhaseDisplay.TabIndex = 23
         Me.PhaseDisplay.Visible = False
@@ -620,7 +621,7 @@ Partial Class Images
         Me.DoorCoverRight.BackColor = System.Drawing.Color.FromArgb(CType(CType(96, Byte), Integer), CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer))
         Me.DoorCoverRight.Enabled = False
         Me.DoorCoverRight.FlatStyle = System.Windows.Forms.FlatStyle.Flat
-        Me.DoorCoverRight.Location = New System.Drawing.Point(701, 60)
+        Me.DoorCoverRight.Location = New System.Drawing.Point(371, 60)
         Me.DoorCoverRight.Name = "DoorCoverRight"
         Me.DoorCoverRight.Size = New System.Drawing.Size(20, 480)
         Me.DoorCoverRight.TabIndex = 25
@@ -634,7 +635,7 @@ Partial Class Images
         Me.LeftDoor.FlatStyle = System.Windows.Forms.FlatStyle.Flat
         Me.LeftDoor.Location = New System.Drawing.Point(41, 60)
         Me.LeftDoor.Name = "LeftDoor"
-        Me.LeftDoor.Size = New System.Drawing.Size(330, 480)
+        Me.LeftDoor.Size = New System.Drawing.Size(165, 480)
         Me.LeftDoor.TabIndex = 26
         Me.LeftDoor.TabStop = False
         Me.LeftDoor.UseVisualStyleBackColor = False
@@ -645,9 +646,9 @@ Partial Class Images
         Me.RightDoor.BackColor = System.Drawing.Color.FromArgb(CType(CType(128, Byte), Integer), CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer))
         Me.RightDoor.FlatAppearance.BorderSize = 0
         Me.RightDoor.FlatStyle = System.Windows.Forms.FlatStyle.Flat
-        Me.RightDoor.Location = New System.Drawing.Point(371, 60)
+        Me.RightDoor.Location = New System.Drawing.Point(206, 60)
         Me.RightDoor.Name = "RightDoor"
-        Me.RightDoor.Size = New System.Drawing.Size(330, 480)
+        Me.RightDoor.Size = New System.Drawing.Size(165, 480)
         Me.RightDoor.TabIndex = 27
         Me.RightDoor.TabStop = False
         Me.RightDoor.UseVisualStyleBackColor = False

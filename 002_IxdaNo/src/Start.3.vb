@@ -555,8 +555,9 @@ InvalidDir:
         Timer_Label_Click.Stop()
 
         Me.Opacity = 0
-        Me.Hide()
+        ' Set while the form is still shown: Mono maps a hidden form again when this changes.
         Me.ShowInTaskbar = False
+        Me.Hide()
         Call Reset()
         Timer_HideDoor.Start()
 

@@ -283,7 +283,7 @@ Partial Class Start
 
     Private Sub CheckInput()
         Dim AudioDev As String
-        Dim x As New IniFile(Application.StartupPath & "\MWA_Vol.ini")
+        Dim x As New IniFile(Application.StartupPath & "\MWA_vol.ini")
         DeviceRequired = x.GetString("Volume", "DeviceMic", Nothing)
         WaveIn = New NAudio.Wave.WaveIn
         AudioDev = NAudio.Wave.WaveIn.GetCapabilities(0).ProductName

@@ -540,7 +540,8 @@ Partial Public Class Teacher_Console
             Pad.Opacity = 1
             Pad.Visible = False
             If Not ShownAgain Then
-                Pad.Show()
+                ' Pad is not shown before the hint: under Mono a form shown, hidden and then shown
+                ' modally stays disabled and cannot be closed.
 
                 FileName = saverep & language & "\teachers\" & teacher & "\NoShow.dat"
 
