@@ -56,6 +56,7 @@ Public Class AudioVideoTests
                    With IxdaNo.My.MyProject.Forms
                        .MoveObjects = Nothing
                        .ShowActions = Nothing
+                       .Pad = Nothing
                        .UserSelectList = Nothing
                        .Audio_Video = Nothing
                        .Teacher_Console = Nothing
@@ -121,8 +122,14 @@ Public Class AudioVideoTests
         Return IxdaNo.Module1.GetText(Id, Table, False)
     End Function
 
-    ' Drags the marker to x (what Button_ChangePos' MouseMove does), then lets it go.
+    ' Drags the marker to x (what Button_ChangePos' MouseMove does) while the media is paused, then
+    ' lets it go.
     Private Shared Sub DragMarkerTo(X As Integer)
+        If Ui.Run(Function() AV.MyPlayer.playState = WMPLib.WMPPlayState.wmppsStopped) Then
+            Ui.Run(Sub() AV.Button_Play.PerformClick())
+            Assert.True(Ui.WaitFor(Function() AV.Button_Pause.Enabled))
+            Ui.Run(Sub() AV.Button_Pause.PerformClick())
+        End If
         Ui.Run(Sub()
                    AV.Marker.Left = X
                    Raise(AV.Button_ChangePos, "OnMouseUp", New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0))
@@ -306,6 +313,23 @@ Public Class AudioVideoTests
         Ui.Run(Sub() AV.Button_StopRecord.PerformClick())
         Assert.True(Ui.WaitFor(Function() AV.Panel_Player.Visible, 20))
         Assert.NotEmpty(Directory.GetFiles(Path.Combine(D.Root, "machines2/PC1"), "*.mp3"))
+    End Sub
+
+    <Fact>
+    Public Sub PreviewAnnouncesTheTaskAndTimedWritingCountsDown()
+        ' Display type 1; a text from 1 s, then a writing task of 6 s at 1.5 s.
+        Dim Quick = Lesson.Take(24).Concat({"1000,1,Write¤ please,500,", "1500,5,1,6000,", "#Objects"}).ToArray()
+        Quick(6) = "1" : Quick(17) = "2"
+        Open(Quick)
+        Ui.Run(Sub() AV.Button_Test.PerformClick())
+        Ui.Run(Sub() AV.Button_Start1.PerformClick())
+        Assert.True(Ui.WaitFor(Function() AV.Panel_ShowTask.Visible AndAlso AV.Label_ShowTask.Text = T(115)))
+        ' Test again: back to the start; once more, and the real run.
+        Ui.Run(Sub() AV.Button_Test.PerformClick())
+        Ui.Run(Sub() AV.Button_Test.PerformClick())
+        Ui.Run(Sub() AV.Button_Start2.PerformClick())
+        Assert.True(Ui.WaitFor(Function() AV.Writing_Counter.Visible AndAlso AV.Writing_Counter.Text = "0:06" AndAlso IxdaNo.My.MyProject.Forms.Pad.Visible))
+        Assert.True(Ui.WaitFor(Function() Not IxdaNo.My.MyProject.Forms.Pad.Visible AndAlso AV.MyPlayer.playState = WMPLib.WMPPlayState.wmppsPlaying, 12))
     End Sub
 
     <Fact>

@@ -427,11 +427,9 @@ Public Class TeacherConsoleTests
     ' shows the number pad.
     <Fact>
     Public Sub Help_ShowsTheSectionOfTheUsersLanguage()
-        Dim C = Console(False)
+        Dim C = Console()
         Dim Help = Ui.Run(Function() IxdaNo.My.MyProject.Forms.Help)
         Ui.Run(Sub() C.BeginInvoke(Sub() C.Button_Help.PerformClick()))
-        Threading.Thread.Sleep(2000)
-        System.Console.WriteLine("DBG " & Ui.Run(Function() C.Button_Help.CanSelect & " " & String.Join(",", Application.OpenForms.Cast(Of Form).Select(Function(f) f.Name & ":" & f.Visible & ":" & f.Modal & ":" & (f Is Help)))))
         Assert.True(Ui.WaitFor(Function() Help.Visible))
         Assert.Equal(Ui.Run(Function() C.TextBox_Help1.Text.Split("§"c)(1)), Ui.Run(Function() Help.Label_Txt.Text))
         Ui.Answer("OK")
