@@ -1,8 +1,9 @@
 ' Stand-in for the Windows Media Player ActiveX control (AxWMPLib.AxWindowsMediaPlayer and WMPLib).
 ' There is no media renderer here: the control plays nothing aloud and shows nothing, but it keeps
-' the player's state. Setting URL loads the media and starts it (as WMP's autoStart does); while
-' playing, the position advances with the clock, and at the end of the media the player reports
-' MediaEnded and then Stopped (media of unknown length plays until stopped). The duration of a WAV or MP3 file is read with NAudio.Core's readers.
+' the player's state. Setting URL opens the media (its length is known after a moment, as with WMP)
+' and starts it (as WMP's autoStart does); while playing, the position advances with the clock, and
+' at the end of the media the player reports MediaEnded and then Stopped (media of unknown length
+' plays until stopped). The length of a WAV or MP3 file is read with NAudio.Core.
 
 Namespace WMPLib
 
@@ -37,9 +38,11 @@ Namespace WMPLib
     Public Class IWMPMedia
         Private ReadOnly Attributes As New List(Of KeyValuePair(Of String, String))
 
-        Friend Sub New(url As String, duration As Double)
+        ' While the player is still opening the media, only its address is known.
+        Friend Sub New(url As String, duration As Double, Optional opening As Boolean = False)
             Me.duration = duration
             Attributes.Add(New KeyValuePair(Of String, String)("SourceURL", url))
+            If opening Then Return
             Attributes.Add(New KeyValuePair(Of String, String)("Duration", duration.ToString(Globalization.CultureInfo.InvariantCulture)))
             If IO.File.Exists(url) Then
                 Attributes.Add(New KeyValuePair(Of String, String)("FileSize", New IO.FileInfo(url).Length.ToString()))
@@ -113,6 +116,8 @@ Namespace AxWMPLib
         Private _url As String = ""
         Private _state As WMPLib.WMPPlayState = WMPLib.WMPPlayState.wmppsUndefined
         Private _media As WMPLib.IWMPMedia
+        Private _opening As WMPLib.IWMPMedia
+        Private ReadOnly Opening As New Diagnostics.Stopwatch
         Private PositionAtStart As Double
         Private ReadOnly Clock As New Diagnostics.Stopwatch
         Private WithEvents EndCheck As New Timer With {.Interval = 50}
@@ -134,6 +139,8 @@ Namespace AxWMPLib
                 StopPlaying()
                 _url = If(value, "")
                 _media = If(_url = "", Nothing, New WMPLib.IWMPMedia(_url, ReadDuration(_url)))
+                _opening = If(_url = "", Nothing, New WMPLib.IWMPMedia(_url, 0, True))
+                Opening.Restart()
                 If _media IsNot Nothing Then Play()
             End Set
         End Property
@@ -144,8 +151,11 @@ Namespace AxWMPLib
             End Get
         End Property
 
+        ' As WMP does, the player opens the media in the background: for a moment after URL is set the
+        ' media has no length yet.
         Public ReadOnly Property currentMedia As WMPLib.IWMPMedia
             Get
+                If Opening.ElapsedMilliseconds < 150 Then Return _opening
                 Return _media
             End Get
         End Property
@@ -162,7 +172,6 @@ Namespace AxWMPLib
 
         Friend Sub Play()
             If _media Is Nothing OrElse _state = WMPLib.WMPPlayState.wmppsPlaying Then Return
-            If _state = WMPLib.WMPPlayState.wmppsStopped OrElse _state = WMPLib.WMPPlayState.wmppsMediaEnded Then Position = 0
             SetState(WMPLib.WMPPlayState.wmppsTransitioning)
             Clock.Start()
             EndCheck.Start()
@@ -208,9 +217,15 @@ Namespace AxWMPLib
                             Return Reader.TotalTime.TotalSeconds
                         End Using
                     Case ".mp3"
-                        Using Reader As New Mp3FileReaderBase(path, Function(format) Nothing)
-                            Return Reader.TotalTime.TotalSeconds
+                        Dim Total As Double
+                        Using Stream As IO.FileStream = IO.File.OpenRead(path)
+                            Dim Frame As Mp3Frame = Mp3Frame.LoadFromStream(Stream)
+                            Do While Frame IsNot Nothing
+                                Total += Frame.SampleCount / Frame.SampleRate
+                                Frame = Mp3Frame.LoadFromStream(Stream)
+                            Loop
                         End Using
+                        Return Total
                 End Select
             Catch ex As Exception
             End Try
