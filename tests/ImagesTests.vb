@@ -2,8 +2,6 @@
 ' Each test lays out an exercise as the console leaves it (language, teacher, data folder) and opens
 ' it in the editor, behind the access-code check; the jobs are driven through Images' own controls.
 
-Imports System.Reflection
-
 Public Class ImagesTests
     Implements IDisposable
 
@@ -252,7 +250,7 @@ Public Class ImagesTests
     ' Phase timing: a timed phase counts its seconds plus 2, one less when its sound plays first
     ' (the counter then starts when the sound ends); observe, record (the light comes on), write
     ' (the pad opens), then the round ends.
-    <Fact(Skip:="Waits for the player stand-in to give MP3 files their length (stubs/WMPLib.vb, asked of the lead in requests.txt)")>
+    <Fact>
     Public Sub ExercisePhasesCountTheirTimes()
         Dim F = Editor("dog.png,30¤20,,5,4,3,The dog.,Say dog.,Write dog.")
         Dim Wav = Path.Combine(D.Root, "s.wav")
