@@ -158,6 +158,59 @@ Public Class TeacherConsoleTests
         Threading.Thread.Sleep(1500)
     End Sub
 
+    ' The file dialog that is open (or opens) gets this file: its name typed in the name box, then Open.
+    Private Shared Sub ChooseFile(Name As String)
+        Dim Box As ComboBox = Nothing
+        Assert.True(Ui.WaitFor(Function()
+                                   Dim F = Application.OpenForms.Cast(Of Form).LastOrDefault(Function(x) x.Modal And x.Visible)
+                                   Box = If(F Is Nothing, Nothing, Ui.FindAll(Of ComboBox)(F).FirstOrDefault(Function(b) b.DropDownStyle = ComboBoxStyle.DropDown))
+                                   Return Box IsNot Nothing
+                               End Function))
+        Ui.Run(Sub()
+                   Box.Text = Name
+                   Ui.FindAll(Of Button)(Box.FindForm).First(Function(b) b.Text = "Open").PerformClick()
+               End Sub)
+    End Sub
+
+    ' The modal dialog of this kind, once it is up.
+    Private Shared Function Dialog(Of T As Form)() As T
+        Dim Found As T = Nothing
+        Assert.True(Ui.WaitFor(Function()
+                                   Found = Application.OpenForms.OfType(Of T).LastOrDefault(Function(f) f.Visible And f.Modal)
+                                   Return Found IsNot Nothing
+                               End Function))
+        Return Found
+    End Function
+
+    Private Shared Sub SetField(C As IxdaNo.Teacher_Console, Name As String, Value As Object)
+        GetType(IxdaNo.Teacher_Console).GetField(Name, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).SetValue(C, Value)
+    End Sub
+
+    ' The scripts the console asked the page of the access-code checks to run.
+    Private Function Scripts(C As IxdaNo.Teacher_Console) As String
+        Return Ui.Run(Function() String.Join(" ", C.Panel_Browser.Controls.OfType(Of CefSharp.WinForms.ChromiumWebBrowser).First.ScriptsAsked))
+    End Function
+
+    ' The console on a teacher whose Documents folder is Docs in the data folder.
+    Private Function ConsoleWithDocs() As IxdaNo.Teacher_Console
+        Dim C = Console(False)
+        Directory.CreateDirectory(Full("Docs"))
+        SetField(C, "PersoFolder", Full("Docs"))
+        PageReady(C)
+        Return C
+    End Function
+
+    ' Behind the access-code check, as it leaves things when it lets the exercises through: the
+    ' worker's entries and task set, and the worker started as the console starts it.
+    Private Shared Sub Behind(C As IxdaNo.Teacher_Console, Task As Byte, ParamArray Entries() As String)
+        SetField(C, "Classes", Entries)
+        SetField(C, "TaskNo", Task)
+        Ui.Run(Sub()
+                   C.Busy = True
+                   GetType(IxdaNo.Teacher_Console).GetMethod("StartWorker", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(C, Nothing)
+               End Sub)
+    End Sub
+
     ' --- Jobs ---
 
     <Fact>
@@ -332,6 +385,118 @@ Public Class TeacherConsoleTests
         Assert.True(Ui.Run(Function() IxdaNo.My.MyProject.Forms.Audio_Video.Visible))
         Assert.False(IxdaNo.Module1.IsVideo)
         Ui.Run(Sub() IxdaNo.My.MyProject.Forms.Audio_Video = Nothing)
+    End Sub
+
+    <Fact>
+    Public Sub Media_CopiesTheChosenFileIntoTheCommonLibrary()
+        Dim C = Console(False)
+        D.Write("in\Song.mp3", "x")
+        Ui.Answer("Audio")
+        Ui.Run(Sub() C.BeginInvoke(Sub() C.Button_Resources.PerformClick()))
+        ChooseFile(Full("in\Song.mp3"))
+        Assert.True(Ui.WaitFor(Function() C.Cursor = Cursors.Default))
+        Assert.True(D.Exists(S & "teachers\COMMON_RESOURCES\media_audio\Song.mp3"))
+    End Sub
+
+    ' Export lists the common exercises of every subject; each is checked before it goes, and with
+    ' the check refusing nothing is left in Documents. The school's address file is written there.
+    <Fact>
+    Public Sub Export_StopsAtTheAccessCodeAndAddressFileIsWritten()
+        Dim C = ConsoleWithDocs()
+        Ui.Answer("Export")
+        Ui.Run(Sub() C.BeginInvoke(Sub() C.Button_Import_Export.PerformClick()))
+        Dim L = Dialog(Of IxdaNo.UserSelectList)()
+        Dialog(Of IxdaNo.RequestBox)()
+        Ui.Answer("OK")
+        Assert.True(Ui.WaitFor(Function() Ui.AnswersLeft = 0))
+        Ui.Answer("OK") : Ui.Answer("OK") : Ui.Answer("OK")
+        Ui.Run(Sub()
+                   L.ListBox_UserSelect.SelectedIndex = 1
+                   L.Close()
+               End Sub)
+        Assert.True(Ui.WaitFor(Function() Ui.AnswersLeft = 0 And Not Application.OpenForms.OfType(Of IxdaNo.RequestBox).Any))
+        Assert.Contains("'Shared1',null,'School'", Scripts(C))
+        Assert.Empty(Directory.GetFileSystemEntries(Full("Docs")))
+        Ui.Answer("Import") : Ui.Answer("Address (adr)") : Ui.Answer("OK")
+        Ui.Run(Sub() C.Button_Import_Export.PerformClick())
+        Assert.Equal("School", D.Read("Docs\Branelio-Address_Files\School.adr"))
+    End Sub
+
+    ' A zip is unpacked into Documents\Imports-<date>, whose exercises are then offered for import;
+    ' the access-code check refuses them here, so none reaches the common exercises.
+    <Fact>
+    Public Sub ImportZip_UnpacksItThenStopsAtTheAccessCode()
+        Dim C = ConsoleWithDocs()
+        D.Write("in\English\Shared9\Shared9.jrd", Jrd("Shared9", "Jones"))
+        Using Z As New Ionic.Zip.ZipFile
+            Z.AddDirectory(Full("in"))
+            Z.Save(Full("Ex.zip"))
+        End Using
+        Ui.Answer("Import") : Ui.Answer("zip")
+        Ui.Run(Sub() C.BeginInvoke(Sub() C.Button_Import_Export.PerformClick()))
+        ChooseFile(Full("Ex.zip"))
+        Ui.Answer("OK") : Ui.Answer("No") : Ui.Answer("All") : Ui.Answer("OK") : Ui.Answer("OK")
+        Assert.True(Ui.WaitFor(Function() Ui.AnswersLeft = 0 And Not C.Busy))
+        Assert.True(D.Exists("Docs\Imports-" & Date.Now.ToString("yyyy-MM-dd") & "\English\Shared9\Shared9.jrd"))
+        Assert.Contains("'Shared9',null,'School'", Scripts(C))
+        Assert.False(D.Exists(S & "teachers\COMMON_RESOURCES\Shared9"))
+    End Sub
+
+    ' A folder holding one exercise: its name is asked about, then the check refuses it.
+    <Fact>
+    Public Sub ImportFolder_OfOneExerciseStopsAtTheAccessCode()
+        Dim C = ConsoleWithDocs()
+        D.Write("in\English\Shared9\Shared9.jrd", Jrd("Shared9", "Jones"))
+        IxdaNo.Module1.OpenPersoFolder = Full("in\English\Shared9")
+        Ui.Answer("Import") : Ui.Answer("Exercises") : Ui.Answer("All") : Ui.Answer("OK") : Ui.Answer("Yes") : Ui.Answer("OK")
+        Ui.Run(Sub() C.BeginInvoke(Sub() C.Button_Import_Export.PerformClick()))
+        Assert.True(Ui.WaitFor(Function() Ui.AnswersLeft = 0 And Not Application.OpenForms.OfType(Of IxdaNo.RequestBox).Any))
+        Assert.Contains("'Shared9',null,'School'", Scripts(C))
+        Assert.False(D.Exists(S & "teachers\COMMON_RESOURCES\Shared9"))
+    End Sub
+
+    ' Behind the check, the worker copies the exercises to export into a staging folder, the
+    ' completion points their files at this school, and a second pass zips them into Documents.
+    <Fact>
+    Public Sub ExportWorker_CopiesAndZipsTheCheckedExercises()
+        Dim C = ConsoleWithDocs()
+        Dim Dist As String = Full("Docs") & "\Dist"
+        Directory.CreateDirectory(Dist)
+        IxdaNo.Module1.NewFileName = Dist & ";Dist.zip"
+        Ui.Answer("OK")
+        Behind(C, 8, Full(S & "teachers\COMMON_RESOURCES\Shared1") & ";" & Dist & "_Temp" & ChrW(164) & "\English\Shared1;Shared1")
+        Assert.True(Ui.WaitFor(Function() Not C.Busy And Ui.AnswersLeft = 0))
+        Assert.False(Directory.Exists(Dist & "_Temp" & ChrW(164)))
+        Using Z = Ionic.Zip.ZipFile.Read(Full("Docs\Dist\Dist.zip")), Jrd As New MemoryStream
+            Z("English/Shared1/Shared1.jrd").Extract(Jrd)
+            Assert.Contains("English,School\Shared1\Shared1.mp3", Text.Encoding.UTF8.GetString(Jrd.ToArray))
+        End Using
+    End Sub
+
+    ' Behind the check, the worker copies the exercises to import into the common exercises; the
+    ' completion shows the import report and offers to delete the source folder.
+    <Fact>
+    Public Sub ImportWorker_BringsTheCheckedExercisesIn()
+        Dim C = Console(False)
+        D.Write("in\English\Shared9\Shared9.jrd", Jrd("Shared9", "Jones"))
+        SetField(C, "CaseNo", CByte(2))
+        SetField(C, "FolderToDelete", Full("in\English\Shared9"))
+        Ui.Run(Sub() IxdaNo.My.MyProject.Forms.Exercise_Viewer.ListView_Exercises2.Items.Add(New ListViewItem({"Shared9", "English", "Yes", "School"})))
+        Ui.Answer("Close") : Ui.Answer("Yes")
+        Behind(C, 7, "English;" & Full("in\English\Shared9") & ";Shared9")
+        Assert.True(Ui.WaitFor(Function() Not C.Busy And Ui.AnswersLeft = 0))
+        Assert.True(D.Exists(S & "teachers\COMMON_RESOURCES\Shared9\Shared9.jrd"))
+        Assert.Contains("Shared9", Items(C.ListBox_Common))
+        Assert.False(D.Exists("in\English\Shared9"))
+    End Sub
+
+    ' The grading schemes shipped beside the program (Headings, copied to the teacher by Start)
+    ' give the grading lines of a task never graded.
+    <Fact>
+    Public Sub ShippedSchemes_GiveTheGradingLines()
+        File.Copy(Path.Combine(Application.StartupPath, "Headings", "rschemeEN.hen"), Full(S & "teachers\Smith\rscheme.hen"))
+        Dim C = GradeTask("Ex1", True)
+        Assert.Equal({"Pronunciation", "Fluency", "Intonation"}, Ui.Run(Function() {C.Label1.Text, C.Label2.Text, C.Label3.Text}))
     End Sub
 
     ' The student's exercise screen lists the tasks; a written task opens in Pad to be read and

@@ -58,7 +58,7 @@ Partial Public Class Teacher_Console
         Dim MyList As String
         MyList = FolderBrowserDialog1.SelectedPath
         Dim LineIndex As Byte
-        Dim Path() As String = MyList.Split("\")
+        Dim Path() As String = MyList.Split("\"c, IO.Path.DirectorySeparatorChar)
         LineIndex = Path.Length
         LineIndex = LineIndex - 1
         Return Path(LineIndex)

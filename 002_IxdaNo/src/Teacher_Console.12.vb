@@ -407,7 +407,7 @@ Partial Public Class Teacher_Console
                     ' Only the last two path segments are shown. For example,
                     ' "D:\Imp\English\Ex1" gives "English\Ex1". The path needs at least two
                     ' segments.
-                    PathParts = FolderToDelete.Split("\"c)
+                    PathParts = FolderToDelete.Split("\"c, Path.DirectorySeparatorChar)
                     PartNo = PathParts.Length
                     PartNo -= 1
                     StrFound = PathParts(PartNo - 1) & "\" & PathParts(PartNo)
@@ -468,7 +468,7 @@ Partial Public Class Teacher_Console
                 ' "C:\A\B" gives CountDown 1, then Substring(0, 4), which is "C:\A". The path
                 ' must contain a backslash.
                 CountChar = AddedFolder.Length - 1
-                While AddedFolder(CountChar) <> "\"
+                While AddedFolder(CountChar) <> Path.DirectorySeparatorChar
                     CountDown += 1
                     CountChar -= 1
                 End While
@@ -1047,7 +1047,7 @@ Partial Public Class Teacher_Console
             DialogUsed(0) = True
             ' The folder of the chosen zip becomes the current directory. Once DialogUsed(0)
             ' is set, the dialog reopens there.
-            Environment.CurrentDirectory = OpenFileDialog3.FileName.Substring(0, OpenFileDialog3.FileName.LastIndexOf("\"))
+            Environment.CurrentDirectory = OpenFileDialog3.FileName.Substring(0, OpenFileDialog3.FileName.LastIndexOf(Path.DirectorySeparatorChar))
             ImportName = GetText(556, 1, False) & "-" & StartDate.Year & "-" & TodayMonth & "-" & TodayDay
             ' A name that is still taken after the added space is passed to NewName.
             If Directory.Exists(PersoFolder & "\" & ImportName) Then

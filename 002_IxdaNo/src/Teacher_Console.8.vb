@@ -400,7 +400,7 @@ Partial Public Class Teacher_Console
                     Answer = Path.GetFileName(OpenFileDialog1.FileNames(loop1))
                     ' The file keeps its own name in the chosen media folder. DoNothing means a
                     ' cancel in the copy dialog does not throw.
-                    My.Computer.FileSystem.CopyFile(OpenFileDialog1.FileNames(loop1), Copy & "\" & Answer, Search, UICancelOption.DoNothing) ' Originalfilename, Newfilename
+                    FileIO.FileSystem.CopyFile(OpenFileDialog1.FileNames(loop1), Copy & "\" & Answer, Search, UICancelOption.DoNothing) ' Originalfilename, Newfilename
                 Next
             End If
             Button_Resources.Cursor = Cursors.Hand
