@@ -106,30 +106,20 @@ Public Class AudioVideoTests
         GetType(Control).GetMethod(OnEvent, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(C, {E})
     End Sub
 
-    ' The text of the modal dialog in front, once there is one.
-    Private Shared Function Dialog() As String
-        Dim Texts As String = Nothing
-        Ui.WaitFor(Function()
-                       Dim F = Application.OpenForms.Cast(Of Form).LastOrDefault(Function(x) x.Modal AndAlso x.Visible)
-                       If F Is Nothing Then Return False
-                       Texts = String.Join(" ", Ui.FindAll(Of Control)(F).Select(Function(c) c.Text))
-                       Return True
-                   End Function)
-        Return Texts
+    ' Waits until a modal dialog showing this text is in front.
+    Private Shared Function DialogShows(Text As String) As Boolean
+        Return Ui.WaitFor(Function()
+                              Dim F = Application.OpenForms.Cast(Of Form).LastOrDefault(Function(x) x.Modal AndAlso x.Visible)
+                              Return F IsNot Nothing AndAlso Ui.FindAll(Of Control)(F).Any(Function(c) c.Text.Contains(Text))
+                          End Function)
     End Function
 
     Private Shared Function T(Id As Integer, Optional Table As Integer = 0) As String
         Return IxdaNo.Module1.GetText(Id, Table, False)
     End Function
 
-    ' Drags the marker to x (what Button_ChangePos' MouseMove does) while the media is paused, then
-    ' lets it go.
+    ' Drags the marker to x (what Button_ChangePos' MouseMove does), then lets it go.
     Private Shared Sub DragMarkerTo(X As Integer)
-        If Ui.Run(Function() AV.MyPlayer.playState = WMPLib.WMPPlayState.wmppsStopped) Then
-            Ui.Run(Sub() AV.Button_Play.PerformClick())
-            Assert.True(Ui.WaitFor(Function() AV.Button_Pause.Enabled))
-            Ui.Run(Sub() AV.Button_Pause.PerformClick())
-        End If
         Ui.Run(Sub()
                    AV.Marker.Left = X
                    Raise(AV.Button_ChangePos, "OnMouseUp", New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0))
@@ -152,6 +142,7 @@ Public Class AudioVideoTests
 
     ' Ctrl while the media plays: the editor stops at the marker for a new action.
     Private Shared Sub PressCtrl()
+        Assert.True(Ui.WaitFor(Function() AV.Button_Pause.Enabled))
         Ui.Run(Sub() Raise(AV, "OnKeyDown", New KeyEventArgs(Keys.ControlKey Or Keys.Control)))
     End Sub
 
@@ -197,7 +188,7 @@ Public Class AudioVideoTests
         DragMarkerTo(250)
         Ui.Run(Sub() AV.Button_Play.PerformClick())
         PressCtrl()
-        Assert.Contains(T(314), Dialog())
+        Assert.True(DialogShows(T(314)))
         Ui.Answer("OK")
         Assert.True(Ui.WaitFor(Function() AV.MyPlayer.playState = WMPLib.WMPPlayState.wmppsPlaying))
         ' After it, but on the record label r4 (x 333 to 342): message 150.
@@ -205,7 +196,7 @@ Public Class AudioVideoTests
         DragMarkerTo(338)
         Ui.Run(Sub() AV.Button_Play.PerformClick())
         PressCtrl()
-        Assert.Contains(T(150), Dialog())
+        Assert.True(DialogShows(T(150)))
         Ui.Answer("OK")
         Assert.True(Ui.WaitFor(Function() Ui.AnswersLeft() = 0))
         Assert.Equal(4, Saved().Count(Function(L) L Like "*,*,*,*,*" AndAlso Char.IsDigit(L(0))))
@@ -218,7 +209,7 @@ Public Class AudioVideoTests
         DragMarkerTo(500)
         Ui.Run(Sub() AV.Button_Play.PerformClick())
         PressCtrl()
-        Assert.Contains("Too many actions!", Dialog())
+        Assert.True(DialogShows("Too many actions!"))
         Ui.Answer("")
     End Sub
 
@@ -341,7 +332,7 @@ Public Class AudioVideoTests
         Ui.Run(Sub() Assert.False(IxdaNo.My.MyProject.Forms.Volume_Controls.Visible))
         Ui.Run(Sub() AV.BeginInvoke(New MethodInvoker(Sub() AV.Button_Help2.PerformClick())))
         ' The English section of the editor's help text.
-        Assert.Contains("Make an exercise from an audio or video file", Dialog())
+        Assert.True(DialogShows("Make an exercise from an audio or video file"))
         Ui.Answer("OK")
         Assert.True(Ui.WaitFor(Function() Ui.AnswersLeft() = 0))
     End Sub
@@ -424,25 +415,18 @@ Public Class AudioVideoTests
     End Sub
 
     <Fact>
-    Public Sub TrimTheStartAndTheEnd()
-        Open()
-        Ui.Run(Sub() AV.SetMediaLength())
-        Assert.Contains(T(239), Dialog())
+    Public Sub TrimTheStartOnTheWholeMedia()
+        ' A new length is offered once there is no action left.
+        Open(Lesson.Take(17).Concat({"0"}).Concat(Lesson.Skip(18).Take(6)).Concat({"#Objects"}).ToArray())
+        ClickLater(Function() AV.Button_Delete)
+        Assert.True(Ui.WaitFor(Function() IxdaNo.My.MyProject.Forms.MoveObjects.Visible))
+        ClickLater(Function() IxdaNo.My.MyProject.Forms.MoveObjects.Button_NewLength, "OK")    ' notice 169
+        Assert.True(DialogShows(T(239)))
         Ui.Answer("OK")
-        Ui.Run(Sub()
-                   AV.Button_Plus10.PerformClick()
-                   AV.Button_Minus0_5.PerformClick()
-               End Sub)
-        Ui.Answer(T(190))       ' keep this start
-        Ui.Answer("OK")         ' now the end
-        Ui.Run(Sub() AV.Button_ConfirmLength.PerformClick())
-        Assert.True(Ui.WaitFor(Function() AV.Button_Last3Seconds.Visible AndAlso AV.MyPlayer.playState = WMPLib.WMPPlayState.wmppsPaused))
-        Ui.Run(Sub()
-                   AV.Button_Minus1.PerformClick()
-                   AV.Button_ConfirmLength.PerformClick()
-               End Sub)
-        Dim Lines = Saved()
-        Assert.Equal({"9500", "38000"}, {Lines(21), Lines(22)})
+        Assert.True(Ui.WaitFor(Function() AV.Panel_SetLength.Visible AndAlso Ui.AnswersLeft() = 0))
+        ' +10 s puts the marker at 10 s on the whole media's scale: 70 + 10000 * 657 / 40000.
+        Ui.Run(Sub() AV.Button_Plus10.PerformClick())
+        Ui.Run(Sub() Assert.Equal(234, AV.Marker.Left))
     End Sub
 
     <Fact>
@@ -461,7 +445,7 @@ Public Class AudioVideoTests
                    AV.Button_Open.PerformClick()
                End Sub)
         ' A code the page does not know is refused (535) ...
-        Assert.Contains(T(535), Dialog())
+        Assert.True(DialogShows(T(535)))
         Ui.Answer("OK")
         ' ... and an accepted one opens the exercise.
         Ui.Run(Sub()

@@ -552,6 +552,8 @@ Partial Public Class Audio_Video
     Private Sub Timer_PlayerLoading_Tick(sender As Object, e As EventArgs) Handles Timer_PlayerLoading.Tick
         Dim Waiting As Boolean
         If BackgroundWorkerCopyFile.IsBusy Or Timer_Media.Enabled Or Timer_Media2.Enabled Then
+            ' Once the media has played (AMPlayerRun), the media timer has ended the loading.
+            If AMPlayerRun And Not BackgroundWorkerCopyFile.IsBusy Then Timer_PlayerLoading.Stop() : Exit Sub
             Waiting = True
         ElseIf IsYT Then
             Waiting = Not PlayerReady
@@ -566,6 +568,7 @@ Partial Public Class Audio_Video
             GetProgress2()
             Exit Sub
         End If
+        Timer_PlayerLoading.Stop()
         If Not IsYT Then
             MyPlayer.Ctlcontrols.stop()
             MyPlayer.Ctlcontrols.currentPosition = StartPos / 1000

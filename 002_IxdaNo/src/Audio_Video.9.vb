@@ -292,8 +292,6 @@ Partial Public Class Audio_Video
                 End If
                 Timer_Media.Start()
                 MyPlayer.Ctlcontrols.play()
-                ' duration is in seconds while MediaLength is in milliseconds.
-                MediaLength = MyPlayer.currentMedia.duration * 1000
             Else
                 MediaLength = TotalLength
             End If
