@@ -27,8 +27,6 @@ Public Class StartTests
         IxdaNo.Module1.ShutDown = False
         D.Write("grade.dat", "1")
         ' What the installer puts beside the program.
-        PutBeside("Recording_only\Recording only.jrd", "COMMON_RESOURCES\Recording only\Micro.jpg")
-        PutBeside("Recording_only\Micro.jpg", "")
         PutBeside("Headings\rschemeEN.hen", "Pronunciation")
         PutBeside("Headings\sschemeEN.hen", "Spelling")
         PutBeside("MWA_vol.ini", "[Volume]" & vbCrLf & "InputVol=60" & vbCrLf & "DeviceMic=Microphone" & vbCrLf & "VolWindowName=Sound")
