@@ -49,7 +49,7 @@ Partial Public Class SetupMDC
                 Exercise_Viewer.Label_ComputerList.Text = Nothing
             End If
 
-            If File.Exists(saverep & "Mediac.dat") Then
+            If File.Exists(saverep & "mediac.dat") Then
                 Exercise_Viewer.Label_Password.Text = "ü"
             Else
                 Exercise_Viewer.Label_Password.Text = Nothing
