@@ -1,8 +1,13 @@
 #!/usr/bin/env bash
-# Builds both programs and the tests, then runs the tests under Mono and Xvfb.
-set -euo pipefail
+# Builds both programs and the tests, then runs the tests under Mono and Xvfb, one runner a test
+# class (each screen's tests start in a program of their own, as the program starts).
+set -uo pipefail
 cd "$(dirname "$0")"
 export MONO_IOMAP=all
-dotnet build tests/tests.vbproj -nologo -v q
+dotnet build tests/tests.vbproj -nologo -v q || exit 1
 cd tests/bin/Debug/net48
-xvfb-run -a mono xunit.console.exe tests.dll -noshadow -parallel none
+status=0
+for f in ../../../*Tests.vb; do
+  xvfb-run -a mono xunit.console.exe tests.dll -noshadow -parallel none -class "Tests.$(basename "$f" .vb)" || status=1
+done
+exit $status

@@ -42,7 +42,12 @@ Public Class SetupTests
     Public Sub Dispose() Implements IDisposable.Dispose
         Ui.Run(Sub()
                    Replier.Dispose()
-                   If S IsNot Nothing Then S.InstallAborted = True
+                   If S IsNot Nothing Then
+                       S.InstallAborted = True
+                       ' A form the gate closed in its Load keeps its start-up timer: it must not tick into the next test.
+                       S.Timer_StartUp.Stop()
+                       S.Dispose()
+                   End If
                    With ObriBex.My.MyProject.Forms
                        .UserSelectList = Nothing
                        .Exercise_Viewer = Nothing
@@ -231,7 +236,7 @@ Public Class SetupTests
         Assert.Equal("Clavier", New IxdaNo.Module1.IniFile(D.Root & "\internet.ini").GetString("Settings", "Key", Nothing))
     End Sub
 
-    <Fact(Skip:="Passes alone; in a full run the update prompt does not come within 20 s (order-dependent, cause not found yet)")>
+    <Fact>
     Public Sub UpdateCheckOffersTheNewRelease()
         PutBeside("update.ini", "[Release]" & vbCrLf & "CurrentNo=1.0")
         ' A local proxy answers the update host: the release list ends with 2.0.
@@ -267,7 +272,7 @@ Public Class SetupTests
 
     ' --- J4, J5: common folder, master station, admin password -----------------------------------
 
-    <Fact(Skip:="Passes alone; in a full run the start-up tick that OpenSetup waits for does not come after the install-path gate test (order-dependent, cause not found yet)")>
+    <Fact>
     Public Sub CommonFolderAndMasterStationAreSaved()
         Settings(Nothing)
         Reply("Not now")

@@ -410,6 +410,7 @@ Public Class TeacherConsoleTests
         Ui.Answer("OK")
         Assert.True(Ui.WaitFor(Function() Ui.AnswersLeft = 0))
         Ui.Answer("OK") : Ui.Answer("OK") : Ui.Answer("OK")
+        Assert.True(Ui.WaitFor(Function() L.ListBox_UserSelect.Items.Count > 1))
         Ui.Run(Sub()
                    L.ListBox_UserSelect.SelectedIndex = 1
                    L.Close()
@@ -590,7 +591,7 @@ Public Class TeacherConsoleTests
 
     ' The help shows the English section of the console's help text; the grading screen's help
     ' shows the number pad.
-    <Fact(Skip:="Passes with the console tests alone; in a full run the Help box does not come up or close as awaited (order-dependent, cause not found yet)")>
+    <Fact>
     Public Sub Help_ShowsTheSectionOfTheUsersLanguage()
         Dim C = Console()
         Dim Help = Ui.Run(Function() IxdaNo.My.MyProject.Forms.Help)
