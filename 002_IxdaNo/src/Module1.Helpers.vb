@@ -22,16 +22,8 @@ Partial Public Module Module1
                                 Optional ByVal Mode As Integer = 0) As String
         Using Box As New RequestBox
             Box.SetUp(Msg, B1, B2, B3, Check)
-            If Mode = 2 Then
-                Box.TopMost = True
-                Box.StartPosition = FormStartPosition.CenterScreen
-                Box.ShowDialog()
-            ElseIf Form.ActiveForm IsNot Nothing AndAlso Not Form.ActiveForm.InvokeRequired Then
-                Box.ShowDialog(Form.ActiveForm)
-            Else
-                Box.StartPosition = FormStartPosition.CenterScreen
-                Box.ShowDialog()
-            End If
+            Box.TopMost = (Mode = 2)
+            ShowBox(Box)
             Return Box.Reply
         End Using
     End Function
@@ -46,15 +38,21 @@ Partial Public Module Module1
                             Optional ByVal Flag4 As Boolean = False, Optional ByVal IsPassword As Boolean = False) As String
         Using Box As New AskBox
             Box.SetUp(Prompt, CancelText, DefaultText, IsPassword)
-            If Form.ActiveForm IsNot Nothing AndAlso Not Form.ActiveForm.InvokeRequired Then
-                Box.ShowDialog(Form.ActiveForm)
-            Else
-                Box.StartPosition = FormStartPosition.CenterScreen
-                Box.ShowDialog()
-            End If
+            ShowBox(Box)
             Return Box.Reply
         End Using
     End Function
+
+    ' Shows a dialog box modally over the active form, or centred on the screen when there is none
+    ' or the box stays on top (ShowRequest's mode 2).
+    Private Sub ShowBox(ByVal Box As Form)
+        If Not Box.TopMost AndAlso Form.ActiveForm IsNot Nothing AndAlso Not Form.ActiveForm.InvokeRequired Then
+            Box.ShowDialog(Form.ActiveForm)
+        Else
+            Box.StartPosition = FormStartPosition.CenterScreen
+            Box.ShowDialog()
+        End If
+    End Sub
 
     ''' <summary>
     ''' A wait cursor for as long as the object lives (Using New HourGlass() ... End Using).

@@ -65,12 +65,7 @@ Partial Public Class Teacher_Console
         Written = TaskFiles(ExFolder, "*.rtf")
         Recorded = TaskFiles(ExFolder, "*.mp3")
 
-        Content = ReadThisFile(ExFolder & "\sol.hen")
-        If Content = Nothing Then
-            SolLines = New String() {}
-        Else
-            SolLines = Content.Split(vbLf)
-        End If
+        SolLines = SolHenLines(ExFolder)
 
         ' Written task k has its summary on line k*10-1; recordings follow the written tasks.
         For k As Integer = 0 To Written.Length - 1
@@ -185,12 +180,7 @@ Partial Public Class Teacher_Console
         End If
 
         ExFolder = saverep & language & "\" & CurrentYear & "\classes\" & SelectedClass & "\" & Student & "\" & SelectedExercise
-        Content = ReadThisFile(ExFolder & "\sol.hen")
-        If Content = Nothing Then
-            SolLines = New String() {}
-        Else
-            SolLines = Content.Split(vbLf)
-        End If
+        SolLines = SolHenLines(ExFolder)
         For Line As Integer = Summary + 1 To Summary + 9
             If Line > SolLines.Length - 1 Then Exit For
             If SolLines(Line).Trim <> Nothing Then
@@ -392,5 +382,14 @@ Partial Public Class Teacher_Console
     End Sub
 
 #End Region
+
+    ''' <summary>
+    ''' The lines of the sol.hen file in an exercise folder; none when the file is missing or empty.
+    ''' </summary>
+    Private Function SolHenLines(ByVal ExFolder As String) As String()
+        Dim Content As String = ReadThisFile(ExFolder & "\sol.hen")
+        If Content = Nothing Then Return New String() {}
+        Return Content.Split(vbLf)
+    End Function
 
 End Class
