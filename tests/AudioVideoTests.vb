@@ -1,4 +1,4 @@
-' Tests of the audio/video editor and player (Audio_Video, with MoveObjects, ShowActions and the
+﻿' Tests of the audio/video editor and player (Audio_Video, with MoveObjects, ShowActions and the
 ' recording helpers of Module1). Each test lays out an audio exercise as the console leaves it
 ' (subject, teacher, data folder, the exercise accepted by the access-code check) and drives the
 ' editor through its own buttons; the stand-in player plays nothing aloud but keeps its position.
@@ -211,6 +211,7 @@ Public Class AudioVideoTests
         PressCtrl()
         Assert.True(DialogShows("Too many actions!"))
         Ui.Answer("")
+        Assert.True(Ui.WaitFor(Function() Ui.AnswersLeft() = 0))
     End Sub
 
     ' ---- Jobs ----

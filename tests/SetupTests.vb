@@ -1,4 +1,4 @@
-' Tests of the setup program (ObriBex, main form SetupMDC): each job through the handler the form
+﻿' Tests of the setup program (ObriBex, main form SetupMDC): each job through the handler the form
 ' joins it to. SetupMDC_Load holds the install-path gate, the EULA flag and the licence/trial check,
 ' which no test passes: past them, the tests take SetupMDC_Load off the Load event and set what it
 ' leaves behind (OpenSetup). The forms are the default instances (ObriBex.My.MyProject.Forms).
@@ -193,6 +193,17 @@ Public Class SetupTests
         Assert.Equal(2, Said.Count)
         Assert.True(CBool(S.GetType().GetField("FirstTime", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(S)))
         Assert.True(Ui.Run(Function() ObriBex.My.MyProject.Forms.RecordingHelp.Visible))
+    End Sub
+
+    <Fact>
+    Public Sub StartUpClosesWhenTheFolderIsGone()
+        Settings(D.Root & "\gone\")
+        Reply("OK")     ' 74: the folder is no longer there
+        Reply("Yes")    ' 154, the first close check the missing folder fails: quit anyway
+        OpenSetup()
+        Assert.Contains("no longer where it was", Said(0))
+        Assert.Equal(2, Said.Count)
+        Assert.False(Ui.Run(Function() S.Visible))
     End Sub
 
     <Fact>
@@ -523,6 +534,33 @@ Public Class SetupTests
         Reply("OK")
         Ui.Run(Sub() S.Button_DeleteCode.PerformClick())
         Assert.False(D.Exists("users.dat"))
+    End Sub
+
+    ' --- J14: the licence key file ---------------------------------------------------------------
+
+    <Fact>
+    Public Sub NewKeyFileReplacesTheOldOneAndCloses()
+        D.Write("branelio.cle", "old")
+        File.SetAttributes(D.Root & "/branelio.cle", FileAttributes.ReadOnly)
+        D.Write("in/new.cle", "new")
+        D.Write("month1.dat", "9") : D.Write("grade.dat", "1")     ' set up: the close checks pass
+        ' The dialog opens on Documents (a Windows 8 library is no folder here).
+        IxdaNo.Module1.WinVerNo = 7
+        OpenSetup()
+        ' Mono's file dialog, once its file-name box is up: the name typed into it, then Open.
+        SyncLock Replies
+            Replies.Enqueue(Tuple.Create(Of Func(Of Form, Boolean), Action(Of Form))(
+                Function(f) f.Visible AndAlso Ui.FindAll(Of ComboBox)(f).Any(Function(b) b.Visible AndAlso b.DropDownStyle = ComboBoxStyle.DropDown),
+                Sub(f)
+                    Ui.FindAll(Of ComboBox)(f).First(Function(b) b.DropDownStyle = ComboBoxStyle.DropDown).Text = D.Root & "/in/new.cle"
+                    Ui.FindAll(Of Button)(f).First(Function(b) b.Text = "Open").PerformClick()
+                End Sub))
+        End SyncLock
+        Reply("OK")     ' 82: thanks for the licence
+        Ui.Run(Sub() S.Button_NewKey.PerformClick())
+        Assert.Equal("new", D.Read("branelio.cle"))
+        Assert.True(File.GetAttributes(D.Root & "/branelio.cle").HasFlag(FileAttributes.ReadOnly))
+        Assert.False(Ui.Run(Function() S.Visible))
     End Sub
 
     <Fact>

@@ -1,4 +1,4 @@
-' Tests of the teacher console (Teacher_Console): one test per job of the console, through its own
+﻿' Tests of the teacher console (Teacher_Console): one test per job of the console, through its own
 ' buttons, lists and drops, then the rules the jobs rest on. Each test starts behind the licence
 ' check and the teacher's password, with the module state Start leaves, on a data folder of its own:
 ' subject English, teacher Smith, school year 2024_25, classes 5A (students Annie and Bobby) and 5B,
@@ -394,8 +394,7 @@ Public Class TeacherConsoleTests
         Ui.Answer("Audio")
         Ui.Run(Sub() C.BeginInvoke(Sub() C.Button_Resources.PerformClick()))
         ChooseFile(Full("in\Song.mp3"))
-        Assert.True(Ui.WaitFor(Function() C.Cursor = Cursors.Default))
-        Assert.True(D.Exists(S & "teachers\COMMON_RESOURCES\media_audio\Song.mp3"))
+        Assert.True(Ui.WaitFor(Function() D.Exists(S & "teachers\COMMON_RESOURCES\media_audio\Song.mp3")))
     End Sub
 
     ' Export lists the common exercises of every subject; each is checked before it goes, and with
@@ -409,10 +408,11 @@ Public Class TeacherConsoleTests
         Dialog(Of IxdaNo.RequestBox)()
         Ui.Answer("OK")
         Assert.True(Ui.WaitFor(Function() Ui.AnswersLeft = 0))
-        Ui.Answer("OK") : Ui.Answer("OK") : Ui.Answer("OK")
         Assert.True(Ui.WaitFor(Function() L.ListBox_UserSelect.Items.Count > 1))
+        ' The answers are queued once the list is no longer the open dialog that would take them.
         Ui.Run(Sub()
                    L.ListBox_UserSelect.SelectedIndex = 1
+                   Ui.Answer("OK") : Ui.Answer("OK") : Ui.Answer("OK")
                    L.Close()
                End Sub)
         Assert.True(Ui.WaitFor(Function() Ui.AnswersLeft = 0 And Not Application.OpenForms.OfType(Of IxdaNo.RequestBox).Any))

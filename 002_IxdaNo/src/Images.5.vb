@@ -708,10 +708,10 @@ Partial Public Class Images
 #Region "Volume Controls"
 
 
-    Private Sub Button_Volume2_Click(sender As Object, e As EventArgs) Handles Button_Volume2.Click
+    Private Sub Button_Volume2_Click(sender As Object, e As EventArgs) Handles Button_Volume2.Click, Button_Volume.Click
 
 
-        Button_Volume2.Cursor = Cursors.WaitCursor
+        sender.Cursor = Cursors.WaitCursor
 
         With Volume_Controls
             ' Owner ties the volume window to this form.

@@ -240,18 +240,7 @@ Partial Public Class Images
                         ShowRequest(GetText(72), "&OK", "", "", False, 2)
                     End If
                     Sleep(500)
-                    Button_Record.Text = GetText(19)
-                    Button_Record.Image = My.Resources.STOPICON
-                    Button_Record.BackColor = Color.FromArgb(255, 191, 255)
-                    Button_Pause.Enabled = True
-                    LightOn.Show()
-                    LightOff.Hide()
-                    Update()
-                    ' The pause total and the start tick are reset before StartRecord, so the
-                    ' elapsed recording time is counted from this point.
-                    PauseLength = 0
-                    RecStart = Environment.TickCount
-                    StartRecord()
+                    BeginRecording()
                 End If
             End If
         Else

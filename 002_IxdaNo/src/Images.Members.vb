@@ -1,4 +1,4 @@
-Partial Public Class Images
+﻿Partial Public Class Images
     Inherits System.Windows.Forms.Form
 
     ' Seconds left in the current phase; Timer_Counter counts it down once a second.
@@ -367,16 +367,7 @@ Partial Public Class Images
     ''' </summary>
     Private Sub Button_Record_Click(sender As Object, e As EventArgs) Handles Button_Record.Click
         If Button_Record.BackColor <> Color.FromArgb(255, 191, 255) Then
-            Button_Record.Text = GetText(19)
-            Button_Record.Image = My.Resources.STOPICON
-            Button_Record.BackColor = Color.FromArgb(255, 191, 255)
-            Button_Pause.Enabled = True
-            LightOn.Show()
-            LightOff.Hide()
-            Update()
-            PauseLength = 0
-            RecStart = Environment.TickCount
-            StartRecord()
+            BeginRecording()
         Else
             EndRecord()
             Button_Record.Text = GetText(119)
@@ -389,6 +380,24 @@ Partial Public Class Images
             Application.UseWaitCursor = True
             BackgroundWorker_PlayRecord.RunWorkerAsync()
         End If
+    End Sub
+
+    ''' <summary>
+    ''' Shows the record button as a stop button and starts a recording, its time counted from now.
+    ''' </summary>
+    Private Sub BeginRecording()
+        Button_Record.Text = GetText(19)
+        Button_Record.Image = My.Resources.STOPICON
+        Button_Record.BackColor = Color.FromArgb(255, 191, 255)
+        Button_Pause.Enabled = True
+        LightOn.Show()
+        LightOff.Hide()
+        Update()
+        ' The pause total and the start tick are reset before StartRecord, so the
+        ' elapsed recording time is counted from this point.
+        PauseLength = 0
+        RecStart = Environment.TickCount
+        StartRecord()
     End Sub
 
     ''' <summary>
@@ -504,14 +513,6 @@ Partial Public Class Images
         Change_Field_Text(Total, "wri", "xxxx")
         Position_Tools(Total)
         SaveFile(0)
-    End Sub
-
-    Private Sub Button_Volume_Click(sender As Object, e As EventArgs) Handles Button_Volume.Click
-        Button_Volume.Cursor = Cursors.WaitCursor
-        Volume_Controls.Owner = Me
-        Volume_Controls.BackColor = BackColor
-        Volume_Controls.VolPic.BackgroundImage = My.Resources.Volume_Green
-        Volume_Controls.Show()
     End Sub
 
     Private Sub Button_Bigger_Click(sender As Object, e As EventArgs) Handles Button_Bigger.Click
