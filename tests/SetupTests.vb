@@ -4,16 +4,8 @@
 ' leaves behind (OpenSetup). The forms are the default instances (ObriBex.My.MyProject.Forms).
 
 Public Class SetupTests
-    Implements IDisposable
+    Inherits ProgramTestBase
 
-    Private ReadOnly D As New DataFolder
-    Private ReadOnly Home As String = Application.StartupPath
-    ' Files put beside the program for a test, with what they held before (Nothing: no file).
-    Private ReadOnly Beside As New Dictionary(Of String, String)
-    ' The answers to the next modal dialogs, in order, and the texts of the boxes answered.
-    Private ReadOnly Replies As New Queue(Of Tuple(Of Func(Of Form, Boolean), Action(Of Form)))
-    Private ReadOnly Said As New List(Of String)
-    Private WithEvents Replier As Timer
     ' Application.Exit (gate, refused licence, close checks) must not end the tests' own message
     ' loop: this form refuses it.
     Private Keeper As Form
@@ -34,14 +26,11 @@ Public Class SetupTests
                    Keeper = New Form
                    AddHandler Keeper.FormClosing, Sub(o, e) e.Cancel = e.CloseReason = CloseReason.ApplicationExitCall
                    Keeper.Show()
-                   Replier = New Timer With {.Interval = 40}
-                   Replier.Start()
                End Sub)
     End Sub
 
-    Public Sub Dispose() Implements IDisposable.Dispose
+    Public Overrides Sub Dispose()
         Ui.Run(Sub()
-                   Replier.Dispose()
                    If S IsNot Nothing Then
                        S.InstallAborted = True
                        ' A form the gate closed in its Load keeps its start-up timer: it must not tick into the next test.
@@ -58,23 +47,7 @@ Public Class SetupTests
                    End With
                    Keeper.Dispose()
                End Sub)
-        For Each Item In Beside
-            Dim Full As String = Path.Combine(Home, Item.Key)
-            If Item.Value Is Nothing Then File.Delete(Full) Else File.WriteAllText(Full, Item.Value)
-        Next
-        D.Dispose()
-    End Sub
-
-    ' Writes (text Nothing: deletes) a file beside the program, keeping what it held before.
-    Private Sub PutBeside(relative As String, text As String)
-        Dim Full As String = Path.Combine(Home, relative.Replace("\", "/"))
-        If Not Beside.ContainsKey(relative) Then Beside(relative) = If(File.Exists(Full), File.ReadAllText(Full), Nothing)
-        If text Is Nothing Then
-            File.Delete(Full)
-        Else
-            Directory.CreateDirectory(Path.GetDirectoryName(Full))
-            File.WriteAllText(Full, text)
-        End If
+        MyBase.Dispose()
     End Sub
 
     ' Branelio.ini as a passed install leaves it (EULA agreed), with or without the common folder.
@@ -86,43 +59,6 @@ Public Class SetupTests
     Private Function Setting(file As String, section As String, key As String) As String
         Return New IxdaNo.Module1.IniFile(Home & "\" & file).GetString(section, key, Nothing)
     End Function
-
-    ' The next modal dialog of type T gets this action.
-    Private Sub Expect(Of T As Form)(act As Action(Of T))
-        SyncLock Replies
-            Replies.Enqueue(Tuple.Create(Of Func(Of Form, Boolean), Action(Of Form))(Function(f) TypeOf f Is T, Sub(f) act(DirectCast(f, T))))
-        End SyncLock
-    End Sub
-
-    ' The next message box (ShowRequest) or input box (ShowAsk): Typed is typed, Caption clicked.
-    Private Sub Reply(caption As String, Optional typed As String = Nothing)
-        SyncLock Replies
-            Replies.Enqueue(Tuple.Create(Of Func(Of Form, Boolean), Action(Of Form))(
-                Function(f) TypeOf f Is IxdaNo.RequestBox OrElse TypeOf f Is IxdaNo.AskBox,
-                Sub(f)
-                    If typed IsNot Nothing Then DirectCast(f, IxdaNo.AskBox).TextBox_Answer.Text = typed
-                    Ui.FindAll(Of Button)(f).First(Function(b) b.Visible AndAlso b.Text.Replace("&", "") = caption).PerformClick()
-                End Sub))
-        End SyncLock
-    End Sub
-
-    Private Sub Replier_Tick(sender As Object, e As EventArgs) Handles Replier.Tick
-        Dim Top As Form = Nothing
-        For Each F As Form In Application.OpenForms
-            If F.Modal AndAlso F.Visible Then Top = F
-        Next
-        ' Mono's own dialogs (message box, file dialog) are not in OpenForms.
-        If Form.ActiveForm IsNot Nothing AndAlso Form.ActiveForm.Modal Then Top = Form.ActiveForm
-        Dim Answer As Tuple(Of Func(Of Form, Boolean), Action(Of Form))
-        SyncLock Replies
-            If Top Is Nothing OrElse Replies.Count = 0 OrElse Not Replies.Peek().Item1.Invoke(Top) Then Return
-            Answer = Replies.Dequeue()
-        End SyncLock
-        If TypeOf Top Is IxdaNo.RequestBox Then Said.Add(DirectCast(Top, IxdaNo.RequestBox).Label_Request.Text)
-        If TypeOf Top Is IxdaNo.AskBox Then Said.Add(DirectCast(Top, IxdaNo.AskBox).Label_Prompt.Text)
-        ' Run from the message loop, so that the timer answers a dialog the action opens.
-        Top.BeginInvoke(Sub() Answer.Item2.Invoke(Top))
-    End Sub
 
     ' SetupMDC as SetupMDC_Load leaves it past the gate, the EULA and the licence check: texts and
     ' buttons set; Shown then runs Timer_StartUp_Tick (its folder checks), waited for here.
@@ -548,14 +484,11 @@ Public Class SetupTests
         IxdaNo.Module1.WinVerNo = 7
         OpenSetup()
         ' Mono's file dialog, once its file-name box is up: the name typed into it, then Open.
-        SyncLock Replies
-            Replies.Enqueue(Tuple.Create(Of Func(Of Form, Boolean), Action(Of Form))(
-                Function(f) f.Visible AndAlso Ui.FindAll(Of ComboBox)(f).Any(Function(b) b.Visible AndAlso b.DropDownStyle = ComboBoxStyle.DropDown),
-                Sub(f)
-                    Ui.FindAll(Of ComboBox)(f).First(Function(b) b.DropDownStyle = ComboBoxStyle.DropDown).Text = D.Root & "/in/new.cle"
-                    Ui.FindAll(Of Button)(f).First(Function(b) b.Text = "Open").PerformClick()
-                End Sub))
-        End SyncLock
+        Answer(Function(f) Ui.FindAll(Of ComboBox)(f).Any(Function(b) b.Visible AndAlso b.DropDownStyle = ComboBoxStyle.DropDown),
+               Sub(f)
+                   Ui.FindAll(Of ComboBox)(f).First(Function(b) b.DropDownStyle = ComboBoxStyle.DropDown).Text = D.Root & "/in/new.cle"
+                   Ui.FindAll(Of Button)(f).First(Function(b) b.Text = "Open").PerformClick()
+               End Sub)
         Reply("OK")     ' 82: thanks for the licence
         Ui.Run(Sub() S.Button_NewKey.PerformClick())
         Assert.Equal("new", D.Read("branelio.cle"))

@@ -1,19 +1,9 @@
-' Tests of the start screen (Start): its jobs from the program's start to the teacher console.
+﻿' Tests of the start screen (Start): its jobs from the program's start to the teacher console.
 ' Start_Load holds the licence/trial check, which no test passes. Past the check, the tests take
 ' Start_Load off the Load event and set what it leaves behind a passed check (OpenStart).
 
 Public Class StartTests
-    Implements IDisposable
-
-    Private ReadOnly D As New DataFolder
-    Private ReadOnly Home As String = Application.StartupPath
-    ' Files put beside the program for a test, with what they held before (Nothing: no file).
-    Private ReadOnly Beside As New Dictionary(Of String, String)
-    ' The answers to the next modal dialogs, in order, and the texts of the boxes answered.
-    Private ReadOnly Replies As New Queue(Of Tuple(Of Func(Of Form, Boolean), Action(Of Form)))
-    Private ReadOnly Said As New List(Of String)
-    Private WithEvents Replier As Timer
-    Private Unexpected As Integer
+    Inherits ProgramTestBase
 
     Public Sub New()
         IxdaNo.Module1.DefaultLanguage = "ENGLISH"
@@ -30,15 +20,10 @@ Public Class StartTests
         PutBeside("Headings\rschemeEN.hen", "Pronunciation")
         PutBeside("Headings\sschemeEN.hen", "Spelling")
         PutBeside("MWA_vol.ini", "[Volume]" & vbCrLf & "InputVol=60" & vbCrLf & "DeviceMic=Microphone" & vbCrLf & "VolWindowName=Sound")
-        Ui.Run(Sub()
-                   Replier = New Timer With {.Interval = 40}
-                   Replier.Start()
-               End Sub)
     End Sub
 
-    Public Sub Dispose() Implements IDisposable.Dispose
+    Public Overrides Sub Dispose()
         Ui.Run(Sub()
-                   Replier.Dispose()
                    With IxdaNo.My.MyProject.Forms
                        .Teacher_Console = Nothing
                        .UserSelectList = Nothing
@@ -49,63 +34,8 @@ Public Class StartTests
                        .Start = Nothing
                    End With
                End Sub)
-        For Each Item In Beside
-            Dim Full As String = Path.Combine(Home, Item.Key)
-            If Item.Value Is Nothing Then File.Delete(Full) Else File.WriteAllText(Full, Item.Value)
-        Next
-        D.Dispose()
+        MyBase.Dispose()
     End Sub
-
-    Private Sub PutBeside(relative As String, text As String)
-        Dim Full As String = Path.Combine(Home, relative.Replace("\", "/"))
-        If Not Beside.ContainsKey(relative.Replace("\", "/")) Then
-            Beside(relative.Replace("\", "/")) = If(File.Exists(Full), File.ReadAllText(Full), Nothing)
-        End If
-        Directory.CreateDirectory(Path.GetDirectoryName(Full))
-        File.WriteAllText(Full, text)
-    End Sub
-
-    ' The next modal dialog of type T gets this action.
-    Private Sub Expect(Of T As Form)(act As Action(Of T))
-        SyncLock Replies
-            Replies.Enqueue(Tuple.Create(Of Func(Of Form, Boolean), Action(Of Form))(Function(f) TypeOf f Is T, Sub(f) act(DirectCast(f, T))))
-        End SyncLock
-    End Sub
-
-    ' The next message box (ShowRequest) or input box (ShowAsk): Typed is typed, Caption clicked.
-    Private Sub Reply(caption As String, Optional typed As String = Nothing)
-        SyncLock Replies
-            Replies.Enqueue(Tuple.Create(Of Func(Of Form, Boolean), Action(Of Form))(
-                Function(f) TypeOf f Is IxdaNo.RequestBox OrElse TypeOf f Is IxdaNo.AskBox,
-                Sub(f)
-                    If typed IsNot Nothing Then DirectCast(f, IxdaNo.AskBox).TextBox_Answer.Text = typed
-                    Ui.FindAll(Of Button)(f).First(Function(b) b.Visible AndAlso b.Text.Replace("&", "") = caption.Replace("&", "")).PerformClick()
-                End Sub))
-        End SyncLock
-    End Sub
-
-    Private Sub Replier_Tick(sender As Object, e As EventArgs) Handles Replier.Tick
-        Dim Top As Form = Nothing
-        For Each F As Form In Application.OpenForms
-            If F.Modal AndAlso F.Visible Then Top = F
-        Next
-        Dim Answer As Tuple(Of Func(Of Form, Boolean), Action(Of Form)) = Nothing
-        SyncLock Replies
-            If Top IsNot Nothing AndAlso Replies.Count > 0 AndAlso Replies.Peek().Item1.Invoke(Top) Then Answer = Replies.Dequeue()
-        End SyncLock
-        ' A dialog that no answer expects is closed after 5 s, so that the test fails and goes on.
-        Unexpected = If(Top IsNot Nothing AndAlso Answer Is Nothing, Unexpected + 1, 0)
-        If Top Is Nothing OrElse (Answer Is Nothing AndAlso Unexpected < 125) Then Return
-        If TypeOf Top Is IxdaNo.RequestBox Then Said.Add(DirectCast(Top, IxdaNo.RequestBox).Label_Request.Text)
-        If TypeOf Top Is IxdaNo.AskBox Then Said.Add(DirectCast(Top, IxdaNo.AskBox).Label_Prompt.Text)
-        If Answer Is Nothing Then Top.Close() Else Answer.Item2.Invoke(Top)
-    End Sub
-
-    Private Function AllAnswered() As Boolean
-        SyncLock Replies
-            Return Replies.Count = 0
-        End SyncLock
-    End Function
 
     Private Shared Function Txt(id As Integer, Optional table As Integer = 0) As String
         Return IxdaNo.Module1.GetText(id, table, False)

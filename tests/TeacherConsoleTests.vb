@@ -599,7 +599,8 @@ Public Class TeacherConsoleTests
         Assert.True(Ui.WaitFor(Function() Help.Visible))
         Assert.Equal(Ui.Run(Function() C.TextBox_Help1.Text.Split("§"c)(1)), Ui.Run(Function() Help.Label_Txt.Text))
         Ui.Answer("OK")
-        Assert.True(Ui.WaitFor(Function() Not Help.Visible))
+        ' Hidden is not yet closed: the dialog's loop ends after it.
+        Assert.True(Ui.WaitFor(Function() Not Help.Visible And Not Help.Modal))
         Ui.Run(Sub() C.BeginInvoke(Sub() Raise(C.Button_Help3, "OnClick", EventArgs.Empty)))
         Assert.True(Ui.WaitFor(Function() Help.Visible And Help.Panel_NumberPad.Visible))
         Ui.Answer("OK")
