@@ -6,8 +6,10 @@ cd "$(dirname "$0")"
 export MONO_IOMAP=all
 dotnet build tests/tests.vbproj -nologo -v q || exit 1
 cd tests/bin/Debug/net48
+# One X server for all the runners, started once.
+xvfb-run -a bash -c '
 status=0
 for f in ../../../*Tests.vb; do
-  xvfb-run -a mono xunit.console.exe tests.dll -noshadow -parallel none -class "Tests.$(basename "$f" .vb)" || status=1
+  mono xunit.console.exe tests.dll -noshadow -parallel none -class "Tests.$(basename "$f" .vb)" || status=1
 done
-exit $status
+exit $status'
