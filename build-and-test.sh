@@ -6,10 +6,11 @@ cd "$(dirname "$0")"
 export MONO_IOMAP=all
 dotnet build tests/tests.vbproj -nologo -v q || exit 1
 cd tests/bin/Debug/net48
-# One X server for all the runners, started once.
-xvfb-run -a bash -c '
+# One X server for all the runners, started once and never reset between them. The tests run in
+# the runner's own domain: Mono can hang unloading a test domain whose timer thread still works.
+xvfb-run -a -s "-screen 0 1280x1024x24 -noreset" bash -c '
 status=0
 for f in ../../../*Tests.vb; do
-  mono xunit.console.exe tests.dll -noshadow -parallel none -class "Tests.$(basename "$f" .vb)" || status=1
+  timeout 900 mono xunit.console.exe tests.dll -noshadow -noappdomain -parallel none -class "Tests.$(basename "$f" .vb)" || status=1
 done
 exit $status'

@@ -40,14 +40,8 @@ Public Class AudioVideoTests
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
-        ' Answers a failed test left queued go to empty dialogs, not to the next test's.
-        Do While Ui.AnswersLeft() > 0
-            Ui.Run(Sub()
-                       Using Spare As New Form
-                           Spare.ShowDialog()
-                       End Using
-                   End Sub)
-        Loop
+        ' Answers a failed test left queued must not answer the next test's dialogs.
+        Ui.ClearAnswers()
         Ui.Run(Sub()
                    IxdaNo.Module1.Transitioning = True
                    For Each F As Form In Application.OpenForms.Cast(Of Form).ToList()
