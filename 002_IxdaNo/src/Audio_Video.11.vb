@@ -361,20 +361,7 @@ Partial Public Class Audio_Video
 	Private Sub ShowHelp2()
 		Help.Buttons_AV2.Show()
 		Help.Buttons_AV5.Show()
-		Dim Instruction As String = TextBox_Help2.Text
-		Dim Mysplit() As String = Instruction.Split("§"c)
-		If DefaultLanguage = "FRANÇAIS" Then
-			Instruction = Mysplit(0)
-		ElseIf DefaultLanguage = "ITALIANO" Then
-			Instruction = Mysplit(2)
-		ElseIf DefaultLanguage = "ESPAÑOL" Then
-			Instruction = Mysplit(3)
-		ElseIf DefaultLanguage = "DEUTSCH" Then
-			Instruction = Mysplit(4)
-		Else
-			Instruction = Mysplit(1)
-		End If
-		Help.Label_Txt.Text = Instruction
+		Help.Label_Txt.Text = HelpSection(TextBox_Help2.Text)
 		Help.Button_OK.Top = Help.Label_Txt.Height + ScaleUp(30, True)
 		Help.Height = Help.Label_Txt.Height + ScaleUp(130, True)
 		Help.ShowDialog()

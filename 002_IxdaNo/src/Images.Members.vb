@@ -1,4 +1,4 @@
-﻿Partial Public Class Images
+Partial Public Class Images
     Inherits System.Windows.Forms.Form
 
     ' Seconds left in the current phase; Timer_Counter counts it down once a second.
@@ -457,26 +457,12 @@
     End Sub
 
     ''' <summary>
-    ''' Shows the help text in the user's language; TextBox_Help2 holds it in five "§" sections,
-    ''' French, English, Italian, Spanish and German.
+    ''' Shows the help text of TextBox_Help2 in the user's language.
     ''' </summary>
     Private Sub Button_Help_Click(sender As Object, e As EventArgs) Handles Button_Help.Click
         Help.Buttons_AV2.Hide()
         Help.Buttons_AV5.Hide()
-        Dim Mysplit() As String = TextBox_Help2.Text.Split("§"c)
-        Dim Instruction As String
-        If DefaultLanguage = "FRANÇAIS" Then
-            Instruction = Mysplit(0)
-        ElseIf DefaultLanguage = "ITALIANO" Then
-            Instruction = Mysplit(2)
-        ElseIf DefaultLanguage = "ESPAÑOL" Then
-            Instruction = Mysplit(3)
-        ElseIf DefaultLanguage = "DEUTSCH" Then
-            Instruction = Mysplit(4)
-        Else
-            Instruction = Mysplit(1)
-        End If
-        Help.Label_Txt.Text = Instruction
+        Help.Label_Txt.Text = HelpSection(TextBox_Help2.Text)
         Help.Height = Help.Label_Txt.Height + ScaleUp(130, True)
         Help.Button_OK.Top = Help.Label_Txt.Height + ScaleUp(30, True)
         Help.Label_Ctrl.Hide()

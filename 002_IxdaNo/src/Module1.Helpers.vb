@@ -55,6 +55,25 @@ Partial Public Module Module1
     End Sub
 
     ''' <summary>
+    ''' The section of a help text for the user's language: the text holds five "§" sections, French,
+    ''' English, Italian, Spanish and German; any other language reads the English one.
+    ''' </summary>
+    Public Function HelpSection(ByVal Sections As String) As String
+        Dim Parts() As String = Sections.Split("§"c)
+        If DefaultLanguage = "FRANÇAIS" Then
+            Return Parts(0)
+        ElseIf DefaultLanguage = "ITALIANO" Then
+            Return Parts(2)
+        ElseIf DefaultLanguage = "ESPAÑOL" Then
+            Return Parts(3)
+        ElseIf DefaultLanguage = "DEUTSCH" Then
+            Return Parts(4)
+        Else
+            Return Parts(1)
+        End If
+    End Function
+
+    ''' <summary>
     ''' A wait cursor for as long as the object lives (Using New HourGlass() ... End Using).
     ''' </summary>
     Public Class HourGlass
