@@ -128,6 +128,31 @@ Public Class StartTests
         Assert.False(Ui.Run(Function() IxdaNo.My.MyProject.Forms.Start.Visible))
     End Sub
 
+    ' A message or prompt longer than a line shows on all its lines, the rest of the box under it.
+    <Fact>
+    Public Sub LongMessagesAndPromptsShowWhole()
+        Dim Long1 As String = Txt(100, 1) & " " & Txt(29, 1) & " " & Txt(525)
+        Dim Lines As New List(Of Integer)
+        Answer(Function(f) TypeOf f Is IxdaNo.RequestBox,
+               Sub(f)
+                   Dim B = DirectCast(f, IxdaNo.RequestBox)
+                   If B.Button1.Top > B.Label_Request.Bottom Then Lines.Add(B.Label_Request.Height \ B.Label_Request.Font.Height)
+                   B.Button1.PerformClick()
+               End Sub)
+        Answer(Function(f) TypeOf f Is IxdaNo.AskBox,
+               Sub(f)
+                   Dim B = DirectCast(f, IxdaNo.AskBox)
+                   If B.TextBox_Answer.Top > B.Label_Prompt.Bottom Then Lines.Add(B.Label_Prompt.Height \ B.Label_Prompt.Font.Height)
+                   B.Button_OK.PerformClick()
+               End Sub)
+        Ui.Run(Sub()
+                   IxdaNo.Module1.ShowRequest(Long1)
+                   IxdaNo.Module1.ShowAsk(Long1)
+               End Sub)
+        Assert.Equal(2, Lines.Count)
+        Assert.All(Lines, Sub(n) Assert.True(n >= 3, n & " lines"))
+    End Sub
+
     <Fact>
     Public Sub WithoutLicenceOrTrialTheStartEndsAtTheCheck()
         Settings(D.Root & "\")
@@ -401,6 +426,12 @@ Public Class StartTests
         Reply("OK", "Jones")
         Ui.Run(Sub() S.Button_AddName.PerformClick())
         Assert.True(D.Exists("ENGLISH\teachers\Jones"))
+        Assert.Equal({Txt(42, 1), "Jones", "SMITH"}, Names(S))
+        ' A name that is there already is refused with the message that says so.
+        Reply("OK", "SMITH")
+        Reply("OK")
+        Ui.Run(Sub() S.Button_AddName.PerformClick())
+        Assert.Equal(Txt(603, 1), Said.Last)
         Assert.Equal({Txt(42, 1), "Jones", "SMITH"}, Names(S))
     End Sub
 

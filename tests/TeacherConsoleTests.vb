@@ -74,6 +74,7 @@ Public Class TeacherConsoleTests
                        .Pad = Nothing
                        .Volume_Controls = Nothing
                        .Help = Nothing
+                       .Start = Nothing
                    End With
                End Sub)
         D.Dispose()
@@ -211,6 +212,17 @@ Public Class TeacherConsoleTests
                End Sub)
     End Sub
 
+    ' Start, the main form, open behind its licence check (Start_Load taken off its Load event).
+    Private Shared Function Reception() As IxdaNo.Start
+        Return Ui.Run(Function()
+                          Dim Home As IxdaNo.Start = IxdaNo.My.MyProject.Forms.Start
+                          Dim LoadSub = GetType(IxdaNo.Start).GetMethod("Start_Load", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+                          RemoveHandler Home.Load, DirectCast([Delegate].CreateDelegate(GetType(EventHandler), Home, LoadSub), EventHandler)
+                          Home.Show()
+                          Return Home
+                      End Function)
+    End Function
+
     ' --- Jobs ---
 
     <Fact>
@@ -228,10 +240,12 @@ Public Class TeacherConsoleTests
     <Fact>
     Public Sub Quit_AsksWhileBusyAndClosesOtherwise()
         Dim C = Console()
+        Dim Home As IxdaNo.Start = Reception()
         Ui.Run(Sub() C.Busy = True)
         Ui.Answer("OK")
-        Ui.Run(Sub() C.Button_Quit.PerformClick())
-        Assert.True(Ui.Run(Function() C.Visible))
+        Ui.Run(Sub() C.Button_Quit2.PerformClick())
+        ' "OK" keeps working: the console stays, and so does Start, the main form.
+        Assert.True(Ui.Run(Function() C.Visible And Home.Visible))
         Ui.Run(Sub() C.Busy = False)
         Ui.Run(Sub() C.Button_Quit2.PerformClick())
         Assert.True(Ui.Run(Function() C.IsDisposed Or Not C.Visible))

@@ -14,6 +14,9 @@ Partial Class AskBox
     ''' </summary>
     Public Sub SetUp(ByVal Prompt As String, ByVal CancelText As String, ByVal DefaultText As String, ByVal IsPassword As Boolean)
         Label_Prompt.Text = Prompt
+        ' Under Mono an AutoSize label keeps one line, so it takes the size of the wrapped text.
+        Label_Prompt.AutoSize = False
+        Label_Prompt.Size = TextRenderer.MeasureText(Prompt, Label_Prompt.Font, Label_Prompt.MaximumSize, TextFormatFlags.WordBreak)
         If CancelText <> "" Then Button_Cancel.Text = CancelText
         Button_Cancel.Width = Math.Max(90, TextRenderer.MeasureText(Button_Cancel.Text, Button_Cancel.Font).Width + 24)
         TextBox_Answer.UseSystemPasswordChar = IsPassword

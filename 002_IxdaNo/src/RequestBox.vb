@@ -14,6 +14,9 @@ Partial Class RequestBox
     ''' </summary>
     Public Sub SetUp(ByVal Msg As String, ByVal B1 As String, ByVal B2 As String, ByVal B3 As String, ByVal Check As Boolean)
         Label_Request.Text = Msg
+        ' Under Mono an AutoSize label keeps one line, so it takes the size of the wrapped text.
+        Label_Request.AutoSize = False
+        Label_Request.Size = TextRenderer.MeasureText(Msg, Label_Request.Font, Label_Request.MaximumSize, TextFormatFlags.WordBreak)
         If B1 = "" And B2 = "" And B3 = "" Then B1 = "&OK"
         Dim RowTop As Integer = Label_Request.Bottom + 16
         If Check Then

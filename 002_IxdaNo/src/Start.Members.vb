@@ -6,7 +6,7 @@ Partial Public Class Start
     ''' ones). The subject and teacher buttons are captioned by GetSubjects and GetTeachers.
     ''' </summary>
     Private Sub SetButtons()
-        Me.Text = "Médiacours - " & GetText(228, 0, False)
+        Me.Text = "Médiacours - " & GetText(603, 0, False)
         Label_Click.Text = GetText(497, 0, False) & "..."
         Label_System.Text = GetText(244, 0, False)
         ' The leading spaces keep the caption clear of the button's image.
@@ -43,7 +43,7 @@ Partial Public Class Start
         ' The shared folder and the year folder are not teachers, and an existing teacher stays as
         ' it is.
         If Directory.Exists(saverep & language & "\teachers\" & NewTeacher) Or NewTeacher = "COMMON_RESOURCES" Or NewTeacher = CurrentYear Then
-            ShowRequest(GetText(42, 0, False), "&OK", "", "", False, 0)
+            ShowRequest(GetText(603, 1, False), "&OK", "", "", False, 0)
             Exit Sub
         End If
 

@@ -43,6 +43,7 @@ Partial Public Class Teacher_Console
                 Exit Sub
             Else
                 e.Cancel = True
+                Exit Sub
             End If
         End If
 

@@ -148,7 +148,7 @@ Partial Public Class Teacher_Console
                     End If
                 End If
             Else
-                ' A class with no students listed is never opened.
+                ' A class that no lesson was given to (ListBox_Class empty) is never opened.
                 If ListBox_Class.Items.Count = 0 Then
                     Dim M As String = GetText(26, 0, False)
                     M = M.Replace("$", SelectedClass)
