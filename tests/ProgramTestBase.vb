@@ -44,6 +44,13 @@ Public MustInherit Class ProgramTestBase
         End If
     End Sub
 
+    ' A text as Texts.xml beside the program holds it for a language, read without GetText.
+    Protected Function TextIn(language As String, program As String, table As Integer, id As Integer) As String
+        Return XDocument.Load(Path.Combine(Home, "Texts.xml")).Root.Elements("language").Single(Function(l) l.Attribute("name").Value = language) _
+            .Elements("program").Single(Function(p) p.Attribute("name").Value = program).Elements("table").Single(Function(t) t.Attribute("id").Value = CStr(table)) _
+            .Elements("t").Single(Function(t) t.Attribute("id").Value = CStr(id)).Value
+    End Function
+
     ' The next modal dialog that fits gets this action.
     Protected Sub Answer(fits As Func(Of Form, Boolean), act As Action(Of Form))
         SyncLock Replies

@@ -548,6 +548,8 @@ Public Class SetupTests
         Assert.Equal({"DEUTSCH", "ENGLISH_US", "ESPAÑOL", "FRANÇAIS", "ITALIANO"}, Offered)
         Assert.Equal("FRANÇAIS", Setting("Branelio.ini", "Settings", "DefaultLanguage"))
         Assert.False(D.Exists("rscheme.hen") OrElse D.Exists("sscheme.hen"))
+        Assert.Equal(TextIn("FRANÇAIS", "ObriBex", 0, 11), Ui.Run(Function() S.Button_AddSubject.Text))
+        Assert.NotEqual(TextIn("ENGLISH", "ObriBex", 0, 11), TextIn("FRANÇAIS", "ObriBex", 0, 11))
         Ui.Run(Sub()
                    Assert.Equal(S.TextBox_Setup.Text.Split("§"c)(0), S.RichTextBox_Setup.Text)
                    Assert.Contains(" : Internet VIDEO F1", S.LinkLabel_Video.Text)

@@ -315,6 +315,21 @@ Public Class StartTests
         Assert.True(D.Exists("ENGLISH\Recording only.mdc"))
     End Sub
 
+    ' A language subject gets its own recording-only exercise; the screen speaks the user's language.
+    <Fact>
+    Public Sub ChoosingALanguageSubjectListsItsTeachers()
+        D.Write("start.dat", "FRANÇAIS")
+        Directory.CreateDirectory(D.Root & "/FRANÇAIS/teachers/DUPONT")
+        Dim S As IxdaNo.Start = Started()
+        IxdaNo.Module1.DefaultLanguage = "DEUTSCH"
+        Press(S, 1)
+        Assert.Equal({TextIn("DEUTSCH", "IxdaNo", 1, 42), "DUPONT"}, Names(S))
+        Assert.NotEqual(TextIn("ENGLISH", "IxdaNo", 1, 42), TextIn("DEUTSCH", "IxdaNo", 1, 42))
+        Const Own As String = "FRANÇAIS\teachers\COMMON_RESOURCES\Enregistrement seul\"
+        Assert.True(D.Exists(Own & "Micro.jpg"))
+        Assert.Contains("FRANÇAIS,COMMON_RESOURCES\Enregistrement seul\Micro.jpg", D.Read(Own & "Enregistrement seul.jrd"))
+    End Sub
+
     <Fact>
     Public Sub ChoosingATeacherOpensTheConsole()
         Dim S As IxdaNo.Start = Teachers()
