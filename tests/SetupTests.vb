@@ -457,13 +457,15 @@ Public Class SetupTests
 
     <Fact>
     Public Sub ForgottenPasswordDeletesTheTeachersLine()
-        D.Write("users.dat", Enc("SMITH") & ";" & Enc("pw1") & vbCrLf & Enc("JONES") & ";" & Enc("pw2"))
+        ' The lines as the start screen writes them (Start.5.vb): the name under its own key.
+        Dim User = Function(name As String, pw As String) IxdaNo.Module1.psEncrypt(name, "NAME_KEY_PLACEHOLDER") & ";" & Enc(pw)
+        D.Write("users.dat", User("SMITH", "pw1") & vbCrLf & User("JONES", "pw2"))
         OpenSetup()
         Reply("OK")     ' 90: select the teacher
         Expect(Of ObriBex.UserSelectList)(Sub(f) Pick(f, "SMITH"))
         Reply("OK")     ' 131: deleted
         Ui.Run(Sub() S.Button_DeleteCode.PerformClick())
-        Assert.Equal({Enc("JONES") & ";" & Enc("pw2")}, Lines("users.dat"))
+        Assert.Equal({User("JONES", "pw2")}, Lines("users.dat"))
 
         Reply("OK")
         Expect(Of ObriBex.UserSelectList)(Sub(f) Pick(f, "JONES"))

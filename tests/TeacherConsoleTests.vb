@@ -314,6 +314,18 @@ Public Class TeacherConsoleTests
         Assert.Equal({"Lesson1"}, Items(C.ListBox_Class))
     End Sub
 
+    ' Another teacher's shared exercise is binned with the administrator password, as the setup
+    ' program keeps it in mediac.dat.
+    <Fact>
+    Public Sub Bin_DeletesAnotherTeachersSharedItemWithTheAdminPassword()
+        D.Write("mediac.dat", IxdaNo.Module1.psEncrypt("admin", "ENCRYPTION_KEY_PLACEHOLDER"))
+        Dim C = Console()
+        Ui.Answer("Continue") : Ui.Answer("OK", "admin") : Ui.Answer("Yes")
+        Drag(C.ListBox_Common, 0, C.Bin)
+        Assert.Equal(0, Ui.AnswersLeft)
+        Assert.False(D.Exists(S & "teachers\COMMON_RESOURCES\Shared1"))
+    End Sub
+
     <Fact>
     Public Sub Bin_TakesALessonBackFromTheClass()
         Dim C = Console()
@@ -697,6 +709,26 @@ Public Class TeacherConsoleTests
                    Click(C.ListBox_ClassList, 0)
                End Sub)
         Assert.Equal(0, Ui.AnswersLeft)
+    End Sub
+
+    ' A name shorter than five letters keys the total of do.hen with the fixed key: once a task is
+    ' graded in the console, the student's list opens without the warning of a changed total.
+    <Fact>
+    Public Sub Totals_OfAShortNameOpenWithoutTheWarning()
+        Directory.Move(Full(Ann), Full(S & Year & "\classes\5A\Amy"))
+        D.Write(S & "teachers\Smith\rscheme.hen", String.Join(vbCrLf, Enumerable.Repeat("", 10)) & vbCrLf & "Accent")
+        Dim C = GradeTask("Ex1", True)
+        Ui.Run(Sub()
+                   C.Label_Grade1.Text = "12"
+                   C.Button_Grade.PerformClick()
+               End Sub)
+        Ui.Answer("close")
+        Ui.Run(Sub()
+                   C.Panel_Overlay3.Hide()
+                   Click(C.ListBox_ClassList, 0)
+               End Sub)
+        Assert.Equal(0, Ui.AnswersLeft)
+        Assert.Equal("Amy - " & IxdaNo.Module1.GetText(425, 0, False), Ui.Run(Function() IxdaNo.My.MyProject.Forms.Exercise_Viewer.Text))
     End Sub
 
     ' The first class of a new school year makes the teacher's year folder and deletes last year's;

@@ -349,7 +349,7 @@ Partial Public Class SetupMDC
                 Dim li = Ligne.Trim
                 Dim a() = li.Split(";")
                 Ligne = a(0).Trim
-                Ligne = psDecrypt(Ligne, "ENCRYPTION_KEY_PLACEHOLDER")
+                Ligne = psDecrypt(Ligne, "NAME_KEY_PLACEHOLDER")
                 UserSelectList.ListBox_UserSelect.Items.Add(Ligne)
             Next Ligne
             UserSelectList.DeletePassword = True
@@ -380,7 +380,7 @@ Partial Public Class SetupMDC
             Dim Saveteacher As String
             ' The chosen name is encrypted again and compared with the stored field. A line is
             ' removed only if psEncrypt yields exactly the text held in the file.
-            Saveteacher = psEncrypt(teacher, "ENCRYPTION_KEY_PLACEHOLDER")
+            Saveteacher = psEncrypt(teacher, "NAME_KEY_PLACEHOLDER")
             ' Every matching line is dropped, so duplicate entries for one name all go.
             For i As Integer = 0 To Lignes.GetUpperBound(0)
                 Dim a() = Lignes(i).Split(";")

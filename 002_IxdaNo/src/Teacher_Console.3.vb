@@ -151,7 +151,7 @@ Partial Public Class Teacher_Console
                     If Student.Length > 4 Then
                         LastGrade = psDecrypt(LastGrade, "X1" & Student.Substring(0, 5))
                     Else
-                        LastGrade = psDecrypt(LastGrade, "GRADE_KEY_PLACEHOLDER")
+                        LastGrade = psDecrypt(LastGrade, "ENCRYPTION_KEY")
                     End If
 
                     ' Whole grades get ".0" to match the new total, e.g. "14" becomes "14.0"; "00"

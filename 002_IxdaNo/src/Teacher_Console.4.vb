@@ -48,7 +48,7 @@ Partial Public Class Teacher_Console
             Ans = ShowRequest(GetText(461, 0, False), GetText(90, 0, False), GetText(334, 0, False), "", False, 0)
             If CBool(Ans <> GetText(90, 0, False)) Then Exit Sub
             Dim Response As Object = ReadThisFile(saverep & "mediac.dat")
-            Response = psDecrypt(CStr(Response), "<decryption-key>")
+            Response = psDecrypt(CStr(Response), "ENCRYPTION_KEY_PLACEHOLDER")
             Ans = ShowAsk(GetText(277, 0, False), GetText(334, 0, False), "", False, True)
             If Not CBool(Ans = Response) Then
                 Exit Sub
