@@ -179,6 +179,20 @@ Public Class ImagesTests
                    Assert.False(F.Group1.Visible)
                    Assert.EndsWith("Birds\", IxdaNo.Module1.FilesHome)
                End Sub)
+        ' Its first pictures bring the counters and Details, as a loaded exercise has them; a file
+        ' that is not a picture is refused and not copied.
+        File.WriteAllText(Path.Combine(D.Root, "notes.txt"), "notes")
+        For Each Picked In {ExFile.Replace("Animals.jrd", "cat.png"), ExFile.Replace("Animals.jrd", "dog.png"), Path.Combine(D.Root, "notes.txt")}
+            Ui.Answer("OK") : Ui.Answer("Open")     ' notice 282, the file dialog
+            If Picked.EndsWith("txt") Then Ui.Answer("OK")
+            Ui.Run(Sub()
+                       F.OpenFileDialog1.FileName = Picked
+                       F.Button_Documents.PerformClick()
+                   End Sub)
+        Next
+        Assert.Equal(0, Ui.AnswersLeft())
+        Ui.Run(Sub() Assert.True(F.Group2.Visible And F.Buttons2.Visible And F.Details_Button.Visible And F.Total = 2))
+        Assert.False(File.Exists(Path.Combine(D.Root, "ENGLISH/teachers/T1/Birds/notes.txt")))
     End Sub
 
     <Fact>

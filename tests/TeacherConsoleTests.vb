@@ -413,6 +413,20 @@ Public Class TeacherConsoleTests
         Ui.Run(Sub() IxdaNo.My.MyProject.Forms.Audio_Video = Nothing)
     End Sub
 
+    ' The picture editor opens and the console closes behind it; Start, the main form, stays open.
+    <Fact>
+    Public Sub NewProject_OpensTheImageEditorAndStartStaysOpen()
+        Dim Home As IxdaNo.Start = Reception()
+        Dim StartClosed As Boolean
+        Ui.Run(Sub() AddHandler Home.FormClosed, Sub() StartClosed = True)
+        Dim C = Console()
+        Ui.Answer("Images")
+        Ui.Run(Sub() C.Button_NewProject.PerformClick())
+        Assert.True(Ui.WaitFor(Function() IxdaNo.My.MyProject.Forms.Images.Visible And Not C.Visible))
+        Assert.False(Ui.Run(Function() StartClosed Or IxdaNo.Module1.Transitioning))
+        Ui.Run(Sub() IxdaNo.My.MyProject.Forms.Images = Nothing)
+    End Sub
+
     <Fact>
     Public Sub Media_CopiesTheChosenFileIntoTheCommonLibrary()
         Dim C = Console(False)

@@ -694,7 +694,9 @@ Partial Public Class Images
     End Sub
 
     Private Sub Images_Shown(sender As Object, e As EventArgs) Handles Me.Shown
-        Transitioning = False
+        ' Cleared from the message loop, once the form left behind has closed (Mono raises Shown
+        ' inside Show).
+        BeginInvoke(Sub() Transitioning = False)
 
         ' The default sound is started only once, on a one-shot timer, after the form is first
         ' shown.

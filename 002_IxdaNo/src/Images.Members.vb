@@ -483,10 +483,16 @@ Partial Public Class Images
         OpenFileDialog1.InitialDirectory = OpenPersoFolder
         If OpenFileDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub
         Dim Name As String = IO.Path.GetFileName(OpenFileDialog1.FileName)
+        ' A file that is not a picture is refused before it is copied.
+        Try
+            Using Picture As Image = Image.FromFile(OpenFileDialog1.FileName)
+                Pdetails(Total, 1) = Picture.Width & "," & Picture.Height
+            End Using
+        Catch ex As OutOfMemoryException
+            ShowRequest(GetText(604, 1, False).Replace("$", Name), "&OK", "", "", False, 0)
+            Exit Sub
+        End Try
         IO.File.Copy(OpenFileDialog1.FileName, FilesHome & Name, True)
-        Using Picture As Image = Image.FromFile(OpenFileDialog1.FileName)
-            Pdetails(Total, 1) = Picture.Width & "," & Picture.Height
-        End Using
         Pdetails(Total, 0) = Name
         Pdetails(Total, 3) = "xxxx"
         Pdetails(Total, 4) = "xxxx"
@@ -498,6 +504,8 @@ Partial Public Class Images
         Change_Field_Text(Total, "rec", "xxxx")
         Change_Field_Text(Total, "wri", "xxxx")
         Position_Tools(Total)
+        ' The previews and attempts counters and Details, as a loaded exercise shows them.
+        Buttons2.Visible = True
         SaveFile(0)
     End Sub
 
