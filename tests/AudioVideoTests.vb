@@ -333,6 +333,22 @@ Public Class AudioVideoTests
     End Sub
 
     <Fact>
+    Public Sub LeavingTheTestGivesBackTheEditingView()
+        ' Display type 1: the test hides the player buttons and holds the position handle.
+        Dim Lines = Lesson.ToArray()
+        Lines(6) = "1"
+        Open(Lines)
+        Ui.Run(Sub() AV.Button_Test.PerformClick())
+        Ui.Run(Sub() Assert.False(AV.Controls("Fr4").Visible OrElse AV.Button_Play.Visible OrElse AV.Button_ChangePos.Enabled))
+        Ui.Run(Sub() AV.Button_Test.PerformClick())
+        Ui.Run(Sub()
+                   Assert.True({"R1$2", "Fp3", "Fr4"}.All(Function(N) AV.Controls(N).Visible))
+                   Assert.True({AV.Button_Play, AV.Button_Pause, AV.Button_GoStart, AV.Button_GoEnd}.All(Function(B) B.Visible))
+                   Assert.True(AV.Button_ChangePos.Enabled)
+               End Sub)
+    End Sub
+
+    <Fact>
     Public Sub BackToTheConsoleSaves()
         Open()
         Ui.Run(Sub()

@@ -18,6 +18,8 @@ Partial Public Class Audio_Video
 		End If
 		Timer_PlayerLoading.Stop()
 		Timer_EndLoad.Stop()
+		' Leaving the test gives back what ShowTest hid: the action objects, player buttons and handle.
+		If Test Then ShowAll() : Button_Play.Show() : Button_Pause.Show() : Button_GoStart.Show() : Button_GoEnd.Show() : Button_ChangePos.Enabled = True
 		Test = False
 		Started = False
 		EndProgress2()
