@@ -441,6 +441,32 @@ Public Class AudioVideoTests
     End Sub
 
     <Fact>
+    Public Sub NewLengthThenCtrlAddsAnActionAgain()
+        Open(Lesson.Take(17).Concat({"0"}).Concat(Lesson.Skip(18).Take(6)).Concat({"#Objects"}).ToArray())
+        ClickLater(Function() AV.Button_Delete)
+        Assert.True(Ui.WaitFor(Function() IxdaNo.My.MyProject.Forms.MoveObjects.Visible))
+        ClickLater(Function() IxdaNo.My.MyProject.Forms.MoveObjects.Button_NewLength, "OK")    ' notice 169
+        Assert.True(DialogShows(T(239)))
+        Ui.Answer("OK")
+        Assert.True(Ui.WaitFor(Function() AV.Panel_SetLength.Visible AndAlso Ui.AnswersLeft() = 0))
+        ' The end at 11 s, confirmed: the new length is saved.
+        Ui.Run(Sub()
+                   AV.Button_Plus10.PerformClick()
+                   AV.Button_Plus1.PerformClick()
+               End Sub)
+        Assert.True(Ui.WaitFor(Function() AV.MyPlayer.playState = WMPLib.WMPPlayState.wmppsPaused))
+        Ui.Run(Sub() AV.Button_ConfirmLength.PerformClick())
+        Assert.InRange(CInt(Saved()(22)), 10900, 11500)
+        ' Ctrl while the media plays, past the start of the scale, offers the actions again.
+        Ui.Run(Sub() AV.Button_Play.PerformClick())
+        Assert.True(Ui.WaitFor(Function() AV.Marker.Left > 100))
+        PressCtrl()
+        Assert.True(Ui.WaitFor(Function() IxdaNo.My.MyProject.Forms.ShowActions.Visible))
+        Ui.Answer("")
+        Assert.True(Ui.WaitFor(Function() Ui.AnswersLeft() = 0))
+    End Sub
+
+    <Fact>
     Public Sub OpenFromTheEditorsListIsCheckedThenLoaded()
         MakeWav(Path.Combine(ExFolder, "Lesson.wav"), 40)
         File.WriteAllText(Path.Combine(ExFolder, "Lesson.jrd"), String.Join(vbCrLf, Lesson))

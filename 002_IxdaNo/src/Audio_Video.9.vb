@@ -508,6 +508,7 @@ Partial Public Class Audio_Video
             ' MSecs of zero means the end was never moved, so the whole media is kept.
             If MSecs <> 0 Then EndPos = MSecs Else EndPos = TotalLength
             GetMediaLength = False
+            SettingMediaStart = False
             SettingMediaEnd = False
             Button_Last3Seconds.Hide()
 
