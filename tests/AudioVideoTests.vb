@@ -97,7 +97,7 @@ Public Class AudioVideoTests
 
     ' Raises a control's event as the control does (OnMouseUp, OnKeyDown...).
     Private Shared Sub Raise(C As Control, OnEvent As String, E As EventArgs)
-        GetType(Control).GetMethod(OnEvent, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(C, {E})
+        C.GetType().GetMethod(OnEvent, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(C, {E})
     End Sub
 
     ' Waits until a modal dialog showing this text is in front.
@@ -345,6 +345,19 @@ Public Class AudioVideoTests
                    Assert.True({"R1$2", "Fp3", "Fr4"}.All(Function(N) AV.Controls(N).Visible))
                    Assert.True({AV.Button_Play, AV.Button_Pause, AV.Button_GoStart, AV.Button_GoEnd}.All(Function(B) B.Visible))
                    Assert.True(AV.Button_ChangePos.Enabled)
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub TheVolumeSetStaysWhenPlayIsPressed()
+        Open()
+        Ui.Run(Sub()
+                   AV.Button_Volume.PerformClick()
+                   Dim Slider = IxdaNo.My.MyProject.Forms.Volume_Controls.TrackBar_Volume
+                   Slider.Value = 80
+                   Raise(Slider, "OnScroll", EventArgs.Empty)
+                   AV.Button_Play.PerformClick()
+                   Assert.Equal(80, AV.MyPlayer.settings.volume)
                End Sub)
     End Sub
 

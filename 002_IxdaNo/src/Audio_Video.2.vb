@@ -629,6 +629,8 @@ Partial Public Class Audio_Video
             Button_Start2.Enabled = False
             Button_Start2.Image = My.Resources.start2
         End If
+        ' A level set on the player (Volume panel) is kept; a muted player gets the kept level back.
+        If MyPlayer.settings.volume > 0 Then CurrentVolume = MyPlayer.settings.volume
         If CurrentVolume = 0 Then CurrentVolume = 50
         MyPlayer.settings.volume = CurrentVolume
         StopPlayer = False
