@@ -97,7 +97,7 @@ Public Class AudioVideoTests
 
     ' Raises a control's event as the control does (OnMouseUp, OnKeyDown...).
     Private Shared Sub Raise(C As Control, OnEvent As String, E As EventArgs)
-        GetType(Control).GetMethod(OnEvent, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(C, {E})
+        C.GetType().GetMethod(OnEvent, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(C, {E})
     End Sub
 
     ' Waits until a modal dialog showing this text is in front.
@@ -333,6 +333,35 @@ Public Class AudioVideoTests
     End Sub
 
     <Fact>
+    Public Sub LeavingTheTestGivesBackTheEditingView()
+        ' Display type 1: the test hides the player buttons and holds the position handle.
+        Dim Lines = Lesson.ToArray()
+        Lines(6) = "1"
+        Open(Lines)
+        Ui.Run(Sub() AV.Button_Test.PerformClick())
+        Ui.Run(Sub() Assert.False(AV.Controls("Fr4").Visible OrElse AV.Button_Play.Visible OrElse AV.Button_ChangePos.Enabled))
+        Ui.Run(Sub() AV.Button_Test.PerformClick())
+        Ui.Run(Sub()
+                   Assert.True({"R1$2", "Fp3", "Fr4"}.All(Function(N) AV.Controls(N).Visible))
+                   Assert.True({AV.Button_Play, AV.Button_Pause, AV.Button_GoStart, AV.Button_GoEnd}.All(Function(B) B.Visible))
+                   Assert.True(AV.Button_ChangePos.Enabled)
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub TheVolumeSetStaysWhenPlayIsPressed()
+        Open()
+        Ui.Run(Sub()
+                   AV.Button_Volume.PerformClick()
+                   Dim Slider = IxdaNo.My.MyProject.Forms.Volume_Controls.TrackBar_Volume
+                   Slider.Value = 80
+                   Raise(Slider, "OnScroll", EventArgs.Empty)
+                   AV.Button_Play.PerformClick()
+                   Assert.Equal(80, AV.MyPlayer.settings.volume)
+               End Sub)
+    End Sub
+
+    <Fact>
     Public Sub BackToTheConsoleSaves()
         Open()
         Ui.Run(Sub()
@@ -422,6 +451,32 @@ Public Class AudioVideoTests
         ' +10 s puts the marker at 10 s on the whole media's scale: 70 + 10000 * 657 / 40000.
         Ui.Run(Sub() AV.Button_Plus10.PerformClick())
         Ui.Run(Sub() Assert.Equal(234, AV.Marker.Left))
+    End Sub
+
+    <Fact>
+    Public Sub NewLengthThenCtrlAddsAnActionAgain()
+        Open(Lesson.Take(17).Concat({"0"}).Concat(Lesson.Skip(18).Take(6)).Concat({"#Objects"}).ToArray())
+        ClickLater(Function() AV.Button_Delete)
+        Assert.True(Ui.WaitFor(Function() IxdaNo.My.MyProject.Forms.MoveObjects.Visible))
+        ClickLater(Function() IxdaNo.My.MyProject.Forms.MoveObjects.Button_NewLength, "OK")    ' notice 169
+        Assert.True(DialogShows(T(239)))
+        Ui.Answer("OK")
+        Assert.True(Ui.WaitFor(Function() AV.Panel_SetLength.Visible AndAlso Ui.AnswersLeft() = 0))
+        ' The end at 11 s, confirmed: the new length is saved.
+        Ui.Run(Sub()
+                   AV.Button_Plus10.PerformClick()
+                   AV.Button_Plus1.PerformClick()
+               End Sub)
+        Assert.True(Ui.WaitFor(Function() AV.MyPlayer.playState = WMPLib.WMPPlayState.wmppsPaused))
+        Ui.Run(Sub() AV.Button_ConfirmLength.PerformClick())
+        Assert.InRange(CInt(Saved()(22)), 10900, 11500)
+        ' Ctrl while the media plays, past the start of the scale, offers the actions again.
+        Ui.Run(Sub() AV.Button_Play.PerformClick())
+        Assert.True(Ui.WaitFor(Function() AV.Marker.Left > 100))
+        PressCtrl()
+        Assert.True(Ui.WaitFor(Function() IxdaNo.My.MyProject.Forms.ShowActions.Visible))
+        Ui.Answer("")
+        Assert.True(Ui.WaitFor(Function() Ui.AnswersLeft() = 0))
     End Sub
 
     <Fact>
