@@ -3,7 +3,8 @@
 ' the player's state. Setting URL opens the media (its length is known after a moment, as with WMP)
 ' and starts it (as WMP's autoStart does); while playing, the position advances with the clock, and
 ' at the end of the media the player reports MediaEnded and then Stopped (media of unknown length
-' plays until stopped). The length of a WAV or MP3 file is read with NAudio.Core.
+' plays until stopped). The length of a WAV or MP3 file is read with NAudio.Core, that of a video
+' or other media file (AVI, MP4, WMV, MPEG, WMA) with TagLibSharp.
 
 Namespace WMPLib
 
@@ -208,7 +209,8 @@ Namespace AxWMPLib
             RaiseEvent PlayStateChange(Me, New _WMPOCXEvents_PlayStateChangeEvent(state))
         End Sub
 
-        ' The length in seconds of a WAV or MP3 file; 0 when it can't be read.
+        ' The length in seconds of a WAV or MP3 file, or of another media file (TagLibSharp); 0 when
+        ' it can't be read.
         Private Shared Function ReadDuration(path As String) As Double
             Try
                 Select Case IO.Path.GetExtension(path).ToLower()
@@ -226,6 +228,10 @@ Namespace AxWMPLib
                             Loop
                         End Using
                         Return Total
+                    Case Else
+                        Using Media As TagLib.File = TagLib.File.Create(path)
+                            Return Media.Properties.Duration.TotalSeconds
+                        End Using
                 End Select
             Catch ex As Exception
             End Try

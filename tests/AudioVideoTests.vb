@@ -470,6 +470,32 @@ Public Class AudioVideoTests
     End Sub
 
     <Fact>
+    Public Sub NewVideoExerciseFromAFile()
+        ' A 5 s AVI: its main header (avih) tells 40000 µs a frame and 125 frames, one video stream
+        ' (strh "vids", the rest zeros) follows, and no frame.
+        Dim Source As String = Path.Combine(D.Root, "incoming/Clip.avi")
+        Directory.CreateDirectory(Path.GetDirectoryName(Source))
+        Using W As New BinaryWriter(File.Create(Source))
+            For Each Part In {"RIFF", 168, "AVI LIST", 144, "hdrlavih", 56, 40000, 0, 0, 0, 125, 0, 1, 0, 0, 0, 0, 0, 0, 0,
+                              "LIST", 68, "strlstrh", 56, "vids" & New String(ChrW(0), 52), "LIST", 4, "movi"}
+                If TypeOf Part Is String Then W.Write(CStr(Part).ToCharArray()) Else W.Write(CInt(Part))
+            Next
+        End Using
+        Directory.CreateDirectory(Path.Combine(D.Root, "ENGLISH/teachers/COMMON_RESOURCES/media_video"))
+        IxdaNo.Module1.IsVideo = True
+        Ui.Run(Sub()
+                   AV.SetToAudioOrVideo()
+                   AV.Show()
+                   AV.OpenFileDialog2.FileName = Source     ' the file picked in the dialog
+               End Sub)
+        ClickLater(Function() AV.Button_New, T(220, 1), T(389), "Open", "OK", "OK", "OK", "OK")
+        Dim Jrd As String = Path.Combine(D.Root, "ENGLISH/teachers/Smith/Clip/Clip.jrd")
+        Assert.True(Ui.WaitFor(Function() File.Exists(Jrd), 20))
+        Assert.Equal({"video", "Clip", "5000"}, File.ReadAllLines(Jrd).Skip(1).Take(3))
+        Ui.Run(Sub() Assert.Equal({"0:01", "0:02", "0:03", "0:05"}, {AV.QuarterTime.Text, AV.HalfTime.Text, AV.ThreeQuarterTime.Text, AV.FullTime.Text}))
+    End Sub
+
+    <Fact>
     Public Sub DocumentsAreCopiedIntoTheExercise()
         Open()
         Dim Doc As String = Path.Combine(D.Root, "incoming/words.txt")
