@@ -438,9 +438,8 @@ Public Class AudioVideoTests
         Assert.Equal("0", Saved()(17))
     End Sub
 
-    <Fact>
-    Public Sub TrimTheStartOnTheWholeMedia()
-        ' A new length is offered once there is no action left.
+    ' The Delete panel's New length on an exercise with no action left, its end point to be set.
+    Private Sub NewLengthPanel()
         Open(Lesson.Take(17).Concat({"0"}).Concat(Lesson.Skip(18).Take(6)).Concat({"#Objects"}).ToArray())
         ClickLater(Function() AV.Button_Delete)
         Assert.True(Ui.WaitFor(Function() IxdaNo.My.MyProject.Forms.MoveObjects.Visible))
@@ -448,6 +447,12 @@ Public Class AudioVideoTests
         Assert.True(DialogShows(T(239)))
         Ui.Answer("OK")
         Assert.True(Ui.WaitFor(Function() AV.Panel_SetLength.Visible AndAlso Ui.AnswersLeft() = 0))
+    End Sub
+
+    <Fact>
+    Public Sub TrimTheStartOnTheWholeMedia()
+        ' A new length is offered once there is no action left.
+        NewLengthPanel()
         ' +10 s puts the marker at 10 s on the whole media's scale: 70 + 10000 * 657 / 40000.
         Ui.Run(Sub() AV.Button_Plus10.PerformClick())
         Ui.Run(Sub() Assert.Equal(234, AV.Marker.Left))
@@ -455,13 +460,7 @@ Public Class AudioVideoTests
 
     <Fact>
     Public Sub NewLengthThenCtrlAddsAnActionAgain()
-        Open(Lesson.Take(17).Concat({"0"}).Concat(Lesson.Skip(18).Take(6)).Concat({"#Objects"}).ToArray())
-        ClickLater(Function() AV.Button_Delete)
-        Assert.True(Ui.WaitFor(Function() IxdaNo.My.MyProject.Forms.MoveObjects.Visible))
-        ClickLater(Function() IxdaNo.My.MyProject.Forms.MoveObjects.Button_NewLength, "OK")    ' notice 169
-        Assert.True(DialogShows(T(239)))
-        Ui.Answer("OK")
-        Assert.True(Ui.WaitFor(Function() AV.Panel_SetLength.Visible AndAlso Ui.AnswersLeft() = 0))
+        NewLengthPanel()
         ' The end at 11 s, confirmed: the new length is saved.
         Ui.Run(Sub()
                    AV.Button_Plus10.PerformClick()

@@ -703,12 +703,7 @@ Public Class TeacherConsoleTests
     ' grades; the student's list warns when do.hen's total does not match its lines.
     <Fact>
     Public Sub Totals_OfSolHenAndDoHen()
-        D.Write(S & "teachers\Smith\rscheme.hen", String.Join(vbCrLf, Enumerable.Repeat("", 10)) & vbCrLf & "Accent")
-        Dim C = GradeTask("Ex1", True)
-        Ui.Run(Sub()
-                   C.Label_Grade1.Text = "12"
-                   C.Button_Grade.PerformClick()
-               End Sub)
+        Dim C = GradedRecording()
         Dim SolLines = Lines(Ann & "Ex1\sol.hen")
         Assert.Equal("26", IxdaNo.Module1.psDecrypt(SolLines(0), "X1Annie"))
         Assert.Equal("e,12.0", SolLines(19))
@@ -730,12 +725,7 @@ Public Class TeacherConsoleTests
     <Fact>
     Public Sub Totals_OfAShortNameOpenWithoutTheWarning()
         Directory.Move(Full(Ann), Full(S & Year & "\classes\5A\Amy"))
-        D.Write(S & "teachers\Smith\rscheme.hen", String.Join(vbCrLf, Enumerable.Repeat("", 10)) & vbCrLf & "Accent")
-        Dim C = GradeTask("Ex1", True)
-        Ui.Run(Sub()
-                   C.Label_Grade1.Text = "12"
-                   C.Button_Grade.PerformClick()
-               End Sub)
+        Dim C = GradedRecording()
         Ui.Answer("close")
         Ui.Run(Sub()
                    C.Panel_Overlay3.Hide()
@@ -782,6 +772,17 @@ Public Class TeacherConsoleTests
         Assert.Equal(0, Ui.AnswersLeft)
         Assert.True(D.Exists(S & "teachers\Smith\Lesson1\Lesson1.jrd"))
     End Sub
+
+    ' The first recording of Ex1 graded 12 on the grading screen (criterion Accent).
+    Private Function GradedRecording() As IxdaNo.Teacher_Console
+        D.Write(S & "teachers\Smith\rscheme.hen", String.Join(vbCrLf, Enumerable.Repeat("", 10)) & vbCrLf & "Accent")
+        Dim C = GradeTask("Ex1", True)
+        Ui.Run(Sub()
+                   C.Label_Grade1.Text = "12"
+                   C.Button_Grade.PerformClick()
+               End Sub)
+        Return C
+    End Function
 
     ' Opens the console on the grading screen of the first task of Annie's exercise, once the task
     ' has been read (Pad closed) or listened to.
