@@ -79,10 +79,7 @@ Public MustInherit Class ProgramTestBase
     End Function
 
     Private Sub Replier_Tick(sender As Object, e As EventArgs) Handles Replier.Tick
-        Dim Top As Form = Nothing
-        For Each F As Form In Application.OpenForms
-            If F.Modal AndAlso F.Visible Then Top = F
-        Next
+        Dim Top As Form = Ui.TopDialog()
         Dim Due As Tuple(Of Func(Of Form, Boolean), Action(Of Form)) = Nothing
         SyncLock Replies
             If Top IsNot Nothing AndAlso Replies.Count > 0 AndAlso Replies.Peek().Item1.Invoke(Top) Then Due = Replies.Dequeue()

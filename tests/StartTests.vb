@@ -46,10 +46,7 @@ Public Class StartTests
     Private Function OpenStart() As IxdaNo.Start
         Directory.CreateDirectory(D.Root & "/machines2/PC1")
         Return Ui.Run(Function()
-                          Dim S As IxdaNo.Start = IxdaNo.My.MyProject.Forms.Start
-                          Dim LoadSub = GetType(IxdaNo.Start).GetMethod("Start_Load", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
-                          RemoveHandler S.Load, DirectCast([Delegate].CreateDelegate(GetType(EventHandler), S, LoadSub), EventHandler)
-                          S.Show()
+                          Dim S As IxdaNo.Start = Ui.StartBehindTheCheck()
                           RunPrivate(S, "SetButtons")
                           S.GetSubjects(False)
                           S.InputSet = True

@@ -212,17 +212,6 @@ Public Class TeacherConsoleTests
                End Sub)
     End Sub
 
-    ' Start, the main form, open behind its licence check (Start_Load taken off its Load event).
-    Private Shared Function Reception() As IxdaNo.Start
-        Return Ui.Run(Function()
-                          Dim Home As IxdaNo.Start = IxdaNo.My.MyProject.Forms.Start
-                          Dim LoadSub = GetType(IxdaNo.Start).GetMethod("Start_Load", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
-                          RemoveHandler Home.Load, DirectCast([Delegate].CreateDelegate(GetType(EventHandler), Home, LoadSub), EventHandler)
-                          Home.Show()
-                          Return Home
-                      End Function)
-    End Function
-
     ' --- Jobs ---
 
     <Fact>
@@ -240,7 +229,7 @@ Public Class TeacherConsoleTests
     <Fact>
     Public Sub Quit_AsksWhileBusyAndClosesOtherwise()
         Dim C = Console()
-        Dim Home As IxdaNo.Start = Reception()
+        Dim Home As IxdaNo.Start = Ui.Run(AddressOf Ui.StartBehindTheCheck)
         Ui.Run(Sub() C.Busy = True)
         Ui.Answer("OK")
         Ui.Run(Sub() C.Button_Quit2.PerformClick())
@@ -416,7 +405,7 @@ Public Class TeacherConsoleTests
     ' The picture editor opens and the console closes behind it; Start, the main form, stays open.
     <Fact>
     Public Sub NewProject_OpensTheImageEditorAndStartStaysOpen()
-        Dim Home As IxdaNo.Start = Reception()
+        Dim Home As IxdaNo.Start = Ui.Run(AddressOf Ui.StartBehindTheCheck)
         Dim StartClosed As Boolean
         Ui.Run(Sub() AddHandler Home.FormClosed, Sub() StartClosed = True)
         Dim C = Console()

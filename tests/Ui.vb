@@ -99,11 +99,27 @@ Public Module Ui
         End SyncLock
     End Function
 
-    Private Sub AnswerTimer_Tick(sender As Object, e As EventArgs) Handles AnswerTimer.Tick
+    ' The modal dialog in front (the last one opened that is showing), or Nothing.
+    Public Function TopDialog() As Form
         Dim Dialog As Form = Nothing
         For Each F As Form In Application.OpenForms
             If F.Modal AndAlso F.Visible Then Dialog = F
         Next
+        Return Dialog
+    End Function
+
+    ' Start, the main form, shown behind its licence check: Start_Load is taken off its Load event.
+    ' Runs on the UI thread.
+    Public Function StartBehindTheCheck() As IxdaNo.Start
+        Dim Home As IxdaNo.Start = IxdaNo.My.MyProject.Forms.Start
+        Dim LoadSub = GetType(IxdaNo.Start).GetMethod("Start_Load", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+        RemoveHandler Home.Load, DirectCast([Delegate].CreateDelegate(GetType(EventHandler), Home, LoadSub), EventHandler)
+        Home.Show()
+        Return Home
+    End Function
+
+    Private Sub AnswerTimer_Tick(sender As Object, e As EventArgs) Handles AnswerTimer.Tick
+        Dim Dialog As Form = TopDialog()
         If Dialog Is Nothing Then Return
         Dim Reply() As String
         SyncLock Answers
