@@ -6,6 +6,9 @@ Public Module Ui
     Private Context As Threading.SynchronizationContext
     Private ReadOnly Answers As New Queue(Of String())
     Private WithEvents AnswerTimer As System.Windows.Forms.Timer
+    ' The dialog in front at the last tick, and since when.
+    Private Seen As Form
+    Private SeenAt As DateTime
 
     Private Sub Start()
         If UiThread IsNot Nothing Then Return
@@ -120,7 +123,11 @@ Public Module Ui
 
     Private Sub AnswerTimer_Tick(sender As Object, e As EventArgs) Handles AnswerTimer.Tick
         Dim Dialog As Form = TopDialog()
+        If Dialog IsNot Seen Then Seen = Dialog : SeenAt = DateTime.Now
         If Dialog Is Nothing Then Return
+        ' Mono's file dialog reads its folder on a thread of its own, and Open clicked before that
+        ' thread ends waits for it forever: a file dialog is answered once it has shown half a second.
+        If Dialog.GetType().DeclaringType Is GetType(CommonDialog) AndAlso DateTime.Now < SeenAt.AddSeconds(0.5) Then Return
         Dim Reply() As String
         SyncLock Answers
             If Answers.Count = 0 Then Return
@@ -132,6 +139,8 @@ Public Module Ui
         End If
         Dim Target = FindAll(Of Button)(Dialog).FirstOrDefault(Function(b) b.Visible AndAlso b.Text.Replace("&", "") = Reply(0).Replace("&", ""))
         If Target IsNot Nothing Then Target.PerformClick() Else Dialog.Close()
+        ' The same file dialog may show again at once: it waits anew.
+        Seen = Nothing
     End Sub
 
     Public Function FindAll(Of T As Control)(parent As Control) As List(Of T)
