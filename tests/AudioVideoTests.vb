@@ -523,6 +523,23 @@ Public Class AudioVideoTests
         Ui.Run(Sub() Assert.True(AV.Visible AndAlso AV.Button_Play.Enabled AndAlso AV.MyPlayer.playState <> WMPLib.WMPPlayState.wmppsPlaying))
     End Sub
 
+    ' The chooser's type list starts from the designer's filter at each opening.
+    <Fact>
+    Public Sub TheChooserShowsTheSameTypesAtEachOpening()
+        Dim Filters As New List(Of String)
+        Ui.Run(Sub() AV.Show())
+        For Opening = 1 To 2
+            Ui.Answer(T(220, 1)) : Ui.Answer(T(389)) : Ui.Answer("Cancel")
+            Ui.Run(Sub()
+                       Raise(AV.Button_New, "OnClick", EventArgs.Empty)
+                       Filters.Add(AV.OpenFileDialog3.Filter)
+                   End Sub)
+        Next
+        Assert.Equal(0, Ui.AnswersLeft())
+        Assert.Equal("Audio Files  (*.mp3;*.wav;*.wma)|*.mp3;*.wav;*.wma", Filters(0))
+        Assert.Equal(Filters(0), Filters(1))
+    End Sub
+
     <Fact>
     Public Sub NewVideoExerciseFromAFile()
         ' A 5 s AVI: its main header (avih) tells 40000 µs a frame and 125 frames, one video stream

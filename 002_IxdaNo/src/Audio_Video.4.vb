@@ -161,16 +161,18 @@ Partial Public Class Audio_Video
                 WasVideo = IsVideo
                 If IsVideo = True Then
                     OpenFileDialog2.Title = GetText(553, 0, False)
+                    ' The designer filter is kept in Tag and put back, as the rebuilt one is set below.
+                    If OpenFileDialog2.Tag Is Nothing Then OpenFileDialog2.Tag = OpenFileDialog2.Filter Else OpenFileDialog2.Filter = OpenFileDialog2.Tag
                     Filter = OpenFileDialog2.Filter
                     ' Drops the first 15 characters of the designer filter and rebuilds its
-                    ' description from the media type and the localised word. A filter shorter
-                    ' than 15 characters throws.
+                    ' description from the media type and the localised word.
                     Filter = Filter.Substring(15, Filter.Length - 15)
                     Files = Directory.GetFiles(saverep & language & "\teachers\COMMON_RESOURCES\media_video", "*.*")
                     MediaType = GetText(212, 0, False)
                     MyOpenFileDialog = OpenFileDialog2
                 Else
                     OpenFileDialog3.Title = GetText(554, 0, False)
+                    If OpenFileDialog3.Tag Is Nothing Then OpenFileDialog3.Tag = OpenFileDialog3.Filter Else OpenFileDialog3.Filter = OpenFileDialog3.Tag
                     Filter = OpenFileDialog3.Filter
                     Filter = Filter.Substring(15, Filter.Length - 15)
                     Files = Directory.GetFiles(saverep & language & "\teachers\COMMON_RESOURCES\media_audio", "*.*")
