@@ -170,8 +170,10 @@ Public Class ImagesTests
                            Return IxdaNo.My.MyProject.Forms.Images
                        End Function)
         Ui.Run(Sub() Assert.True(F.Visible And Not F.FrontDoor.Visible))
-        Ui.Answer("OK", "Birds")
+        ' A name that is refused (601) is asked for again after OK.
+        Ui.Answer("OK", "A/B") : Ui.Answer("OK") : Ui.Answer("OK", "Birds")
         Ui.Run(Sub() F.Button_New.PerformClick())
+        Assert.Equal(0, Ui.AnswersLeft())
         Dim NewFile = Path.Combine(D.Root, "ENGLISH/teachers/T1/Birds/Birds.jrd")
         Assert.Equal({"Médiacours ENGLISH", "images", "1", "Birds", "T1", "1,0", "1", "1", "code,"}, File.ReadAllLines(NewFile))
         Ui.Run(Sub()
@@ -193,6 +195,33 @@ Public Class ImagesTests
         Assert.Equal(0, Ui.AnswersLeft())
         Ui.Run(Sub() Assert.True(F.Group2.Visible And F.Buttons2.Visible And F.Details_Button.Visible And F.Total = 2))
         Assert.False(File.Exists(Path.Combine(D.Root, "ENGLISH/teachers/T1/Birds/notes.txt")))
+    End Sub
+
+    ' Back and Back to reception leave the empty editor (the console's New project) for the audio
+    ' editor and Start, and write no file: FilesHome names the exercise open before, then none.
+    <Fact>
+    Public Sub BackOnTheEmptyEditorWritesNothing()
+        Dim Before As String = Lay()
+        IxdaNo.Module1.FilesHome = Path.GetDirectoryName(ExFile) & "\"
+        IxdaNo.Module1.HoldEx = Nothing
+        Dim Home As IxdaNo.Start = Ui.Run(AddressOf Ui.StartBehindTheCheck)
+        Dim F = Ui.Run(Function()
+                           IxdaNo.My.MyProject.Forms.Teacher_Console.NewExercise(1)
+                           Return IxdaNo.My.MyProject.Forms.Images
+                       End Function)
+        Assert.True(Ui.WaitFor(Function() Not IxdaNo.Module1.Transitioning))
+        Ui.Run(Sub() F.Button_Teacher.PerformClick())
+        Assert.True(Ui.WaitFor(Function() F.IsDisposed AndAlso IxdaNo.My.MyProject.Forms.Audio_Video.Visible))
+        Assert.Equal(Before, File.ReadAllText(ExFile))
+        IxdaNo.Module1.FilesHome = ""
+        F = Ui.Run(Function()
+                       Home.Hide()
+                       IxdaNo.My.MyProject.Forms.Teacher_Console.NewExercise(1)
+                       Return IxdaNo.My.MyProject.Forms.Images
+                   End Function)
+        Assert.True(Ui.WaitFor(Function() Not IxdaNo.Module1.Transitioning))
+        Ui.Run(Sub() F.Button_Reception.PerformClick())
+        Assert.True(Ui.WaitFor(Function() F.IsDisposed AndAlso Home.Visible))
     End Sub
 
     <Fact>

@@ -218,11 +218,11 @@ Partial Public Class Images
 
 
     Private Sub Button_Teacher_Click(sender As Object, e As EventArgs) Handles Button_Teacher.Click
-        SaveFile(4)
+        If Total > 0 Then SaveFile(4) Else loadAudio()
     End Sub
 
     Private Sub Button_Reception_Click(sender As Object, e As EventArgs) Handles Button_Reception.Click
-        SaveFile(5)
+        If Total > 0 Then SaveFile(5) Else loadSummary()
     End Sub
 
 

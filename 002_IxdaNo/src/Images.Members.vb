@@ -438,8 +438,15 @@ Partial Public Class Images
     ''' the pictures). The access-code line is left empty for the code the code server gives.
     ''' </summary>
     Private Sub Button_New_Click(sender As Object, e As EventArgs) Handles Button_New.Click
-        Dim Name As String = ShowAsk(GetText(186))
-        If Name = "Cancel" OrElse CheckForbidden(Name) <> 1 Then Exit Sub
+        Dim Name As String
+        Dim Allowed As Integer
+        ' A refused name is asked for again while the answer is OK (0).
+        Do
+            Name = ShowAsk(GetText(186))
+            If Name = "Cancel" Then Exit Sub
+            Allowed = CheckForbidden(Name)
+            If Allowed = -1 Then Exit Sub
+        Loop Until Allowed = 1
         Name = NewName(saverep & language & "\teachers\" & teacher, Name, False)
         If Name = "Cancel" Then Exit Sub
         Dim Text As String = String.Join(vbCrLf, {"Médiacours " & language, "images", "1", Name, teacher, "1,0", "1", "1", "code,"}) & vbCrLf
