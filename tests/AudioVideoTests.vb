@@ -496,8 +496,10 @@ Public Class AudioVideoTests
         ' A code the page does not know is refused (535) ...
         Assert.True(DialogShows(T(535)))
         Ui.Answer("OK")
-        ' ... and an accepted one opens the exercise.
+        ' ... and held nowhere; an accepted one opens the exercise.
+        Assert.True(Ui.WaitFor(Function() Ui.AnswersLeft() = 0 AndAlso IxdaNo.Module1.HoldEx Is Nothing))
         Ui.Run(Sub()
+                   IxdaNo.Module1.HoldEx = String.Join(vbCrLf, Lesson)
                    IxdaNo.Module1.Returns = "2," & Path.Combine(ExFolder, "Lesson.jrd")
                    IxdaNo.Module1.OpenExercise2(1)
                End Sub)

@@ -157,8 +157,11 @@ Public Class ImagesTests
                End Sub)
         Assert.True(Ui.WaitFor(Function() IxdaNo.Module1.Returns IsNot Nothing))
         Assert.StartsWith("1,", IxdaNo.Module1.Returns)
-        Assert.Equal(File.ReadAllText(ExFile), IxdaNo.Module1.HoldEx)
         Assert.Equal(0, Ui.AnswersLeft())
+        ' The refused exercise is held nowhere: Back reaches the audio editor, empty.
+        Assert.Null(IxdaNo.Module1.HoldEx)
+        Ui.Run(Sub() F.Button_Teacher.PerformClick())
+        Assert.True(Ui.WaitFor(Function() F.IsDisposed AndAlso IxdaNo.My.MyProject.Forms.Audio_Video.Visible))
     End Sub
 
     <Fact>
@@ -195,6 +198,19 @@ Public Class ImagesTests
         Assert.Equal(0, Ui.AnswersLeft())
         Ui.Run(Sub() Assert.True(F.Group2.Visible And F.Buttons2.Visible And F.Details_Button.Visible And F.Total = 2))
         Assert.False(File.Exists(Path.Combine(D.Root, "ENGLISH/teachers/T1/Birds/notes.txt")))
+    End Sub
+
+    ' New saves the loaded exercise first, as the other ways out of it do.
+    <Fact>
+    Public Sub NewSavesTheLoadedExerciseFirst()
+        Dim F = Editor()
+        Ui.Answer("OK", "Fish")
+        Ui.Run(Sub()
+                   IxdaNo.Module1.Attempts = 5
+                   F.Button_New.PerformClick()
+               End Sub)
+        Assert.Equal("5,0", Lines()(5))
+        Assert.True(File.Exists(Path.Combine(D.Root, "ENGLISH/teachers/T1/Fish/Fish.jrd")))
     End Sub
 
     ' Back and Back to reception leave the empty editor (the console's New project) for the audio

@@ -449,6 +449,8 @@ Partial Public Class Images
         Loop Until Allowed = 1
         Name = NewName(saverep & language & "\teachers\" & teacher, Name, False)
         If Name = "Cancel" Then Exit Sub
+        ' The loaded exercise is saved first, as Quit and Back save it.
+        If Total > 0 Then SaveFile(0)
         Dim Text As String = String.Join(vbCrLf, {"Médiacours " & language, "images", "1", Name, teacher, "1,0", "1", "1", "code,"}) & vbCrLf
         IO.Directory.CreateDirectory(saverep & language & "\teachers\" & teacher & "\" & Name)
         IO.File.WriteAllText(saverep & language & "\teachers\" & teacher & "\" & Name & "\" & Name & ".jrd", Text)

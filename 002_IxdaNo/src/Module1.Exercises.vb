@@ -21,6 +21,8 @@ Partial Public Module Module1
         Dim Load As Byte = 0
 
         If State > 0 AndAlso IO.File.Exists(ExFile) Then Load = 1
+        ' A refused exercise is held nowhere, so a later Back does not load it.
+        If Load = 0 Then HoldEx = Nothing
         Returns = ExType & "," & State & "," & Load
 
         If Teacher_Console.Visible Then

@@ -46,7 +46,6 @@ Partial Module Module1
 
     Async Sub OpenExercise(filen As String)
         Dim content As String = CStr(ReadThisFile(filen))
-        HoldEx = content
         ' Splitting on CR and LF with RemoveEmptyEntries drops blank lines, so the indexes below
         ' count only non-empty lines, and a shorter file throws IndexOutOfRangeException.
         Dim extrat() As String = content.Split(vbCrLf.ToCharArray, StringSplitOptions.RemoveEmptyEntries)
@@ -93,6 +92,8 @@ Partial Module Module1
                     kk = Await Audio_Video.CheckCode(folderP, bgfile)
                 End If
 
+                ' Held only once the code is checked; OpenExercise2 lets go of a refused one.
+                HoldEx = content
                 ' CByte requires the returned code to be a whole number from 0 to 255, or it
                 ' throws.
                 OpenExercise2(CByte(kk))
