@@ -542,6 +542,38 @@ Public Class AudioVideoTests
         Assert.Equal(Filters(0), Filters(1))
     End Sub
 
+    ' Two new exercises in a row in one window: the second loads as the first, and the buttons
+    ' come back.
+    <Fact>
+    Public Sub ASecondNewExerciseLoadsAsTheFirst()
+        Ui.Run(Sub() AV.Show())
+        For Each Name In {"Song", "Talk"}
+            Dim Source As String = Path.Combine(D.Root, "incoming/" & Name & ".wav")
+            MakeWav(Source, 30)
+            Ui.Run(Sub() AV.OpenFileDialog3.FileName = Source)
+            ClickLater(Function() AV.Button_New, T(220, 1), T(389), "Open", "OK", "OK", "OK", "OK")
+            Assert.True(Ui.WaitFor(Function() File.Exists(Path.Combine(D.Root, "ENGLISH/teachers/Smith", Name, Name & ".jrd")), 20))
+            Assert.True(Ui.WaitFor(Function() AV.Button_New2.Enabled AndAlso AV.Button_Back.Enabled AndAlso Not AV.FrontDoor.Visible, 20))
+        Next
+    End Sub
+
+    ' A switch to video cancelled at the first question, then in the chooser, leaves the audio
+    ' editor uncovered, and the next save keeps the lesson an audio exercise.
+    <Fact>
+    Public Sub ACancelledSwitchKeepsTheKind()
+        Directory.CreateDirectory(Path.Combine(D.Root, "ENGLISH/teachers/COMMON_RESOURCES/media_video"))
+        Open()
+        For Each Answers In {({T(212), "OK", "Cancel"}), ({T(212), "OK", T(220, 1), T(389), "Cancel"})}
+            ClickLater(Function() AV.Button_New2, Answers)
+            Assert.True(Ui.WaitFor(Function() Ui.AnswersLeft() = 0 AndAlso Ui.TopDialog() Is Nothing))
+            Ui.Run(Sub() Assert.False(IxdaNo.Module1.IsVideo Or AV.FrontDoor.Visible))
+        Next
+        ' The next click saves, then asks again.
+        ClickLater(Function() AV.Button_New2, "Cancel")
+        Assert.True(Ui.WaitFor(Function() Ui.AnswersLeft() = 0 AndAlso Ui.TopDialog() Is Nothing))
+        Assert.Equal({"audio", "AUDIO"}, {Saved()(1), Saved()(18)})
+    End Sub
+
     <Fact>
     Public Sub NewVideoExerciseFromAFile()
         ' A 5 s AVI: its main header (avih) tells 40000 µs a frame and 125 frames, one video stream

@@ -41,6 +41,8 @@ Partial Public Class Audio_Video
         Else    '212
             Call MsgBox(XX)
             Call HideAll(False)
+            ' The kind PutBack gives back when the new exercise is cancelled.
+            WasVideo = IsVideo
 
             ' In video mode, choice 212 keeps video. Any other answer switches to audio.
             If IsVideo Then
@@ -167,6 +169,7 @@ Partial Public Class Audio_Video
                 Panel_RoundShape.Hide()
 
                 VideoBase.Show()
+                Button_Shadow.Show()
                 MyPlayer.Show()
                 ' The browser panel is moved off-screen to -600 rather than hidden. It sits in
                 ' view only for YouTube.

@@ -83,6 +83,9 @@ Partial Public Class Audio_Video
     ''' the page has returned the code.
     ''' </summary>
     Private Async Sub New_Media(ByVal MediaFile As String, ByVal NewName As String)
+        ' The new media has not played yet: its first playing tick gives the buttons back.
+        AMPlayerRun = False
+        WasVideo = IsVideo
         ExName = NewName
         HideAll(True)
         ShowButtonHide(False)
@@ -147,6 +150,7 @@ Partial Public Class Audio_Video
         ' The volume is kept before muting the player while the new media loads.
         CurrentVolume = CByte(MyPlayer.settings.volume)
         MyPlayer.settings.volume = 0
+        FrontDoor.Hide()
     End Sub
 
     ''' <summary>

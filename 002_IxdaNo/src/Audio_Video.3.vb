@@ -373,5 +373,6 @@ Partial Public Class Audio_Video
         SetToAudioOrVideo()
         ShowAll()
         EnableButtons()
+        FrontDoor.Hide()
     End Sub
 End Class

@@ -35,6 +35,7 @@ Partial Public Class Audio_Video
             Panel_YouTube.Hide()
             Label_Example.Hide()
             ExShadow.Hide()
+            If Button_Animation.Visible = False Then PutBack()
             Exit Sub
         Else
             If ItemName = GetText(221, 1, False) Then
@@ -157,8 +158,6 @@ Partial Public Class Audio_Video
                 Dim MyOpenFileDialog As OpenFileDialog
                 Dim Files As String() = Nothing
                 Part = GetText(409, 0, False)
-                ' WasVideo keeps the mode that was chosen when the file was picked.
-                WasVideo = IsVideo
                 If IsVideo = True Then
                     OpenFileDialog2.Title = GetText(553, 0, False)
                     ' The designer filter is kept in Tag and put back, as the rebuilt one is set below.

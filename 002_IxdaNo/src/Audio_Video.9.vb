@@ -250,6 +250,7 @@ Partial Public Class Audio_Video
 
 
     Private Sub Button_New_Click(sender As System.Object, e As System.EventArgs) Handles Button_New.Click
+        WasVideo = IsVideo
         OpenMediaFile()
     End Sub
 

@@ -39,6 +39,7 @@ Partial Public Class Pad
         ' The callers place the pad vertically in the scaled layout; across, it keeps its place.
         Width = ScaleUp(480)
         Left = ScaleUp(272)
+        Button_ClosePad.Text = GetText(58)
     End Sub
 
     Private Sub Pad_VisibleChanged(sender As Object, e As EventArgs) Handles Me.VisibleChanged

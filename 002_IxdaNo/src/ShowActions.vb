@@ -6,22 +6,15 @@
 Partial Class ShowActions
     Inherits System.Windows.Forms.Form
 
-    ' The texts of the full list, as the designer gives them.
-    Private ActionTexts() As String
-
-    Public Sub New()
-        InitializeComponent()
-        ActionTexts = {Label2.Text, Label3.Text, Label4.Text, Label5.Text, Label6.Text, Label7.Text}
-    End Sub
-
     ''' <summary>
     ''' Back to the full list of six actions (the follow-up lists hide some rows and change texts).
     ''' </summary>
     Public Sub PrepareText()
         Dim Rows()() As Control = {New Control() {Button1, Label2}, New Control() {Button2, Label3}, New Control() {Button3, Label4},
                                    New Control() {Button4, Label5}, New Control() {Button5, Label6}, New Control() {Button6, Label7}}
+        Label1.Text = GetText(394)
         For n As Integer = 0 To Rows.Length - 1
-            Rows(n)(1).Text = ActionTexts(n)
+            Rows(n)(1).Text = GetText(402 + n)
             Rows(n)(0).Show()
             Rows(n)(1).Show()
         Next
