@@ -11,6 +11,14 @@ cd tests/bin/Debug/net48
 xvfb-run -a -s "-screen 0 1280x1024x24 -noreset" bash -c '
 status=0
 for f in ../../../*Tests.vb; do
-  timeout 900 mono xunit.console.exe tests.dll -noshadow -noappdomain -parallel none -class "Tests.$(basename "$f" .vb)" || status=1
+  class="Tests.$(basename "$f" .vb)"
+  timeout -k 30 600 mono xunit.console.exe tests.dll -noshadow -noappdomain -parallel none -class "$class"; rc=$?
+  # A runner ended by a signal or the timeout (libgdiplus can free a font twice when the finalizer
+  # thread deletes fonts while the UI thread makes them; Mono may then hang) runs its class once more.
+  if [ $rc -ge 124 ]; then
+    echo "The runner of $class ended with $rc: once more."
+    timeout -k 30 600 mono xunit.console.exe tests.dll -noshadow -noappdomain -parallel none -class "$class"; rc=$?
+  fi
+  [ $rc -eq 0 ] || status=1
 done
 exit $status'
