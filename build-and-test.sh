@@ -10,14 +10,15 @@ cd tests/bin/Debug/net48
 # the runner's own domain: Mono can hang unloading a test domain whose timer thread still works.
 xvfb-run -a -s "-screen 0 1280x1024x24 -noreset" bash -c '
 status=0
+run() { timeout -k 30 600 mono xunit.console.exe tests.dll -noshadow -noappdomain -parallel none -class "$class"; }
 for f in ../../../*Tests.vb; do
   class="Tests.$(basename "$f" .vb)"
-  timeout -k 30 600 mono xunit.console.exe tests.dll -noshadow -noappdomain -parallel none -class "$class"; rc=$?
+  run; rc=$?
   # A runner ended by a signal or the timeout (libgdiplus can free a font twice when the finalizer
   # thread deletes fonts while the UI thread makes them; Mono may then hang) runs its class once more.
   if [ $rc -ge 124 ]; then
     echo "The runner of $class ended with $rc: once more."
-    timeout -k 30 600 mono xunit.console.exe tests.dll -noshadow -noappdomain -parallel none -class "$class"; rc=$?
+    run; rc=$?
   fi
   [ $rc -eq 0 ] || status=1
 done
