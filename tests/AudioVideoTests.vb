@@ -478,21 +478,27 @@ Public Class AudioVideoTests
         Assert.True(Ui.WaitFor(Function() Ui.AnswersLeft() = 0))
     End Sub
 
+    ' The page says it is ready, and the editor's list of exercises picks this one once shown (a
+    ' new list: a form is Shown only once).
+    Private Shared Sub PickInTheOpenList(Name As String)
+        Ui.Run(Sub()
+                   IxdaNo.My.MyProject.Forms.UserSelectList = Nothing
+                   AV.Panel_Browser.Controls.OfType(Of CefSharp.WinForms.ChromiumWebBrowser).First.Load("ready")
+                   AddHandler IxdaNo.My.MyProject.Forms.UserSelectList.Shown, Sub()
+                                                                             Dim L = IxdaNo.My.MyProject.Forms.UserSelectList.ListBox_UserSelect
+                                                                             L.SelectedItem = Name
+                                                                             Raise(L, "OnClick", EventArgs.Empty)
+                                                                         End Sub
+               End Sub)
+    End Sub
+
     <Fact>
     Public Sub OpenFromTheEditorsListIsCheckedThenLoaded()
         MakeWav(Path.Combine(ExFolder, "Lesson.wav"), 40)
         File.WriteAllText(Path.Combine(ExFolder, "Lesson.jrd"), String.Join(vbCrLf, Lesson))
         Ui.Run(Sub() AV.Show())
-        ' The page says it is ready.
-        Ui.Run(Sub() CType(GetType(IxdaNo.Audio_Video).GetField("_Browser", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(AV), CefSharp.WinForms.ChromiumWebBrowser).Load("ready"))
-        Ui.Run(Sub()
-                   AddHandler IxdaNo.My.MyProject.Forms.UserSelectList.Shown, Sub()
-                                                                             Dim L = IxdaNo.My.MyProject.Forms.UserSelectList.ListBox_UserSelect
-                                                                             L.SelectedItem = "Lesson"
-                                                                             Raise(L, "OnClick", EventArgs.Empty)
-                                                                         End Sub
-                   AV.Button_Open.PerformClick()
-               End Sub)
+        PickInTheOpenList("Lesson")
+        Ui.Run(Sub() AV.Button_Open.PerformClick())
         ' A code the page does not know is refused (535) ...
         Assert.True(DialogShows(T(535)))
         Ui.Answer("OK")
@@ -504,6 +510,32 @@ Public Class AudioVideoTests
                    IxdaNo.Module1.OpenExercise2(1)
                End Sub)
         Assert.True(Ui.WaitFor(Function() AV.Button_Play.Enabled AndAlso AV.Controls.Find("Fr4", False).Length = 1))
+    End Sub
+
+    ' A refused Open in the editor leaves the loaded exercise as it was: a video exercise stays
+    ' video, and the next save keeps each exercise's kind and its own code.
+    <Fact>
+    Public Sub ARefusedOpenKeepsTheLoadedExercise()
+        ' Locked's code is asked of the page, which refuses it.
+        Dim Locked As String() = Lesson.ToArray()
+        Locked(2) = "Locked" : Locked(16) = "***§one§two§three"
+        Directory.CreateDirectory(Path.Combine(D.Root, "ENGLISH/teachers/Smith/Locked"))
+        File.WriteAllText(Path.Combine(D.Root, "ENGLISH/teachers/Smith/Locked/Locked.jrd"), String.Join(vbCrLf, Locked))
+        For Each Kind In {"video", "audio"}
+            PickInTheOpenList("Locked")
+            Dim Lines As String() = Lesson.ToArray()
+            If Kind = "video" Then Lines(1) = "video" : Lines(18) = "9605,5405" : Lines(19) = "9600,5400" : Lines(20) = "2022"
+            Open(Lines)
+            ClickLater(Function() AV.Button_Open)
+            Assert.True(DialogShows(T(535)))
+            Ui.Answer("OK")
+            Assert.True(Ui.WaitFor(Function() Ui.AnswersLeft() = 0 AndAlso Ui.TopDialog() Is Nothing))
+            Ui.Run(Sub() Assert.Equal(Kind = "video", IxdaNo.Module1.IsVideo))
+            ' A New exercise click saves, then asks.
+            ClickLater(Function() AV.Button_New2, "Cancel")
+            Assert.True(Ui.WaitFor(Function() Ui.AnswersLeft() = 0 AndAlso Ui.TopDialog() Is Nothing))
+            Assert.Equal({Kind, Code}, {Saved()(1), Saved()(16)})
+        Next
     End Sub
 
     <Fact>

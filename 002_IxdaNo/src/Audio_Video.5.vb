@@ -218,6 +218,8 @@ Partial Public Class Audio_Video
             End Try
         End If
         HoldEx = Nothing
+        ' The loaded exercise's kind is the one that a later refused Open puts back.
+        WasVideo = IsVideo
         Button_Animation.Hide()
         Speech.Hide()
         Timer_Animation.Stop()

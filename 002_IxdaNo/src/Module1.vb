@@ -77,7 +77,6 @@ Partial Module Module1
                 folderP = folderP.Split(CChar(","))(1).Trim
             End If
         End If
-        HoldCode = bgfile & "|" & folderP
         ' The access code needs at least three "§"-separated parts, and only a first part
         ' containing "***" is checked; fewer parts show message 535 instead.
         If folderP.Split(CChar("§")).Length > 2 Then
@@ -92,8 +91,10 @@ Partial Module Module1
                     kk = Await Audio_Video.CheckCode(folderP, bgfile)
                 End If
 
-                ' Held only once the code is checked; OpenExercise2 lets go of a refused one.
+                ' Held only once the code is checked; OpenExercise2 lets go of a refused one, and
+                ' a refused code leaves the loaded exercise's own.
                 HoldEx = content
+                If CByte(kk) > 0 Then HoldCode = bgfile & "|" & folderP
                 ' CByte requires the returned code to be a whole number from 0 to 255, or it
                 ' throws.
                 OpenExercise2(CByte(kk))
