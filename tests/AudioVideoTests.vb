@@ -124,13 +124,17 @@ Public Class AudioVideoTests
     End Sub
 
     ' Clicks a button from the UI loop, so that the test goes on while the modal dialog it opens is
-    ' shown; the answers to the dialogs it opens are queued in the same turn.
+    ' shown; the answers to the dialogs it opens are queued in the same turn. Clicked is set once
+    ' the click's handler has returned (a dialog may be hidden before the code after it has run).
+    Private Shared Clicked As Boolean
     Private Shared Sub ClickLater(Target As Func(Of Button), ParamArray Answers() As String)
+        Clicked = False
         Ui.Run(Sub() AV.BeginInvoke(New MethodInvoker(Sub()
                                                           For Each A In Answers
                                                               Ui.Answer(A)
                                                           Next
                                                           Raise(Target(), "OnClick", EventArgs.Empty)
+                                                          Clicked = True
                                                       End Sub)))
     End Sub
 
@@ -529,11 +533,11 @@ Public Class AudioVideoTests
             ClickLater(Function() AV.Button_Open)
             Assert.True(DialogShows(T(535)))
             Ui.Answer("OK")
-            Assert.True(Ui.WaitFor(Function() Ui.AnswersLeft() = 0 AndAlso Ui.TopDialog() Is Nothing))
+            Assert.True(Ui.WaitFor(Function() Clicked AndAlso Ui.AnswersLeft() = 0))
             Ui.Run(Sub() Assert.Equal(Kind = "video", IxdaNo.Module1.IsVideo))
             ' A New exercise click saves, then asks.
             ClickLater(Function() AV.Button_New2, "Cancel")
-            Assert.True(Ui.WaitFor(Function() Ui.AnswersLeft() = 0 AndAlso Ui.TopDialog() Is Nothing))
+            Assert.True(Ui.WaitFor(Function() Clicked AndAlso Ui.AnswersLeft() = 0))
             Assert.Equal({Kind, Code}, {Saved()(1), Saved()(16)})
         Next
     End Sub
@@ -597,12 +601,12 @@ Public Class AudioVideoTests
         Open()
         For Each Answers In {({T(212), "OK", "Cancel"}), ({T(212), "OK", T(220, 1), T(389), "Cancel"})}
             ClickLater(Function() AV.Button_New2, Answers)
-            Assert.True(Ui.WaitFor(Function() Ui.AnswersLeft() = 0 AndAlso Ui.TopDialog() Is Nothing))
+            Assert.True(Ui.WaitFor(Function() Clicked AndAlso Ui.AnswersLeft() = 0))
             Ui.Run(Sub() Assert.False(IxdaNo.Module1.IsVideo Or AV.FrontDoor.Visible))
         Next
         ' The next click saves, then asks again.
         ClickLater(Function() AV.Button_New2, "Cancel")
-        Assert.True(Ui.WaitFor(Function() Ui.AnswersLeft() = 0 AndAlso Ui.TopDialog() Is Nothing))
+        Assert.True(Ui.WaitFor(Function() Clicked AndAlso Ui.AnswersLeft() = 0))
         Assert.Equal({"audio", "AUDIO"}, {Saved()(1), Saved()(18)})
     End Sub
 
