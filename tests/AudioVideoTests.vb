@@ -306,6 +306,23 @@ Public Class AudioVideoTests
     End Sub
 
     <Fact>
+    Public Sub ATestRunAfterEditingBeginsAtTheFirstAction()
+        ' The editor has played past both triggers of the text zone (as after adding actions).
+        Dim Quick = Lesson.Take(24).Concat({"1000,1,Hello¤ world,1000,", "2000,1,,,", "#Objects"}).ToArray()
+        Quick(17) = "2"
+        Open(Quick)
+        Ui.Run(Sub() AV.Button_Play.PerformClick())
+        Assert.True(Ui.WaitFor(Function() AV.Counter = 2 AndAlso AV.Button_Pause.Enabled))
+        Ui.Run(Sub() AV.Button_Pause.PerformClick())
+        Ui.Run(Sub() AV.Button_Test.PerformClick())
+        ' Start plays from the start with no action passed, so each action fires again.
+        Ui.Run(Sub()
+                   AV.Button_Start2.PerformClick()
+                   Assert.Equal(0, CInt(AV.Counter))
+               End Sub)
+    End Sub
+
+    <Fact>
     Public Sub PreviewAnnouncesTheTaskAndTimedWritingCountsDown()
         ' Display type 1; a text from 1 s, then a writing task of 6 s at 1.5 s.
         Dim Quick = Lesson.Take(24).Concat({"1000,1,Write¤ please,500,", "1500,5,1,6000,", "#Objects"}).ToArray()

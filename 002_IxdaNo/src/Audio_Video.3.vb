@@ -209,6 +209,8 @@ Partial Public Class Audio_Video
         End If
         Button_ChangePos.BringToFront()
         Marker.BringToFront()
+        ' A run from the start begins with no action passed, as ResetToStart leaves it.
+        If FromStart Then Counter = 0 : ResetDone(0)
         If FLV Then
             If FromStart = False Then
                 If IsYT = False Then
