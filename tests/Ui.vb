@@ -27,7 +27,12 @@ Public Module Ui
                                   AnswerTimer = New System.Windows.Forms.Timer With {.Interval = 50}
                                   AnswerTimer.Start()
                                   Ready.Set()
-                                  Application.Run()
+                                  ' Mono aborts this thread when the runner ends. An abort that lands where the program
+                                  ' wraps it (a form made in a timer's tick) ends the loop and doesn't fail the runner.
+                                  Try
+                                      Application.Run()
+                                  Catch ex As Exception When (Threading.Thread.CurrentThread.ThreadState And Threading.ThreadState.AbortRequested) <> 0
+                                  End Try
                               End Sub)
         UiThread.SetApartmentState(Threading.ApartmentState.STA)
         UiThread.IsBackground = True
