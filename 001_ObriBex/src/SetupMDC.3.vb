@@ -257,9 +257,9 @@ Partial Public Class SetupMDC
 
                 End If
             Else
-                ' The test failed on a folder that exists, so the name is rejected. Otherwise the
+                ' The test failed on a folder that does not exist, so the name is rejected. Otherwise the
                 ' folder cannot be written to.
-                If Directory.Exists(KeepThis) Then
+                If Not Directory.Exists(KeepThis) Then
                     TheAlert = GetText(58, 0, False) '''Le ' & KeepThis & '' n'est pas acceptable comme nom de dossier.'
                 Else
                     TheAlert = GetText(125, 0, False)  'On ne peut pas ecrire dans ce dossier.'
