@@ -380,6 +380,11 @@ Public Class SetupTests
         Ui.Run(Sub() S.Button_DeleteSubject.PerformClick())
         Assert.False(D.Exists("GERMAN"))
         Assert.Equal({"ENGLISH", "SPANISH"}, Lines("start.dat"))
+        ' A subject with no folder left goes from the list all the same.
+        Reply("OK")
+        Expect(Of ObriBex.UserSelectList)(Sub(f) Pick(f, "SPANISH"))
+        Ui.Run(Sub() S.Button_DeleteSubject.PerformClick())
+        Assert.Equal({"ENGLISH"}, Lines("start.dat"))
     End Sub
 
     ' No choice deletes nothing; a subject listed twice goes with all its lines.

@@ -184,7 +184,11 @@ Partial Public Class SetupMDC
                 ' Only the last character of the service pack text is kept, so "Service Pack 3"
                 ' gives "3". VB compares it with the numbers below by converting between string
                 ' and number. A value of 3 or more shows no message.
-                strCSDVersion = strCSDVersion.Substring(strCSDVersion.Length - 1, 1)
+                If strCSDVersion <> Nothing Then
+                    strCSDVersion = strCSDVersion.Substring(strCSDVersion.Length - 1, 1)
+                Else
+                    strCSDVersion = "0"
+                End If
                 If strCSDVersion = 2 Then
                     ShowRequest(GetText(77, 0, False), "&OK", "", "", False, 0)  ' Service pack 2 needs to be installed
                 ElseIf strCSDVersion = 1 Then
@@ -416,7 +420,13 @@ Partial Public Class SetupMDC
         Cursor = Cursors.WaitCursor
         ' The folder is deleted before start.dat is rewritten. If the delete throws, the list
         ' keeps the subject.
-        My.Computer.FileSystem.DeleteDirectory(stdir, FileIO.UIOption.OnlyErrorDialogs, FileIO.RecycleOption.DeletePermanently)
+        Try
+            If Directory.Exists(stdir) Then My.Computer.FileSystem.DeleteDirectory(stdir, FileIO.UIOption.OnlyErrorDialogs, FileIO.RecycleOption.DeletePermanently)
+        Catch ex As Exception
+            Button_DeleteSubject.Cursor = Cursors.Hand
+            Cursor = Cursors.Default
+            Exit Sub
+        End Try
         For i = 0 To star.GetUpperBound(0)
             ' Every line equal to the subject is dropped, so duplicates are removed too.
             If star(i).Trim <> subject Then builder.AppendLine(star(i).Trim)
