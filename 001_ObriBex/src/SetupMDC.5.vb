@@ -225,8 +225,8 @@ Partial Public Class SetupMDC
             UserSelectList.ListBox_UserSelect.Items.Add("ENGLISH_US")
 
             ' Removes the current default from the list so the dialog offers only other languages.
-            ' The search covers indices 0 to 4.
-            For i As Integer = 0 To 4
+            ' The search covers indices 0 to 5.
+            For i As Integer = 0 To 5
                 If UserSelectList.ListBox_UserSelect.Items(i) = DefaultLanguage Then
                     UserSelectList.ListBox_UserSelect.Items.RemoveAt(i)
                     Exit For
