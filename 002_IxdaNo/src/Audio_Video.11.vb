@@ -385,9 +385,8 @@ Partial Public Class Audio_Video
 			Instruction = GetText(50, 0, False)
 			Instruction = Instruction.Replace("$", CStr(Attempts))
 		End If
-		' The singular is applied when either count is 1, even though only one count appears in
-		' the text.
-		If Attempts = 1 Or Previews = 1 Then
+		' The singular is applied when the count that appears in the text is 1.
+		If (InStr(sender.name, "1") > 0 And Previews = 1) Or (InStr(sender.name, "1") = 0 And Attempts = 1) Then
 			If InStr(lang, "ENGLISH") > 0 Then
 				Instruction = Instruction.Replace("1 times", "once")
 			ElseIf lang = "ITALIANO" Then
