@@ -91,7 +91,7 @@ Partial Public Class Audio_Video
         ShowButtonHide(False)
         ' Text containing "//" is taken as a web address, so the media is used as given rather
         ' than under FilesHome.
-        If InStr(MediaHome, "//") > 0 Then
+        If InStr(MediaFile, "//") > 0 Then
             MediaHome = MediaFile
         Else
             MediaHome = FilesHome & NewName & MediaFile
