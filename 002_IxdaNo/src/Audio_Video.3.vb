@@ -106,6 +106,8 @@ Partial Public Class Audio_Video
                 ' An end point may lie no later than 2 seconds before the end of the clip.
                 If MSecs > TotalLength - 2000 Then
                     MSecs = TotalLength - 2000
+                    Marker.Left = PositionFromTime(MSecs)
+                    Button_ChangePos.Left = Marker.Left - ScaleUp(30, False)
                     Beep()
                 Else
                     Marker.Left = PositionFromTime(MSecs)
