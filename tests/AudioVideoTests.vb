@@ -627,6 +627,22 @@ Public Class AudioVideoTests
         Assert.Equal({"audio", "AUDIO"}, {Saved()(1), Saved()(18)})
     End Sub
 
+    ' A long web link, confirmed past its notice, is the new exercise's media; a file picked next
+    ' loads from its own exercise's folder.
+    <Fact>
+    Public Sub NewExercisesFromALongWebLinkThenAFile()
+        Const Link As String = "https://youtu.be/abcdefghijklmnopqrstuvwxyz"
+        Ui.Run(Sub() AV.Show())
+        Ui.Answer(T(221, 1)) : Ui.Answer("OK", Link) : Ui.Answer(T(90)) : Ui.Answer("OK", "Clip") : Ui.Answer(T(190))
+        ClickLater(Function() AV.Button_New)
+        Assert.True(Ui.WaitFor(Function() AV.MyPlayer.URL = Link))
+        Dim Source As String = Path.Combine(D.Root, "incoming/Song.wav")
+        MakeWav(Source, 30)
+        Ui.Run(Sub() AV.OpenFileDialog3.FileName = Source)
+        ClickLater(Function() AV.Button_New, T(220, 1), T(389), "Open", "OK", "OK", "OK", "OK")
+        Assert.True(Ui.WaitFor(Function() AV.MyPlayer.URL = IxdaNo.Module1.saverep & "ENGLISH\teachers\Smith\Song\Song.wav", 20))
+    End Sub
+
     <Fact>
     Public Sub NewVideoExerciseFromAFile()
         ' A 5 s AVI: its main header (avih) tells 40000 µs a frame and 125 frames, one video stream

@@ -56,8 +56,8 @@ Partial Public Class Audio_Video
                                 If ItemName.Length > 30 Then
                                     Replace = GetText(474, 1, False)
                                     Replace = Replace.Replace("$", GetText(334, 0, False))
-                                    ItemName = ShowRequest(Replace, GetText(90, 0, False), GetText(334, 0, False), "", False, 0)
-                                    If ItemName = "Cancel" Or ItemName = GetText(334, 0, False) Or ItemName = Nothing Then
+                                    Replace = ShowRequest(Replace, GetText(90, 0, False), GetText(334, 0, False), "", False, 0)
+                                    If Replace = "Cancel" Or Replace = GetText(334, 0, False) Or Replace = Nothing Then
                                         ' Cancelling this notice restarts the whole dialog. Exit
                                         ' Sub keeps this call from going on with a button answer
                                         ' as the link.
@@ -222,11 +222,10 @@ Partial Public Class Audio_Video
                         Newfile = MyOpenFileDialog.FileName
                         NewFileName = Newfile
                         Dim SourceFileNameShort = Newfile
-                        ' The extension is taken as the last four characters, dot included, so
-                        ' "C:\m\song.mp3" gives ".mp3" and "C:\m\song". This only splits correctly
-                        ' for three-letter extensions.
-                        Dim SourceExtension = SourceFileNameShort.Substring(SourceFileNameShort.Length - 4, 4)
-                        Dim SourceFilePath = SourceFileNameShort.Substring(0, SourceFileNameShort.Length - 4)
+                        ' The extension is taken from the last dot, dot included, so
+                        ' "C:\m\song.mp3" gives ".mp3" and "C:\m\song".
+                        Dim SourceExtension = Path.GetExtension(SourceFileNameShort)
+                        Dim SourceFilePath = SourceFileNameShort.Substring(0, SourceFileNameShort.Length - SourceExtension.Length)
                         Dim n As Integer = SourceFilePath.Length - 1
                         Dim x As Byte
                         ' Walks back from the end to the last backslash, counting the name length
