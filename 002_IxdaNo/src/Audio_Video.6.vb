@@ -70,7 +70,7 @@ Partial Public Class Audio_Video
         Button_PauseRecord.Show()
         ShowLabel_Record(GetText(119, 0, False))
         Dim SubTitle = ""
-        If TimesAllowed <> -1 And TimesAllowed > 1 Then
+        If TimesAllowed <> -1 And TimesAllowed >= 1 Then
             SubTitle = GetText(195, 0, False) & " " & GetText(70, 0, False) 'Click Stop or press Enter once finished...
             Dim MyLine = GetText(361, 0, False)
             MyLine = MyLine.Replace("$", TimesAllowed)
@@ -117,7 +117,7 @@ Partial Public Class Audio_Video
         Label_WritingTime.Text = WritingTime
         Label_WritingTimeSeconds.Text = "(" & GetText(237, 0, False) & ")"
         Writing_Counter.Left = Label_WritingTime.Left + Label_WritingTime.Width
-        Label_Seconds.Left = Label_WritingTime.Left + Label_WritingTime.Width + Writing_Counter.Left
+        Label_Seconds.Left = Writing_Counter.Left + Writing_Counter.Width
         Label_WritingTime.Show()
         Writing_Counter.Show()
         Label_WritingTimeSeconds.Show()
