@@ -47,6 +47,7 @@ Partial Public Class Audio_Video
         End If
 
         If ShowTimes Then
+            MoveObjects.Button_AttemptsLimit.Show()
             MoveObjects.Button_CounterUp.Show()
             ' The time display moves up to make room for the attempts controls, and back down when
             ' they are hidden.
