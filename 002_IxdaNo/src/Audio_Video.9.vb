@@ -136,9 +136,9 @@ Partial Public Class Audio_Video
         For Loop1 = 1 To TriggerTotal
             For Loop2 = 1 To 5 ' so top line of triggers can be reset
                 SetTrigger(Loop1, Loop2, Nothing)
-                If File.Exists(FilesHome & "r" & Loop2 & ".mp3") Then
-                    File.SetAttributes(FilesHome & "r" & Loop2 & ".mp3", FileAttributes.Normal)
-                    File.Delete(FilesHome & "r" & Loop2 & ".mp3")
+                If File.Exists(FilesHome & "r" & Loop1 & ".mp3") Then
+                    File.SetAttributes(FilesHome & "r" & Loop1 & ".mp3", FileAttributes.Normal)
+                    File.Delete(FilesHome & "r" & Loop1 & ".mp3")
                 End If
             Next
         Next
@@ -296,7 +296,8 @@ Partial Public Class Audio_Video
             Else
                 MediaLength = TotalLength
             End If
-        Else
+        End If
+        If IsYT Or MediaLength > 0 Then
             SetGapType()
             StartPos = 0
             EndPos = MediaLength
@@ -433,7 +434,7 @@ Partial Public Class Audio_Video
         ' sets background color of scaleline
         Marker.Left = PositionFromTime(MSecs)
         Dim Temp As Integer = Marker.Left
-        Temp = Temp - 70
+        Temp = Temp - ScaleStart
         If SettingMediaStart Then
             ShadeLeft.Width = Temp
             ShadeLeft.Show()
@@ -474,7 +475,9 @@ Partial Public Class Audio_Video
             If BT = GetText(180, 0, False) Then
                 ' Changing the label before PerformClick makes the handler, when it runs again,
                 ' take the end-point branch below instead of asking again.
+                StartPos = MSecs
                 MediaLength = TotalLength - MSecs
+                MSecs = 0
                 Label_SetLength.Text = GetText(149, 0, False) ' Set the end point of the recording
                 Sleep(500)
                 Button_ConfirmLength.PerformClick()
