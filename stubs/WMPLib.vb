@@ -60,8 +60,12 @@ Namespace WMPLib
             End Get
         End Property
 
-        Public Function getItemInfoByAtom(lAtom As Integer) As String
-            Return Attributes(lAtom).Key
+        Public Function getAttributeName(lIndex As Integer) As String
+            Return Attributes(lIndex).Key
+        End Function
+
+        Public Function getItemInfo(bstrItemName As String) As String
+            Return Attributes.FirstOrDefault(Function(A) A.Key = bstrItemName).Value
         End Function
     End Class
 

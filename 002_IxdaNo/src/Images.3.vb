@@ -32,8 +32,8 @@ Partial Public Class Images
 
     Public Async Sub NewImageOrFolder(NewFolder As Boolean)
         For i As Integer = 0 To Me.SoundPlayer.currentMedia.attributeCount - 1
-            If Me.SoundPlayer.currentMedia.getItemInfoByAtom(i) = "Location" Then
-                TracerError("Images.NewImageOrFolder_0: " + Me.SoundPlayer.currentMedia.getItemInfoByAtom(i))
+            If Me.SoundPlayer.currentMedia.getAttributeName(i) = "Location" Then
+                TracerError("Images.NewImageOrFolder_0: " + Me.SoundPlayer.currentMedia.getItemInfo(Me.SoundPlayer.currentMedia.getAttributeName(i)))
             End If
         Next i
 
