@@ -335,7 +335,7 @@ Partial Public Class Images
             Txt = Txt.Replace("$", Attempts)
         End If
 
-        If Attempts = 1 Or Previews = 1 Then
+        If (InStr(sender.name, "1") > 0 And Previews = 1) Or (InStr(sender.name, "1") = 0 And Attempts = 1) Then
 
             If InStr(LangString, "ENGLISH") > 0 Then
 
@@ -363,7 +363,7 @@ Partial Public Class Images
         End If
 
         ToLeft = False
-        ShowInstructions3(Txt, ScaleUp(Topx, True), sender.Left + ScaleUp(100))
+        ShowInstructions3(Txt, Topx, sender.Left + ScaleUp(100))
 
     End Sub
 
