@@ -75,7 +75,7 @@ Partial Public Class Images
         Else
             WebTool.Panel_Browser.Width = Screen.PrimaryScreen.Bounds.Width - ScaleUp(20)
             WebTool.Panel_Browser.Height = Screen.PrimaryScreen.Bounds.Height - ScaleUp(60, True)
-            WebTool.Height = Screen.PrimaryScreen.Bounds.Height - ScaleUp(50)
+            WebTool.Height = Screen.PrimaryScreen.Bounds.Height - ScaleUp(50, True)
         End If
         WebTool.Left = 0
         WebTool.Top = 0
