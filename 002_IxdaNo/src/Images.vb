@@ -38,6 +38,8 @@ Partial Public Class Images
     Private Counter As Integer = -1
     Private DragNo As Byte
     Private DropNo As Byte
+    Private MoveResource As Icon
+    Private MoveCursor As Cursor
 
 
     Private WithEvents Browser As ChromiumWebBrowser
@@ -120,7 +122,11 @@ Partial Public Class Images
         ' cursor.
         e.UseDefaultCursors = False
         If (e.Effect And DragDropEffects.Move) = DragDropEffects.Move Then
-            Cursor.Current = New Cursor(My.Resources.move.Handle)
+            If MoveCursor Is Nothing Then
+                MoveResource = My.Resources.move
+                MoveCursor = New Cursor(MoveResource.Handle)
+            End If
+            Cursor.Current = MoveCursor
         Else
             Cursor.Current = Cursors.Default
         End If
