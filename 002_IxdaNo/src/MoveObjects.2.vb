@@ -469,7 +469,11 @@ Partial Public Class MoveObjects
     ''' Focus is passed to a button, so the counter text boxes never take typed input.
     ''' </summary>
     Private Sub Shared_GotFocus(sender As Object, e As EventArgs) Handles Tcounter.GotFocus, Dcounter.GotFocus
-        Button_CounterUp3.Focus()
+        If sender Is Tcounter Then
+            Button_CounterUp2.Focus()
+        Else
+            Button_CounterUp3.Focus()
+        End If
     End Sub
 
     Private Sub SetButtons()
