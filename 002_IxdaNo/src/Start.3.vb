@@ -660,7 +660,8 @@ InvalidDir:
 
         ' The search must return a match, and its text names the subject folder.
         language = foundname(0).Text
-        ' Any failure ends the folder setup silently, and the steps after it still run.
+        ' Any failure ends the folder setup, and the steps after it still run unless the teachers
+        ' folder is missing, in which case the error is shown and nothing more is done.
         Try
             Directory.CreateDirectory(saverep & "machines2\" & ComputerName)
             Directory.CreateDirectory(saverep & language)
@@ -675,6 +676,10 @@ InvalidDir:
                 My.Computer.FileSystem.DeleteDirectory(saverep & language & "\teachers\" & LastYear, FileIO.UIOption.OnlyErrorDialogs, FileIO.RecycleOption.DeletePermanently)
             End If
         Catch ex As Exception
+            If Not Directory.Exists(saverep & language & "\teachers") Then
+                ShowRequest(ex.Message, "&OK", "", "", False, 0)
+                Exit Sub
+            End If
             Exit Try
         End Try
 
