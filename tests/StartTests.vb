@@ -102,6 +102,19 @@ Public Class StartTests
         GetType(IxdaNo.Start).GetMethod(method, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(S, Nothing)
     End Sub
 
+    ' Application.Exit must not end the tests' own message loop: while the action runs, this form
+    ' refuses it.
+    Private Shared Sub KeepingTheLoop(action As Action)
+        Dim Keeper As New Form
+        AddHandler Keeper.FormClosing, Sub(o, e) e.Cancel = e.CloseReason = CloseReason.ApplicationExitCall
+        Ui.Run(Sub() Keeper.Show())
+        Try
+            action()
+        Finally
+            Ui.Run(Sub() Keeper.Dispose())
+        End Try
+    End Sub
+
     Private Sub Settings(common As String)
         PutBeside("Branelio.ini", "[Settings]" & vbCrLf & "DefaultLanguage=ENGLISH" & vbCrLf & If(common Is Nothing, "", "Common=" & common & vbCrLf))
     End Sub
@@ -188,12 +201,16 @@ Public Class StartTests
 
         PutBeside("MWA_vol.ini", "[Volume]" & vbCrLf & "InputVol=60" & vbCrLf & "DeviceMic=USB Headset" & vbCrLf & "VolWindowName=Sound")
         Reply("OK")
-        Ui.Run(Sub()
-                   S.InputSet = False
-                   RunPrivate(S, "CheckInput")
-               End Sub)
+        KeepingTheLoop(Sub()
+                           Ui.Run(Sub()
+                                      S.InputSet = False
+                                      RunPrivate(S, "CheckInput")
+                                  End Sub)
+                       End Sub)
         Assert.False(S.InputSet)
         Assert.Equal(Txt(31, 1).Replace("$", "USB Headset...").Replace("£", "Sound"), Said.Last)
+        ' With no sound window of that name open, the program still closes, for a start on the device set.
+        Assert.True(Ui.Run(Function() S.IsDisposed))
     End Sub
 
     ' --- J4: click to start: the school year and the subject list ---------------------------------
@@ -412,9 +429,11 @@ Public Class StartTests
 
     ' --- J11 to J14: names, subjects, back --------------------------------------------------------
 
+    ' The teacher's password goes with the teacher.
     <Fact>
     Public Sub DeletingATeacherFromAllSubjects()
         D.Write("mediac.dat", IxdaNo.Module1.psEncrypt("admin", "ENCRYPTION_KEY_PLACEHOLDER"))
+        D.Write("users.dat", UserLine("SMITH", "tulip") & vbCrLf & UserLine("JONES", "rose"))
         Directory.CreateDirectory(D.Root & "/FRENCH/teachers/SMITH")
         Directory.CreateDirectory(D.Root & "/ENGLISH/teachers/JONES")
         Dim S As IxdaNo.Start = Teachers()
@@ -430,6 +449,7 @@ Public Class StartTests
         Assert.False(D.Exists("ENGLISH\teachers\SMITH"))
         Assert.False(D.Exists("FRENCH\teachers\SMITH"))
         Assert.Equal({Txt(42, 1), "JONES"}, Names(S))
+        Assert.Equal(UserLine("JONES", "rose"), D.Read("users.dat"))
     End Sub
 
     <Fact>
@@ -505,21 +525,15 @@ Public Class StartTests
     <Fact>
     Public Sub SessionEndClosesTheProgram()
         Dim S As IxdaNo.Start = Started()
-        ' Application.Exit must not end the tests' own message loop: this form refuses it.
-        Dim Keeper As New Form
-        AddHandler Keeper.FormClosing, Sub(o, e) e.Cancel = e.CloseReason = CloseReason.ApplicationExitCall
-        Ui.Run(Sub() Keeper.Show())
-        Try
-            Ui.Run(Sub()
-                       Dim M As Message = Message.Create(S.Handle, &H11, IntPtr.Zero, IntPtr.Zero)
-                       Dim Args() As Object = {M}
-                       GetType(IxdaNo.Start).GetMethod("WndProc", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(S, Args)
-                   End Sub)
-            Assert.True(IxdaNo.Module1.ShutDown)
-            Assert.True(Ui.Run(Function() S.IsDisposed))
-        Finally
-            Ui.Run(Sub() Keeper.Dispose())
-        End Try
+        KeepingTheLoop(Sub()
+                           Ui.Run(Sub()
+                                      Dim M As Message = Message.Create(S.Handle, &H11, IntPtr.Zero, IntPtr.Zero)
+                                      Dim Args() As Object = {M}
+                                      GetType(IxdaNo.Start).GetMethod("WndProc", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(S, Args)
+                                  End Sub)
+                       End Sub)
+        Assert.True(IxdaNo.Module1.ShutDown)
+        Assert.True(Ui.Run(Function() S.IsDisposed))
     End Sub
 
     <Fact>

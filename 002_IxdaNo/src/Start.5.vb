@@ -92,6 +92,9 @@ Partial Class Start
                             For i As Integer = 0 To tmpListActive.Length - 1
                                 If System.IO.Directory.Exists(saverep & tmpListActive(i).Trim & "\teachers\" & todelttmp) Then My.Computer.FileSystem.DeleteDirectory(saverep & tmpListActive(i).Trim & "\teachers\" & todelttmp, Microsoft.VisualBasic.FileIO.UIOption.OnlyErrorDialogs, Microsoft.VisualBasic.FileIO.RecycleOption.DeletePermanently)
                             Next
+                            teacher = todelttmp
+                            DeletePassword()
+                            teacher = Nothing
                         Else
                             My.Computer.FileSystem.DeleteDirectory(saverep & language & "\teachers\" & todelttmp, Microsoft.VisualBasic.FileIO.UIOption.OnlyErrorDialogs, Microsoft.VisualBasic.FileIO.RecycleOption.DeletePermanently)
                         End If
@@ -310,7 +313,7 @@ Partial Class Start
                     End If
                 Next
                 Try
-                    VolWin.SendClose()
+                    If VolWin IsNot Nothing Then VolWin.SendClose()
                     Me.Close()
                     Application.Exit()
                 Catch Ex As Exception
