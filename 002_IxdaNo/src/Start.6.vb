@@ -304,7 +304,7 @@ Partial Public Class Start
             My.Computer.Network.DownloadFile("https://updates.example/update/student/framework452/update.txt", saverep & "TempText.txt")
 
             Dim SourceStreamReader As StreamReader = New StreamReader(saverep & "TempText.txt")
-            HTML = SourceStreamReader.ReadToEnd
+            HTML = SourceStreamReader.ReadToEnd.TrimEnd()
             SourceStreamReader.Close()
 
             NewVersion = HTML.Chars(0)
