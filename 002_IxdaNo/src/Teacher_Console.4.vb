@@ -153,9 +153,8 @@ ContinueEraseCommon:
                     Next
                     WriteThisFile(Filer, SB.ToString, False)
                 Else
-                    ' Without a .ctr, one is created with the year on the first line and a
-                    ' "teacher - class" entry after it.
-                    WriteThisFile(Filer, CurrentYear & vbCrLf & teacher & " - " & SelectedClass, False)
+                    ' Without a .ctr, one is created holding only the year on its first line.
+                    WriteThisFile(Filer, CurrentYear, False)
                 End If
                 Dim Other As String = saverep & language & "\" & CurrentYear & "\classes\" & SelectedClass & "\" & resource & ".mdc"
                 If File.Exists(Other) Then
