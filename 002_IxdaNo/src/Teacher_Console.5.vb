@@ -293,9 +293,9 @@ Partial Public Class Teacher_Console
                                     File.SetAttributes(FileDestination, FileAttributes.ReadOnly)
                                 Next
                             End If
-                            ' This runs whenever the drive holds sol.hen for the exercise, whether
-                            ' or not the copy above happened on this pass.
-                            If DoTheCopy2 = True Then
+                            ' This runs only when the drive holds sol.hen for the exercise and the
+                            ' copy above happened on this pass.
+                            If DoTheCopy2 = True AndAlso DoTheCopy Then
                                 FileSource = Drive_Name & "Branelio\" & teacher & "\" & language & "\" & CurrentYear &
                                                 "\" & CurrentClass & "\" & CurrentStudent & "\do.hen"
                                 If File.Exists(FileSource) Then
