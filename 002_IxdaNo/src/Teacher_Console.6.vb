@@ -28,7 +28,7 @@ Partial Public Class Teacher_Console
         Dim XAY As Integer
         Dim Line As Integer
         Dim Text As String
-        Dim GradeTotal As Integer
+        Dim GradeTotal As Double
         Dim MarkTotal As Double
         Dim ProgressNumber As Integer
         Dim TotalLength As Integer
