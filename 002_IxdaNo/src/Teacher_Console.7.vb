@@ -71,11 +71,10 @@ Partial Public Class Teacher_Console
             Next
 
             Dim MySpace_Builder As New StringBuilder
-            ' Slots still Nothing throw on Trim and are skipped, so they add no line to the
-            ' output.
+            ' Slots still Nothing are written as empty lines, so every slot keeps its position.
             For x As Integer = 0 To TheNewText.Length - 1
                 Try
-                    MySpace_Builder.AppendLine(TheNewText(x).Trim)
+                    MySpace_Builder.AppendLine(If(TheNewText(x), "").Trim)
                 Catch ex As Exception
 
                 End Try
@@ -126,9 +125,8 @@ Partial Public Class Teacher_Console
     Private Sub Button_OpenClass_Click(sender As Object, e As EventArgs) Handles Button_OpenClass.Click
         If Not SelectedClass = Nothing Then
             Dim index As Integer
-            ' FindString matches a case-insensitive prefix, so an open class whose name starts
-            ' with SelectedClass also counts as a match.
-            index = ListBox_Open.FindString(SelectedClass)
+            ' FindStringExact matches the whole name, ignoring case.
+            index = ListBox_Open.FindStringExact(SelectedClass)
             If index <> -1 Then
                 Dim Q As String = GetText(192, 1, False)
                 Q = Q.Replace("$", SelectedClass)
@@ -190,7 +188,7 @@ Partial Public Class Teacher_Console
 
                             End Try
                         End While
-                        If Counter > 9 Then
+                        If Not complete Then
                             ShowRequest(GetText(126, 0, False), "", "", "", False, 0)
                             Button_OpenClass.Enabled = True
                         Else
@@ -282,6 +280,7 @@ Partial Public Class Teacher_Console
         UserSelectList.ListBox_UserSelect.Items.Clear()
         Dim FoundADrive As Boolean
         Dim foundABranelio As Boolean
+        Dim BranelioDrive As String = ""
         For Each drive As DriveInfo In DriveInfo.GetDrives
             If drive.DriveType = DriveType.Removable And drive.IsReady = True Then
                 ' 1474560 bytes is 1440 × 1024. Smaller removable drives are skipped.
@@ -294,6 +293,7 @@ Partial Public Class Teacher_Console
                         UserSelectList.ListBox_UserSelect.Items.Add(Drive_Name)
                         If Directory.Exists(Drive_Name & "Branelio") Then
                             foundABranelio = True
+                            BranelioDrive = Drive_Name
                         End If
                     Catch ex As Exception
                     End Try
@@ -304,8 +304,9 @@ Partial Public Class Teacher_Console
         If foundABranelio = False Then
             ShowRequest(GetText(287, 0, False), "&OK", "", "", False, 0)
         Else
-            ' Drive_Name holds the last qualifying drive in enumeration order, and the steps below
-            ' use that drive.
+            ' Drive_Name is set to the last qualifying drive that has the Branelio folder, and the
+            ' steps below use that drive.
+            Drive_Name = BranelioDrive
             If Directory.Exists(Drive_Name & "Branelio\" & teacher) Then
                 CheckUSBDirectories()
                 If Grades Then
