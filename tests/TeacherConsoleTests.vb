@@ -392,6 +392,26 @@ Public Class TeacherConsoleTests
         Assert.Contains("12.0", Report)
     End Sub
 
+    ' Blank lines and blank scores count in neither report, and a student's name too long to show
+    ' whole still finds the student's file.
+    <Fact>
+    Public Sub Results_LeaveOutBlanksAndFindLongNames()
+        D.Write(Ann & "do.hen", "x" & vbCrLf & "Ex1,14.0" & vbCrLf & vbCrLf & "Ex2," & vbCrLf & "Ex3,10.0")
+        D.Write(S & Year & "\classes\5A\Zoe" & New String("L"c, 57) & "\do.hen", "x" & vbCrLf & "Ex1,16.0")
+        Dim C = Console()
+        Ui.Answer("Student") : Ui.Answer("close")
+        Ui.Run(Sub() C.Button_Results.PerformClick())
+        Dim Report As String = Ui.Run(Function() IxdaNo.My.MyProject.Forms.Teacher_Viewer.RichTextBox1.Text)
+        Assert.Matches("Ex3\.+10\.0", Report)
+        Assert.Contains("12.0", Report)
+        Ui.Answer("Class") : Ui.Answer("close")
+        Ui.Run(Sub() C.Button_Results.PerformClick())
+        Report = Ui.Run(Function() IxdaNo.My.MyProject.Forms.Teacher_Viewer.RichTextBox1.Text)
+        Assert.Matches("Annie\.+12\.0", Report)
+        Assert.Matches("ZoeL{51}\.\.16\.0", Report)
+        Assert.Contains("14.0", Report)
+    End Sub
+
     <Fact>
     Public Sub NewProject_OpensTheAudioEditor()
         Dim C = Console()

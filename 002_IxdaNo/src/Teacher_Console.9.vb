@@ -115,6 +115,7 @@ Partial Public Class Teacher_Console
                         For i = 1 To lines.Length - 1
                             NoRep = False
                             Dim line = lines(i).Trim
+                            If line = Nothing Then Continue For
                             ' Each line after the first must hold a title, a comma and then the
                             ' score, or field 1 does not exist. A comma inside the title moves
                             ' part of the title into the score.
@@ -142,7 +143,7 @@ Partial Public Class Teacher_Console
                             ' each is mapped to a number for averaging.
                             If GradeSystem = 1 Or GradeSystem = 3 Or GradeSystem = 5 Then
                                 Score = Score.Replace(".", TheSeparator)
-                                TotalResult = TotalResult + Score
+                                If Score <> Nothing Then TotalResult = TotalResult + Score
                             ElseIf GradeSystem = 2 Then
                                 TotalResult = TotalResult + LetterToNumber(Score)
                             ElseIf GradeSystem = 4 Then
@@ -295,7 +296,7 @@ Partial Public Class Teacher_Console
                         StudentFolder = StudentFolder.Substring(0, 54)
                     End If
                     NonEvaluatedStudent = False
-                    Dim filename = saverep + language + "\" + CurrentYear + "\classes\" + SelectedClass + "\" + StudentFolder + "\do.hen"
+                    Dim filename = saverep + language + "\" + CurrentYear + "\classes\" + SelectedClass + "\" + System.IO.Path.GetFileName(ListofStudents(i).Trim) + "\do.hen"
                     Dim file As String = ReadThisFile(filename)
                     ' A student whose file reads as empty is listed by name only and left out of
                     ' the class average.
@@ -311,24 +312,27 @@ Partial Public Class Teacher_Console
                                 Dim finallines = RealNames.Split(Chr(44))
                                 Score = finallines(1)
                                 Score = Score.Replace(".", TheSeparator)
-                                NrStudentExercices = NrStudentExercices + 1
+                                If Score <> Nothing Then NrStudentExercices = NrStudentExercices + 1
                                 ' Any text that passes IsNumeric is added as a number whatever the
-                                ' system; only other text goes through the system's converter.
+                                ' system; only other non-blank text goes through the converter of
+                                ' the letter, German or US system.
                                 If IsNumeric(Score) = True Then
                                     FinalResult = FinalResult + Score
-                                Else
+                                ElseIf Score <> Nothing Then
                                     If GradeSystem = 2 Then
                                         FinalResult = FinalResult + LetterToNumber(Score)
                                     ElseIf GradeSystem = 4 Then
                                         FinalResult = FinalResult + GermanToNumber(Score)
-                                    Else
+                                    ElseIf Not (GradeSystem = 1 Or GradeSystem = 3 Or GradeSystem = 5) Then
                                         FinalResult = FinalResult + USToNumber(Score)
                                     End If
                                 End If
                             End If
                         Next
                         StudentResult = FinalResult / NrStudentExercices
-                        If GradeSystem = 1 Or GradeSystem = 3 Or GradeSystem = 5 Then
+                        If NrStudentExercices = 0 Then
+                            NonEvaluatedStudent = True
+                        ElseIf GradeSystem = 1 Or GradeSystem = 3 Or GradeSystem = 5 Then
                             If StudentResult < 10 Then
                                 Txt = "0" + StudentResult.ToString("N1")
                             Else
