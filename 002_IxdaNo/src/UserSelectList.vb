@@ -136,8 +136,9 @@ Public Class UserSelectList
         Dim MP As Point
         Dim row As Integer
         If ListBox_UserSelect.SelectionMode = SelectionMode.MultiSimple Then
-            MP = New Point(MousePosition.X, MousePosition.Y)
+            MP = New Point(e.X, e.Y)
             ItemBelow = ListBox_UserSelect.IndexFromPoint(MP) 'trovo l'indice relativo alla destinazione dello spostamento
+            Selected = False
             For Each row In ListBox_UserSelect.SelectedIndices 'scorro tutte le righe selezionate
                 If row = ItemBelow Then
                     Selected = True
@@ -148,7 +149,7 @@ Public Class UserSelectList
     Private Sub ListBox_UserSelect_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles ListBox_UserSelect.MouseUp
         ' MouseMove sets Selected when the row under the pointer is already selected, and
         ' releasing the button then clears that row.
-        If Selected Then
+        If Selected AndAlso ItemBelow <> ListBox.NoMatches Then
             ListBox_UserSelect.SetSelected(ItemBelow, False)
         End If
     End Sub
