@@ -290,6 +290,9 @@ Partial Public Class Teacher_Console
         e.Effect = DragDropEffects.Move
     End Sub
 
+    Private MoveResource As Icon
+    Private MoveCursor As Cursor
+
     Private Sub Shared_GiveFeedback(sender As Object, e As System.Windows.Forms.GiveFeedbackEventArgs) Handles _
             ListBox_Class.GiveFeedback, _
             ListBox_Perso.GiveFeedback, _
@@ -297,7 +300,11 @@ Partial Public Class Teacher_Console
             Bin.GiveFeedback
         If (e.Effect And DragDropEffects.Move) = DragDropEffects.Move Then
             e.UseDefaultCursors = False
-            Cursor.Current = New Cursor(My.Resources.MDC.Handle)
+            If MoveCursor Is Nothing Then
+                MoveResource = My.Resources.MDC
+                MoveCursor = New Cursor(MoveResource.Handle)
+            End If
+            Cursor.Current = MoveCursor
 
         End If
     End Sub
