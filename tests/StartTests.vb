@@ -429,6 +429,20 @@ Public Class StartTests
 
     ' --- J11 to J14: names, subjects, back --------------------------------------------------------
 
+    ' A subject whose folders can't be made (a file stands in the way) shows why and lists no one.
+    <Fact>
+    Public Sub ASubjectWhoseFoldersCannotBeMadeShowsWhy()
+        D.Write("start.dat", "ENGLISH")
+        Dim S As IxdaNo.Start = Started()
+        If Directory.Exists(D.Root & "/ENGLISH/teachers") Then Directory.Delete(D.Root & "/ENGLISH/teachers", True)
+        D.Write("ENGLISH\teachers", "a file, not a folder")
+        Dim Before As Integer = Said.Count
+        Reply("OK")
+        Press(S, 1)
+        Assert.Equal(Before + 1, Said.Count)
+        Assert.DoesNotContain(Txt(42, 1), Names(S))
+    End Sub
+
     ' The teacher's password goes with the teacher.
     <Fact>
     Public Sub DeletingATeacherFromAllSubjects()

@@ -24,6 +24,10 @@ Partial Public Class Start
             Directory.CreateDirectory(saverep & language & "\teachers\COMMON_RESOURCES" & "\media_video")
             Directory.CreateDirectory(saverep & language & "\teachers\COMMON_RESOURCES" & "\media_images")
         Catch ex As Exception
+            If Not Directory.Exists(saverep & language & "\teachers") Then
+                ShowRequest(ex.Message, "&OK", "", "", False, 0)
+                Exit Sub
+            End If
         End Try
         CopyRecordingOnly(language)
         ListBox_Names.Items.Clear()
@@ -34,7 +38,7 @@ Partial Public Class Start
         Button_AddName.Text = CStr(GetText(17, 0, False))
         Button_DeleteName.Text = CStr(GetText(227, 0, False))
         Dim t As String = CStr(GetText(42, 1, False))
-        ' Needs the teachers folder; errors while creating it above were swallowed.
+        ' Needs the teachers folder; without it the error above was shown and nothing more done.
         Dim subs() As String = Directory.GetDirectories(saverep & Subject & "\teachers")
         ListBox_Names.Items.Add(" " & t)
         For a As Integer = 0 To subs.Length - 1
