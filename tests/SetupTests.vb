@@ -109,7 +109,7 @@ Public Class SetupTests
         Return first & "_" & ((first + 1) Mod 100).ToString("00")
     End Function
 
-    ' --- J1, J26, J3: start-up -------------------------------------------------------------------
+    ' --- start-up --------------------------------------------------------------------------------
 
     <Fact>
     Public Sub StartUpEndsAtTheInstallPathGate()
@@ -165,7 +165,7 @@ Public Class SetupTests
         Assert.True(Ui.Run(Function() S.InstallAborted AndAlso Not S.Visible))
     End Sub
 
-    ' --- J2, J23: the splash click ---------------------------------------------------------------
+    ' --- the splash click ------------------------------------------------------------------------
 
     <Fact>
     Public Sub ClickToStartRollsTheSchoolYearOver()
@@ -217,7 +217,7 @@ Public Class SetupTests
         End Try
     End Sub
 
-    ' --- J4, J5: common folder, master station, admin password -----------------------------------
+    ' --- common folder, master station, admin password -------------------------------------------
 
     <Fact>
     Public Sub CommonFolderAndMasterStationAreSaved()
@@ -272,7 +272,7 @@ Public Class SetupTests
         Assert.Equal(Enc("other"), D.Read("mediac.dat"))
     End Sub
 
-    ' --- J6: school year and its roll-over month --------------------------------------------------
+    ' --- school year and its roll-over month ------------------------------------------------------
 
     ' Clicks the start month in the month panel of Button_SchoolYear; returns the month marked.
     Private Function ChooseMonth(month As Integer) As Integer
@@ -323,7 +323,7 @@ Public Class SetupTests
         Assert.Equal("12", D.Read("month1.dat"))
     End Sub
 
-    ' --- J7, J8, J9: subjects --------------------------------------------------------------------
+    ' --- subjects --------------------------------------------------------------------------------
 
     <Fact>
     Public Sub AddSubjectMakesItsFoldersAndListsIt()
@@ -406,7 +406,7 @@ Public Class SetupTests
         Assert.Equal({"ENGLISH"}, Lines("start.dat"))
     End Sub
 
-    ' --- J10: grading system ---------------------------------------------------------------------
+    ' --- grading system --------------------------------------------------------------------------
 
     <Fact>
     Public Sub GradingSystemIsWrittenToGradeDat()
@@ -426,7 +426,7 @@ Public Class SetupTests
         Assert.Contains("Double-click", Said.Last)
     End Sub
 
-    ' --- J11, J12: audio setup, about ------------------------------------------------------------
+    ' --- audio setup, about ----------------------------------------------------------------------
 
     <Fact>
     Public Sub AudioSetupWritesMwaVol()
@@ -458,7 +458,7 @@ Public Class SetupTests
         Assert.True(Ui.Run(Function() ObriBex.My.MyProject.Forms.InfoBox.Visible AndAlso ObriBex.My.MyProject.Forms.InfoBox.Owner Is S))
     End Sub
 
-    ' --- J13, J15, J17: passwords, accounts, computers --------------------------------------------
+    ' --- passwords, accounts, computers -----------------------------------------------------------
 
     <Fact>
     Public Sub ForgottenPasswordDeletesTheTeachersLine()
@@ -479,7 +479,7 @@ Public Class SetupTests
         Assert.False(D.Exists("users.dat"))
     End Sub
 
-    ' --- J14: the licence key file ---------------------------------------------------------------
+    ' --- the licence key file --------------------------------------------------------------------
 
     <Fact>
     Public Sub NewKeyFileReplacesTheOldOneAndCloses()
@@ -538,7 +538,7 @@ Public Class SetupTests
         Assert.Equal({"PC2"}, Directory.GetDirectories(D.Root & "/machines").Select(Function(p) Path.GetFileName(p)).ToArray())
     End Sub
 
-    ' --- J16: interface language -----------------------------------------------------------------
+    ' --- interface language ----------------------------------------------------------------------
 
     <Fact>
     Public Sub LanguageChangeIsSavedAndShown()
@@ -563,7 +563,7 @@ Public Class SetupTests
                End Sub)
     End Sub
 
-    ' --- J18, J19, J21, J22: checklist, diagram, help --------------------------------------------
+    ' --- checklist, diagram, help ----------------------------------------------------------------
 
     <Fact>
     Public Sub ChecklistTicksWhatIsSetUp()
@@ -619,7 +619,7 @@ Public Class SetupTests
         Assert.False(Application.UseWaitCursor)
     End Sub
 
-    ' --- J24, J25: closing -----------------------------------------------------------------------
+    ' --- closing ---------------------------------------------------------------------------------
 
     <Fact>
     Public Sub ClosingAsksForEachStepNotDone()

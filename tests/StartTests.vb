@@ -119,7 +119,7 @@ Public Class StartTests
         PutBeside("Branelio.ini", "[Settings]" & vbCrLf & "DefaultLanguage=ENGLISH" & vbCrLf & If(common Is Nothing, "", "Common=" & common & vbCrLf))
     End Sub
 
-    ' --- J1 and J2: the program's own start, which ends at its checks ---------------------------
+    ' --- the program's own start, which ends at its checks --------------------------------------
 
     <Fact>
     Public Sub StartUpChecksStopAStartWithoutDataFolderOrFiles()
@@ -187,7 +187,7 @@ Public Class StartTests
         Assert.Equal({"5C.ope"}, Directory.GetFiles(D.Root & "/machines2/PC1").Select(Function(f) Path.GetFileName(f)).ToArray())
     End Sub
 
-    ' --- J3: the microphone named in MWA_vol.ini ---------------------------------------------------
+    ' --- the microphone named in MWA_vol.ini -------------------------------------------------------
 
     <Fact>
     Public Sub MicrophoneCheckLetsTheNamedDeviceStartAndStopsAnother()
@@ -213,7 +213,7 @@ Public Class StartTests
         Assert.True(Ui.Run(Function() S.IsDisposed))
     End Sub
 
-    ' --- J4: click to start: the school year and the subject list ---------------------------------
+    ' --- click to start: the school year and the subject list -------------------------------------
 
     <Fact>
     Public Sub ClickToStartRollsTheSchoolYearOver()
@@ -264,7 +264,7 @@ Public Class StartTests
         Assert.Empty(Names(S))
     End Sub
 
-    ' --- J5: the update notice ---------------------------------------------------------------------
+    ' --- the update notice -------------------------------------------------------------------------
 
     Private Class LocalUpdates
         Implements Net.IWebRequestCreate
@@ -314,7 +314,7 @@ Public Class StartTests
         End Try
     End Sub
 
-    ' --- J6 to J8: subject, teacher, console ------------------------------------------------------
+    ' --- subject, teacher, console ----------------------------------------------------------------
 
     <Fact>
     Public Sub ChoosingASubjectListsItsTeachers()
@@ -370,7 +370,7 @@ Public Class StartTests
         Assert.True(Ui.WaitFor(Function() IxdaNo.My.MyProject.Forms.Teacher_Console.Visible))
     End Sub
 
-    ' --- J9, J10 and the rules of users.dat ---------------------------------------------------------
+    ' --- teachers' passwords and the rules of users.dat ---------------------------------------------
 
     Private Shared Function UserLine(name As String, password As String) As String
         Return IxdaNo.Module1.psEncrypt(name, "NAME_KEY_PLACEHOLDER") & ";" & IxdaNo.Module1.psEncrypt(password, "ENCRYPTION_KEY_PLACEHOLDER")
@@ -427,7 +427,7 @@ Public Class StartTests
         Assert.Equal(UserLine("JONES", "rose"), D.Read("users.dat"))
     End Sub
 
-    ' --- J11 to J14: names, subjects, back --------------------------------------------------------
+    ' --- names, subjects, back --------------------------------------------------------------------
 
     ' A subject whose folders can't be made (a file stands in the way) shows why and lists no one.
     <Fact>
@@ -506,7 +506,7 @@ Public Class StartTests
         Assert.Equal(Txt(16), Ui.Run(Function() S.Button_AddName.Text))
     End Sub
 
-    ' --- J15 to J18 and the admin corner -----------------------------------------------------------
+    ' --- help, about, quitting and the admin corner ------------------------------------------------
 
     <Fact>
     Public Sub HelpShowsTheTextInTheUsersLanguage()
