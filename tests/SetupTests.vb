@@ -462,7 +462,7 @@ Public Class SetupTests
 
     <Fact>
     Public Sub ForgottenPasswordDeletesTheTeachersLine()
-        ' The lines as the start screen writes them (Start.5.vb): the name under its own key.
+        ' The lines as the start screen writes them (Start.Passwords.vb): the name under its own key.
         Dim User = Function(name As String, pw As String) IxdaNo.Module1.psEncrypt(name, "NAME_KEY_PLACEHOLDER") & ";" & Enc(pw)
         D.Write("users.dat", User("SMITH", "pw1") & vbCrLf & User("JONES", "pw2"))
         OpenSetup()

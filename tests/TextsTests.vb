@@ -18,7 +18,7 @@ Public Class TextsTests
         IxdaNo.Module1.LoadXML()
         Dim Start = IxdaNo.My.MyProject.Forms.Start
         Ui.Run(Sub() Start.GetSubjects(False))
-        ' Start.4.vb tells the heading from the subjects by its text: " Subjects".
+        ' Start.Teachers.vb tells the heading from the subjects by its text: " Subjects".
         Assert.Equal(" Subjects", Ui.Run(Function() CStr(Start.ListBox_Names.Items(0))))
         Assert.Equal(ChrW(160) & "English", Ui.Run(Function() CStr(Start.ListBox_Names.Items(1))))
         Assert.NotEqual("", Ui.Run(Function() Start.Button_AddName.Text))
@@ -35,7 +35,7 @@ Public Class TextsTests
         For Each Program In {"IxdaNo", "ObriBex"}
             Dim Folder As String = Path.Combine(Root.FullName, If(Program = "IxdaNo", "002_IxdaNo", "001_ObriBex"), "src")
             Dim Part = Table.Descendants("program").Where(Function(p) p.Attribute("name").Value = Program).ToList()
-            For Each Source In Directory.GetFiles(Folder, "*.vb").Where(Function(f) Not f.EndsWith("Module1.2.vb"))
+            For Each Source In Directory.GetFiles(Folder, "*.vb").Where(Function(f) Not f.EndsWith("Module1.Unreached.vb"))
                 For Each Call1 As Text.RegularExpressions.Match In Text.RegularExpressions.Regex.Matches(File.ReadAllText(Source), "\bGet(Vol)?Text\(\s*(\d+)\s*(?:,\s*(\d+))?")
                     Dim Id As String = Call1.Groups(2).Value
                     Dim TableNo As String = If(Call1.Groups(1).Success, "2", If(Call1.Groups(3).Success, Call1.Groups(3).Value, "0"))
