@@ -411,10 +411,10 @@ Partial Public Class Images
         Shadow.Width = PictureBox1.Width - ScaleUp(1)
         Shadow.Height = PictureBox1.Height
 
-        Dim Zut = Pdetails(Nombre - 1, 0)
-        Zut = Zut.TrimStart()
+        Dim ItemFile = Pdetails(Nombre - 1, 0)
+        ItemFile = ItemFile.TrimStart()
 
-        Dim path As String = FilesHome + Zut
+        Dim path As String = FilesHome + ItemFile
 
         PictureBox1.ImageLocation = path
         ' Load reads the file synchronously from FilesHome plus column 0 with leading spaces

@@ -164,13 +164,13 @@ Partial Public Class Images
             ' than Or, so either "P-" or "$-" as the prefix is removed.
             If nomText.Length > 1 AndAlso (nomText(0) = "P" And nomText(1) = "-" Or nomText(0) = "$" And nomText(1) = "-") Then nomText = RemovePrefix(nomText)
         End If
-        Dim fghj = Me.Controls.Find(groupNew, False)
+        Dim GroupControls = Me.Controls.Find(groupNew, False)
         Dim test As Integer = 0
         ' Only the first five children of the group are searched, and at least one is always
         ' checked. If none has the name idNew, no text changes.
         Do
-            If fghj(0).Controls(test).Name = idNew Then
-                fghj(0).Controls(test).Text = nomText
+            If GroupControls(0).Controls(test).Name = idNew Then
+                GroupControls(0).Controls(test).Text = nomText
 
                 Exit Do
             End If

@@ -640,16 +640,16 @@ InvalidDir:
 
         If Panel_Splash.Visible = True Then Exit Sub
 
-        Dim thezero, LastYear As String
+        Dim SenderName, LastYear As String
         Dim thenumber As Integer
         Dim findname As String
         Dim foundname() As Object
         Dim TeachFolders() As String
 
-        thezero = sender.name
+        SenderName = sender.name
         ' The sender's name must be one character followed by digits. For example, "X7" finds the
         ' control "F7".
-        thenumber = thezero.Substring(1, thezero.Length - 1)
+        thenumber = SenderName.Substring(1, SenderName.Length - 1)
         findname = "F" & thenumber
 
         ' Searching only direct children of Panel_SubjectList means a match nested deeper is not

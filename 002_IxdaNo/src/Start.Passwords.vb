@@ -126,8 +126,8 @@ Partial Class Start
             Dim promptmsg As String = GetText(532, 0, False)
             promptmsg = promptmsg.Replace("$", GetText(179, 0, False))
             Dim taskmsg As String = GetText(533, 0, False)
-            Dim toodtx As String = GetText(534, 0, False)
-            Dim tmpResult1 As String = ShowRequest(promptmsg, taskmsg, toodtx, "", False, 0)
+            Dim changemsg As String = GetText(534, 0, False)
+            Dim tmpResult1 As String = ShowRequest(promptmsg, taskmsg, changemsg, "", False, 0)
             If tmpResult1 = "Cancel" Then Exit Sub
             If tmpResult1 = taskmsg Then
                 If DefaultLanguage = "FRANÇAIS" Then
@@ -178,11 +178,11 @@ Partial Class Start
                     Dim ALLUsers() As String = UsersText.Split(vbCrLf.ToCharArray, StringSplitOptions.RemoveEmptyEntries)
                     Dim builder As New System.Text.StringBuilder
                     Dim TmpTch As String = psEncrypt(teacher, "NAME_KEY_PLACEHOLDER")
-                    Dim Usy() As String
+                    Dim UserFields() As String
                     TmpTch = TmpTch.Trim
                     For Vli As Integer = 0 To ALLUsers.Length - 1
-                        Usy = ALLUsers(Vli).Split(";")
-                        If Usy(0).Trim = TmpTch Then
+                        UserFields = ALLUsers(Vli).Split(";")
+                        If UserFields(0).Trim = TmpTch Then
                             ALLUsers(Vli) = TmpTch & ";" & NewPword
                         End If
                         builder.AppendLine(ALLUsers(Vli).Trim)

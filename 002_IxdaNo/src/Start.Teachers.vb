@@ -208,8 +208,8 @@ Partial Public Class Start
             ' The stored password can be removed only after the master password is typed
             ' correctly.
             If inputpassword = password Then
-                Dim prut As String = ShowRequest(CStr(GetText(581, 0, False)), CStr(GetText(190, 0, False)), CStr(GetText(180, 0, False)), "", False, 0)
-                If prut = GetText(190, 0) Then
+                Dim Confirmation As String = ShowRequest(CStr(GetText(581, 0, False)), CStr(GetText(190, 0, False)), CStr(GetText(180, 0, False)), "", False, 0)
+                If Confirmation = GetText(190, 0) Then
                     'Delete me from files
                     If CheckPasswordExists() = True Then
                         DeletePassword()

@@ -104,10 +104,10 @@ ContinueEraseCommon:
                         Dim OtherTeachers As String = SB.ToString
                         OtherTeachers = OtherTeachers.Trim
 
-                        Dim TTT As String = GetText(319, 0, False)
-                        TTT = TTT.Replace("$", OtherTeachers)
+                        Dim Warning As String = GetText(319, 0, False)
+                        Warning = Warning.Replace("$", OtherTeachers)
                         Beep()
-                        ShowRequest(TTT, "&OK", "", "", False, 0)
+                        ShowRequest(Warning, "&OK", "", "", False, 0)
                         Exit Sub
                     End If
                 End If

@@ -85,16 +85,16 @@ Partial Public Class Teacher_Console
             Dim NewGrade As String
             Dim Difference As String
             Dim LastGrade As String
-            Dim Sisyphus As Boolean
+            Dim HasNonZeroGrade As Boolean
 
             If File.Exists(saverep & language & "\" & CurrentYear & "\classes\" & SelectedClass & "\" & Student & "\do.hen") Then
                 Ligne = CStr(ReadThisFile(saverep & language & "\" & CurrentYear & "\classes\" & SelectedClass & "\" & Student & "\do.hen"))
             End If
             'Read SU
 
-            Dim SUDadas As String() = Directory.GetDirectories(saverep & language & "\" & CurrentYear & "\classes\" & SelectedClass & "\" & Student)
+            Dim ExerciseFolders As String() = Directory.GetDirectories(saverep & language & "\" & CurrentYear & "\classes\" & SelectedClass & "\" & Student)
 
-            If SUDadas.Length = 0 Then
+            If ExerciseFolders.Length = 0 Then
                 ShowRequest(CStr(GetText(36, 0, False)), "&OK", "", "", False, 0)
                 Exit Sub
             End If
@@ -104,9 +104,9 @@ Partial Public Class Teacher_Console
                 Suivi = Ligne.Split(CType(vbLf, Char))
             End If
 
-            For a As Integer = 0 To SUDadas.Length - 1
+            For a As Integer = 0 To ExerciseFolders.Length - 1
                 Difference = Nothing
-                WantedExercise = Path.GetFileName(SUDadas(a).Trim)
+                WantedExercise = Path.GetFileName(ExerciseFolders(a).Trim)
                 If Ligne <> Nothing Then
                     ' Entry 0 holds the encrypted last grade, so exercise entries start at 1; the
                     ' first entry naming the exercise followed by a comma wins.
@@ -118,7 +118,7 @@ Partial Public Class Teacher_Console
                             ' Any exercise whose difference is not zero and not in parentheses
                             ' makes a stored zero grade inconsistent (checked further down).
                             If Difference <> "0.0" And Difference <> "00" And InStr(Difference, "(") <= 0 Then
-                                Sisyphus = True
+                                HasNonZeroGrade = True
                             End If
                             Exit For
                         End If
@@ -160,7 +160,7 @@ Partial Public Class Teacher_Console
                         LastGrade = LastGrade & ".0"
                     End If
 
-                    If LastGrade = "0.0" And Sisyphus = True Then
+                    If LastGrade = "0.0" And HasNonZeroGrade = True Then
                         ShowRequest(CStr(GetText(538, 0, False)), "&OK", "", "", False, 0)
                     ElseIf LastGrade <> Nothing Then
                         ' These markers all count as a zero grade when compared with the

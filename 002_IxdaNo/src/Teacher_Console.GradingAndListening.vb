@@ -25,7 +25,7 @@ Partial Public Class Teacher_Console
 
         Dim GradeSum() As String
         Dim Controls() As Control
-        Dim XAY As Integer
+        Dim GradeNumber As Integer
         Dim Line As Integer
         Dim Text As String
         Dim GradeTotal As Double
@@ -80,14 +80,14 @@ Partial Public Class Teacher_Console
                     If GradeSystem = 1 Or GradeSystem = 3 Or GradeSystem = 5 Then
                         GradeTotal += CDbl(actKontrol.Text)
                     ElseIf GradeSystem = 2 Then
-                        XAY = CInt(LetterToNumber(actKontrol.Text))
-                        GradeTotal += XAY
+                        GradeNumber = CInt(LetterToNumber(actKontrol.Text))
+                        GradeTotal += GradeNumber
                     ElseIf GradeSystem = 4 Then
-                        XAY = CInt(GermanToNumber(actKontrol.Text))
-                        GradeTotal += XAY
+                        GradeNumber = CInt(GermanToNumber(actKontrol.Text))
+                        GradeTotal += GradeNumber
                     Else
-                        XAY = CInt(USToNumber(actKontrol.Text))
-                        GradeTotal += XAY
+                        GradeNumber = CInt(USToNumber(actKontrol.Text))
+                        GradeTotal += GradeNumber
                     End If
                 ElseIf actKontrol.Name = "Label_Total" & Line Then
                     Text = actKontrol.Text ' :14

@@ -425,24 +425,24 @@ Partial Public Class Teacher_Console
             ElseIf TaskNo = 9 Then
                 ' NewFileName is "folder;zip name". The zip is built from the sibling folder named
                 ' folder & "_Temp¤" and written inside folder.
-                Dim whre() As String = NewFileName.Split(";")
-                Dim bv As String = whre(0).Trim
-                Directory.CreateDirectory(bv)
-                Dim ZipResult As Byte = Zip(bv & "_Temp¤", bv & "\" & whre(1).Trim)
+                Dim FolderAndZip() As String = NewFileName.Split(";")
+                Dim ZipFolder As String = FolderAndZip(0).Trim
+                Directory.CreateDirectory(ZipFolder)
+                Dim ZipResult As Byte = Zip(ZipFolder & "_Temp¤", ZipFolder & "\" & FolderAndZip(1).Trim)
                 ' A Zip result of 0 marks failure. ZipError is only set here, never cleared.
                 If ZipResult = 0 Then
                     ZipError = True
                 End If
                 ' The temp folder is deleted permanently even when zipping failed. DeleteDirectory
                 ' throws if the folder is missing.
-                My.Computer.FileSystem.DeleteDirectory(bv & "_Temp¤", FileIO.UIOption.OnlyErrorDialogs, FileIO.RecycleOption.DeletePermanently)
+                My.Computer.FileSystem.DeleteDirectory(ZipFolder & "_Temp¤", FileIO.UIOption.OnlyErrorDialogs, FileIO.RecycleOption.DeletePermanently)
             ElseIf TaskNo = 10 Then
-                Dim zz() As String = NewFileName.Split(";")
-                Dim z As String = zz(0).Trim
+                Dim FolderAndZip() As String = NewFileName.Split(";")
+                Dim z As String = FolderAndZip(0).Trim
                 ' FolderToDelete is assigned before unzipping, so it holds the target even if
                 ' UnZip fails.
                 FolderToDelete = z
-                Dim ZipName As String = zz(1).Trim
+                Dim ZipName As String = FolderAndZip(1).Trim
                 Dim UnZipResult As Byte = UnZip(z, ZipName)
                 If UnZipResult = 0 Then
                     ZipError = True
