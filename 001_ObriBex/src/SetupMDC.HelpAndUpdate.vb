@@ -48,7 +48,7 @@ Partial Public Class SetupMDC
             RepBuild.Length = 0
 
             UserSelectList.DeleteAccount = True
-            UserSelectList.TextBox_Request.Text = CStr(GetText(159))
+            UserSelectList.TextBox_Request.Text = GetText(159)
             UserSelectList.ShowDialog()
             ' Label_Test is the only result of the dialog; it was cleared before showing it, so if
             ' it is still empty nothing is deleted.
@@ -121,14 +121,14 @@ Partial Public Class SetupMDC
 
 #Region "server help"
     Private Sub LinkLabel2_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LinkLabel_HideServerHelp.LinkClicked
-        ShowRequest(CStr(GetText(179)))
+        ShowRequest(GetText(179))
         HideServerHelp()
     End Sub
 
     Private Sub HideServerHelp()
         RecordingHelp.AutoScroll = False
         RecordingHelp.Panel_HideServer.Show()
-        RecordingHelp.Label_HideServer.Text = CStr(GetText(157))
+        RecordingHelp.Label_HideServer.Text = GetText(157)
         If DefaultLanguage = "DEUTSCH" Or DefaultLanguage = "ESPAÑOL" Then
             Dim CurrentFont As Font = TextBox_Setup.Font
             RecordingHelp.Label_HideServer.Font = New Font(CurrentFont.FontFamily, CurrentFont.Size, FontStyle.Regular)
@@ -221,9 +221,9 @@ Partial Public Class SetupMDC
             ' Reset first so a later check does not prompt again for the same result.
             UpdateAvailable = False
             Dim response As String
-            Dim msgtext As String = CStr(GetText(133))
+            Dim msgtext As String = GetText(133)
             msgtext = msgtext.Replace("Ixnelin", "Ixnelin Teacher")
-            response = CStr(ShowRequest(msgtext, "&OK", CStr(GetText(50))))
+            response = ShowRequest(msgtext, "&OK", GetText(50))
             ' The comparison includes the ampersand, so it must match the button text passed above
             ' exactly.
             If response = "&OK" Then
@@ -242,7 +242,7 @@ Partial Public Class SetupMDC
     Private Sub LinkLabel_FTP_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LinkLabel_FTP.LinkClicked
         Exercise_Viewer.Width = ScaleUp(740)
         Exercise_Viewer.Height = ScaleUp(400, True)
-        Exercise_Viewer.Text = CStr(GetText(165))
+        Exercise_Viewer.Text = GetText(165)
         Exercise_Viewer.Panel_FTP.Show()
         Exercise_Viewer.ShowDialog()
     End Sub

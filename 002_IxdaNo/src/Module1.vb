@@ -100,7 +100,7 @@ Partial Module Module1
                 OpenExercise2(CByte(kk))
             End If
         Else
-            ShowRequest(CStr(GetText(535, 0, False)), "&OK", "", "", False, 0)
+            ShowRequest(GetText(535, 0, False), "&OK", "", "", False, 0)
         End If
     End Sub
 

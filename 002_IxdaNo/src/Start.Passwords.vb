@@ -9,7 +9,7 @@ Partial Class Start
     Private Sub Button_DeleteName_Click(sender As Object, e As EventArgs) Handles Button_DeleteName.Click
         If Button_Back.Visible = False Then
             Dim sPWord As String
-            sPWord = CType(ReadThisFile(saverep & "mediac.dat"), String)
+            sPWord = ReadThisFile(saverep & "mediac.dat")
             sPWord = psDecrypt(sPWord, "ENCRYPTION_KEY_PLACEHOLDER")
             Dim X As String = ShowAsk(GetText(277, 0, False), GetText(334, 0, False), "", False, True)
             If X = sPWord Then
@@ -39,7 +39,7 @@ Partial Class Start
             End If
         Else
             Dim PWResult As String = ShowAsk(GetText(277, 0, False), GetText(334, 0, False), "", False, True)
-            Dim tmppword As String = CType(ReadThisFile(saverep & "mediac.dat"), String)
+            Dim tmppword As String = ReadThisFile(saverep & "mediac.dat")
             tmppword = psDecrypt(tmppword, "ENCRYPTION_KEY_PLACEHOLDER")
             If PWResult = tmppword Then
                 If System.IO.File.Exists(saverep & "start.dat") = True Then
@@ -167,7 +167,7 @@ Partial Class Start
             If NewPword <> Nothing Then
                 NewPword = psEncrypt(NewPword, "ENCRYPTION_KEY_PLACEHOLDER")
                 Dim NewUsers As String
-                Dim UsersText As String = CType(ReadThisFile(saverep & "users.dat"), String)
+                Dim UsersText As String = ReadThisFile(saverep & "users.dat")
                 If IsNew = True Then
                     If UsersText = Nothing Then
                         WriteThisFile(saverep & "users.dat", psEncrypt(teacher, "NAME_KEY_PLACEHOLDER") & ";" & NewPword, False)
@@ -202,7 +202,7 @@ Partial Class Start
         If File.Exists(saverep & "users.dat") = False Then
             Return IsWrong
         End If
-        Dim tmp As String = CType(ReadThisFile(saverep & "users.dat"), String)
+        Dim tmp As String = ReadThisFile(saverep & "users.dat")
         Dim AllUsers() As String = tmp.Split(vbCrLf.ToCharArray, StringSplitOptions.RemoveEmptyEntries)
         Dim Ind() As String
         Dim tmpTeach As String = psEncrypt(teacher, "NAME_KEY_PLACEHOLDER")
@@ -235,7 +235,7 @@ Partial Class Start
         If File.Exists(saverep & "users.dat") = False Then
             Return Exists
         End If
-        Dim tmp As String = CType(ReadThisFile(saverep & "users.dat"), String)
+        Dim tmp As String = ReadThisFile(saverep & "users.dat")
         Dim AllUsers() As String = tmp.Split(vbCrLf.ToCharArray, StringSplitOptions.RemoveEmptyEntries)
         Dim Ind() As String
         Dim tmpTeach As String = psEncrypt(teacher, "NAME_KEY_PLACEHOLDER")
@@ -254,7 +254,7 @@ Partial Class Start
         If File.Exists(saverep & "users.dat") = False Then
             Exit Sub
         End If
-        Dim tmpText As String = CType(ReadThisFile(saverep & "users.dat"), String)
+        Dim tmpText As String = ReadThisFile(saverep & "users.dat")
         Dim ALLUsers() As String = tmpText.Split(vbCrLf.ToCharArray, StringSplitOptions.RemoveEmptyEntries)
         Dim Ind() As String
         Dim BuiltOut As New System.Text.StringBuilder

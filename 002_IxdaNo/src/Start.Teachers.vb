@@ -35,9 +35,9 @@ Partial Public Class Start
         Button_AddName.Image = My.Resources.addName
         Button_DeleteName.Image = My.Resources.addNameD
         Button_AddName.Top = ScaleUp(448, True)
-        Button_AddName.Text = CStr(GetText(17, 0, False))
-        Button_DeleteName.Text = CStr(GetText(227, 0, False))
-        Dim t As String = CStr(GetText(42, 1, False))
+        Button_AddName.Text = GetText(17, 0, False)
+        Button_DeleteName.Text = GetText(227, 0, False)
+        Dim t As String = GetText(42, 1, False)
         ' Needs the teachers folder; without it the error above was shown and nothing more done.
         Dim subs() As String = Directory.GetDirectories(saverep & Subject & "\teachers")
         ListBox_Names.Items.Add(" " & t)
@@ -51,7 +51,7 @@ Partial Public Class Start
                 ListBox_Names.Items.Add(Chr(160) & tch)
             End If
         Next
-        Label_Click.Text = CStr(GetText(498, 0) & "...")
+        Label_Click.Text = GetText(498, 0) & "..."
         ' The timer starts only when the teachers folder has subfolders.
         If subs.Length > 0 Then Timer_Label_Click.Start()
     End Sub
@@ -161,7 +161,7 @@ Partial Public Class Start
                         a = Directory.GetFiles(saverep & "machines2\" & ComputerName, "*.op?")
                         If a.Length > 0 Then
                             ListBox_Spare.Items.Clear()
-                            Dim reply As String = ShowRequest(CStr(GetText(12, 1, False)), CStr(GetText(20, 1, False)), CStr(GetText(21, 1, False)), CStr(GetText(22, 1, False)), False, 0)
+                            Dim reply As String = ShowRequest(GetText(12, 1, False), GetText(20, 1, False), GetText(21, 1, False), GetText(22, 1, False), False, 0)
                             If reply = GetText(20, 1, False) Then
                                 For i As Integer = 0 To a.Length - 1
                                     ' Read-only files cannot be deleted, so their attributes are
@@ -178,7 +178,7 @@ Partial Public Class Start
                                     Dim t As String = Path.GetFileNameWithoutExtension(a(i))
                                     UserSelectList.ListBox_UserSelect.Items.Add(t)
                                 Next
-                                UserSelectList.TextBox_Request.Text = CStr(GetText(19, 1, False))
+                                UserSelectList.TextBox_Request.Text = GetText(19, 1, False)
                                 UserSelectList.ListType = 2
                                 UserSelectList.ShowDialog()
                             Else
@@ -204,16 +204,16 @@ Partial Public Class Start
             'Master password
             Dim password As String = ReadThisFile(saverep & "mediac.dat")
             password = psDecrypt(password, "ENCRYPTION_KEY_PLACEHOLDER")
-            Dim inputpassword As String = ShowAsk(CStr(GetText(277, 0, False)), CStr(GetText(334, 0, False)), "", False, True)
+            Dim inputpassword As String = ShowAsk(GetText(277, 0, False), GetText(334, 0, False), "", False, True)
             ' The stored password can be removed only after the master password is typed
             ' correctly.
             If inputpassword = password Then
-                Dim Confirmation As String = ShowRequest(CStr(GetText(581, 0, False)), CStr(GetText(190, 0, False)), CStr(GetText(180, 0, False)), "", False, 0)
+                Dim Confirmation As String = ShowRequest(GetText(581, 0, False), GetText(190, 0, False), GetText(180, 0, False), "", False, 0)
                 If Confirmation = GetText(190, 0) Then
                     'Delete me from files
                     If CheckPasswordExists() = True Then
                         DeletePassword()
-                        ShowRequest(CStr(GetText(511, 0, False)), "&OK", "", "", False, 0)
+                        ShowRequest(GetText(511, 0, False), "&OK", "", "", False, 0)
                     End If
                 End If
             End If
@@ -232,7 +232,7 @@ TeachersList:
     Private Sub Reset()
         Panel_List.Hide()
         ListBox_Names.Items.Clear()
-        Label_Click.Text = CStr(GetText(497, 0) & "...")
+        Label_Click.Text = GetText(497, 0) & "..."
         Cursor = Cursors.Default
     End Sub
 
@@ -243,10 +243,10 @@ TeachersList:
         While Loop2 = False
             ListBox_Sorter.Items.Clear()
             Exercise_Viewer.Timer_Smiley.Enabled = True
-            Exercise_Viewer.Text = CStr(GetText(16, 0, False))
+            Exercise_Viewer.Text = GetText(16, 0, False)
             If Loop1 = False Then
                 Loop1 = True
-                Exercise_Viewer.TextBox_Request.Text = CStr(GetText(504, 0, False))
+                Exercise_Viewer.TextBox_Request.Text = GetText(504, 0, False)
             End If
             Exercise_Viewer.Panel_Languages.Show()
             Exercise_Viewer.ShowDialog()
@@ -270,7 +270,7 @@ TeachersList:
         ' An existing subject folder stops the whole step, so start.dat gets no duplicate from
         ' here.
         If Directory.Exists(saverep & subject) = True Then
-            ShowRequest(CStr(GetText(42, 0, False)), "&OK", "", "", False, 0)
+            ShowRequest(GetText(42, 0, False), "&OK", "", "", False, 0)
             Exit Sub
         Else ' all clear
             Directory.CreateDirectory(saverep & subject)

@@ -19,16 +19,16 @@ Partial Public Class Teacher_Console
                     ' selected first.
                     ListBox_ClassList.SelectedItem = ListBox_ClassList.Items(Index)
                     Student = CStr(ListBox_ClassList.SelectedItem)
-                    Dim Content As String = CStr(GetText(289, 0, False))
+                    Dim Content As String = GetText(289, 0, False)
                     Content = Content.Replace("#", vbNewLine)
-                    Dim reponse As String = CStr(ShowRequest(Content, CStr(GetText(450, 0, False)), CStr(GetText(451, 0, False)), CStr(GetText(179, 0, False)), False, 0))
+                    Dim reponse As String = ShowRequest(Content, GetText(450, 0, False), GetText(451, 0, False), GetText(179, 0, False), False, 0)
                     ' Nothing means the request was dismissed without choosing.
                     If reponse = Nothing Then Exit Sub
                     If reponse = GetText(450, 0, False) Then
                         'Delete SU
-                        Content = CStr(GetText(260, 0, False))
+                        Content = GetText(260, 0, False)
                         Content = Content.Replace("$", Student)
-                        reponse = CStr(ShowRequest(Content, CStr(GetText(90, 0, False)), CStr(GetText(334, 0, False)), "", False, 0))
+                        reponse = ShowRequest(Content, GetText(90, 0, False), GetText(334, 0, False), "", False, 0)
                         If reponse = GetText(90, 0, False) Then
                             ListBox_ClassList.Cursor = Cursors.WaitCursor
                             Me.Cursor = Cursors.WaitCursor
@@ -55,12 +55,12 @@ Partial Public Class Teacher_Console
                         End If
                     ElseIf reponse = GetText(451, 0, False) Then
                         'View SU
-                        Exercise_Viewer.TextBox_Request.Text = CStr(GetText(453, 0, False))
+                        Exercise_Viewer.TextBox_Request.Text = GetText(453, 0, False)
                         Exercise_Viewer.Deletion = True
                         ShowExercises()
                     ElseIf reponse = GetText(179, 0, False) Then
                         DeleteStudentPassword()
-                        ShowRequest(CStr(GetText(172, 0, False)), "&OK", "", "", False, 0)
+                        ShowRequest(GetText(172, 0, False), "&OK", "", "", False, 0)
                     End If
                 End If
             End With
@@ -95,7 +95,7 @@ Partial Public Class Teacher_Console
             Dim ExerciseFolders As String() = Directory.GetDirectories(saverep & language & "\" & CurrentYear & "\classes\" & SelectedClass & "\" & Student)
 
             If ExerciseFolders.Length = 0 Then
-                ShowRequest(CStr(GetText(36, 0, False)), "&OK", "", "", False, 0)
+                ShowRequest(GetText(36, 0, False), "&OK", "", "", False, 0)
                 Exit Sub
             End If
             If Ligne <> Nothing Then
@@ -161,7 +161,7 @@ Partial Public Class Teacher_Console
                     End If
 
                     If LastGrade = "0.0" And HasNonZeroGrade = True Then
-                        ShowRequest(CStr(GetText(538, 0, False)), "&OK", "", "", False, 0)
+                        ShowRequest(GetText(538, 0, False), "&OK", "", "", False, 0)
                     ElseIf LastGrade <> Nothing Then
                         ' These markers all count as a zero grade when compared with the
                         ' recomputed total.
@@ -175,7 +175,7 @@ Partial Public Class Teacher_Console
                         End If
                     End If
                 Else
-                    ShowRequest(CStr(GetText(538, 0, False)), "&OK", "", "", False, 0)
+                    ShowRequest(GetText(538, 0, False), "&OK", "", "", False, 0)
                 End If
             End If
             Exercise_Viewer.Text = Student & " - " & GetText(425, 0, False)
@@ -396,7 +396,7 @@ Partial Public Class Teacher_Console
             FileOutPerso = saverep & language & "\teachers\" & teacher & "\" & FileOut
         Else
             Beep()
-            ShowRequest(CStr(GetText(458, 0, False)), "&OK", "", "", False, 0)
+            ShowRequest(GetText(458, 0, False), "&OK", "", "", False, 0)
             Busy = False
             Exit Sub
         End If
@@ -416,7 +416,7 @@ Partial Public Class Teacher_Console
                 ListBox_Class.Items.Add(FileOut)
                 ListBox_Class.Update()
             Else
-                ShowRequest(CStr(GetText(129, 0, False)), "&OK", "", "", False, 0)
+                ShowRequest(GetText(129, 0, False), "&OK", "", "", False, 0)
             End If
         End If
         ' Reached on every path except the common-lesson refusal, which clears Busy itself.
