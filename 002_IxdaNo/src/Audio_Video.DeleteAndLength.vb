@@ -136,11 +136,11 @@ Partial Public Class Audio_Video
         For Loop1 = 1 To TriggerTotal
             For Loop2 = 1 To 5 ' so top line of triggers can be reset
                 SetTrigger(Loop1, Loop2, Nothing)
-                If File.Exists(FilesHome & "r" & Loop1 & ".mp3") Then
-                    File.SetAttributes(FilesHome & "r" & Loop1 & ".mp3", FileAttributes.Normal)
-                    File.Delete(FilesHome & "r" & Loop1 & ".mp3")
-                End If
             Next
+            If File.Exists(FilesHome & "r" & Loop1 & ".mp3") Then
+                File.SetAttributes(FilesHome & "r" & Loop1 & ".mp3", FileAttributes.Normal)
+                File.Delete(FilesHome & "r" & Loop1 & ".mp3")
+            End If
         Next
         ObjectList.Items.Clear()
         MoveObjects.Button_NewLength.Enabled = True
