@@ -640,7 +640,9 @@ Public Class AudioVideoTests
         MakeWav(Source, 30)
         Ui.Run(Sub() AV.OpenFileDialog3.FileName = Source)
         ClickLater(Function() AV.Button_New, T(220, 1), T(389), "Open", "OK", "OK", "OK", "OK")
-        Assert.True(Ui.WaitFor(Function() AV.MyPlayer.URL = IxdaNo.Module1.saverep & "ENGLISH\teachers\Smith\Song\Song.wav", 20))
+        ' The file's exercise is made and loaded before the test ends, so nothing of it runs on into the next.
+        Assert.True(Ui.WaitFor(Function() File.Exists(Path.Combine(D.Root, "ENGLISH/teachers/Smith/Song/Song.jrd")) AndAlso AV.Button_New2.Enabled AndAlso Not AV.FrontDoor.Visible, 20))
+        Assert.Equal(IxdaNo.Module1.saverep & "ENGLISH\teachers\Smith\Song\Song.wav", Ui.Run(Function() AV.MyPlayer.URL))
     End Sub
 
     <Fact>

@@ -275,7 +275,8 @@ Partial Public Class Audio_Video
                             Exit Sub
                         Else
                             ' Here the second argument is the extension; the link branch passes
-                            ' the link instead.
+                            ' the link instead. A file plays in the player, not in the page.
+                            IsYT = False
                             PrepNewEx(SourceFileNameShort, SourceExtension)
                             DisableButtons()
                             ShowPleaseWait(GetText(279, 0, False))
