@@ -45,7 +45,7 @@ Partial Module Module1
     End Function
 
     Async Sub OpenExercise(filen As String)
-        Dim content As String = CStr(ReadThisFile(filen))
+        Dim content As String = ReadThisFile(filen)
         ' Splitting on CR and LF with RemoveEmptyEntries drops blank lines, so the indexes below
         ' count only non-empty lines, and a shorter file throws IndexOutOfRangeException.
         Dim extrat() As String = content.Split(vbCrLf.ToCharArray, StringSplitOptions.RemoveEmptyEntries)

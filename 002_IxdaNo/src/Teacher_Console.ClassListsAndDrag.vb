@@ -88,7 +88,7 @@ Partial Public Class Teacher_Console
             Dim HasNonZeroGrade As Boolean
 
             If File.Exists(saverep & language & "\" & CurrentYear & "\classes\" & SelectedClass & "\" & Student & "\do.hen") Then
-                Ligne = CStr(ReadThisFile(saverep & language & "\" & CurrentYear & "\classes\" & SelectedClass & "\" & Student & "\do.hen"))
+                Ligne = ReadThisFile(saverep & language & "\" & CurrentYear & "\classes\" & SelectedClass & "\" & Student & "\do.hen")
             End If
             'Read SU
 
@@ -376,7 +376,7 @@ Partial Public Class Teacher_Console
             ' then one "teacher - class" line per assignment.
             CheckFilePerso = saverep & language & "\teachers\" & teacher & "\" & PersoName & "\" & PersoName & ".ctr"
             If File.Exists(CheckFilePerso) Then
-                Ligne = CStr(ReadThisFile(CheckFilePerso))
+                Ligne = ReadThisFile(CheckFilePerso)
                 TeachCes = Ligne.Split(CType(vbLf, Char))
                 ' A record from another year is replaced by the current year alone, so earlier
                 ' assignment lines are dropped.
