@@ -347,6 +347,12 @@ Public Class StartTests
     <Fact>
     Public Sub ChoosingATeacherOpensTheConsole()
         Dim S As IxdaNo.Start = Teachers()
+        ' A press below the last name hits no teacher: nothing is opened.
+        Ui.Run(Sub()
+                   Dim R As Drawing.Rectangle = S.ListBox_Names.GetItemRectangle(1)
+                   Raise(S.ListBox_Names, "OnMouseDown", New MouseEventArgs(MouseButtons.Left, 1, R.X + 5, R.Bottom + R.Height, 0))
+               End Sub)
+        Assert.True(Ui.Run(Function() S.Visible))
         Press(S, 1)
         Assert.True(Ui.WaitFor(Function() IxdaNo.My.MyProject.Forms.Teacher_Console.Visible))
         Assert.False(Ui.Run(Function() S.Visible))

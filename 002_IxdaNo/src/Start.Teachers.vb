@@ -88,9 +88,9 @@ Partial Public Class Start
         p.X = e.X
         p.Y = e.Y
         Dim idx As Integer = ListBox_Names.IndexFromPoint(p)
-        ' Item 0 is the header line added in GetTeachers, not a teacher, so a click on it only
-        ' clears the selection.
-        If idx = 0 Then
+        ' Item 0 is the header line added in GetTeachers, not a teacher, and a click below the last
+        ' item hits none (-1), so either click only clears the selection.
+        If idx <= 0 Then
             ListBox_Names.SelectedIndex = -1
             Exit Sub
         End If
