@@ -680,6 +680,12 @@ Public Class TeacherConsoleTests
         Ui.Answer("Win 8, Win 10") : Ui.Answer(No) : Ui.Answer("OK")
         Ui.Run(Sub() Raise(C.Button_Edition, "OnClick", EventArgs.Empty))
         Assert.Equal(0, Ui.AnswersLeft)
+        ' The drive chosen by the user: a cancelled folder choice starts no work out.
+        Ui.Answer(IxdaNo.Module1.GetText(190, 0, False)) : Ui.Answer(IxdaNo.Module1.GetText(7, 1, False)) : Ui.Answer("Cancel")
+        Ui.Run(Sub() C.BeginInvoke(Sub() Raise(C.Button_WorkOut, "OnClick", EventArgs.Empty)))
+        Assert.True(Ui.WaitFor(Function() Ui.AnswersLeft = 0))
+        Threading.Thread.Sleep(1000)
+        Assert.Null(Ui.Run(Function() Ui.TopDialog()))
         Assert.False(Ui.Run(Function() C.Busy))
     End Sub
 

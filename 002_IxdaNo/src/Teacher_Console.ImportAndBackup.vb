@@ -43,6 +43,9 @@ Partial Public Class Teacher_Console
             Else
                 Drive_Name = FolderBrowserDialog1.SelectedPath
             End If
+        Else
+            Drive_Name = Nothing
+            Exit Sub
         End If
         USBUsed = True
         If TransferType = 0 Then ' Import Export
