@@ -492,7 +492,9 @@ Public Class TeacherConsoleTests
         Assert.False(D.Exists(S & "teachers\COMMON_RESOURCES\Shared9"))
     End Sub
 
-    ' A folder holding one exercise: its name is asked about, then the check refuses it.
+    ' A folder holding one exercise: its name is asked about, then the check refuses it. One of a
+    ' subject not here is first moved to the subject chosen in the list (lines 7 and 8, each keeping
+    ' its own path); the list closed with none chosen leaves it as it is.
     <Fact>
     Public Sub ImportFolder_OfOneExerciseStopsAtTheAccessCode()
         Dim C = ConsoleWithDocs()
@@ -503,6 +505,24 @@ Public Class TeacherConsoleTests
         Assert.True(Ui.WaitFor(Function() Ui.AnswersLeft = 0 And Not Application.OpenForms.OfType(Of IxdaNo.RequestBox).Any))
         Assert.Contains("'Shared9',null,'School'", Scripts(C))
         Assert.False(D.Exists(S & "teachers\COMMON_RESOURCES\Shared9"))
+
+        D.Write("in\German\Shared8\Shared8.jrd", Jrd("Shared8", "Jones").Replace("English,", "German,"))
+        IxdaNo.Module1.OpenPersoFolder = Full("in\German\Shared8")
+        For Each Chosen In {Nothing, "English"}
+            Ui.Run(Sub()
+                       IxdaNo.My.MyProject.Forms.UserSelectList = Nothing
+                       Dim List = IxdaNo.My.MyProject.Forms.UserSelectList
+                       AddHandler List.Shown, Sub()
+                                                  List.ListBox_UserSelect.SelectedItem = Chosen
+                                                  Raise(List.ListBox_UserSelect, "OnClick", EventArgs.Empty)
+                                              End Sub
+                   End Sub)
+            Ui.Answer("Import") : Ui.Answer("Exercises") : Ui.Answer("All") : Ui.Answer("OK") : Ui.Answer("Yes") : Ui.Answer(IxdaNo.Module1.GetText(46, 1, False))
+            If Chosen IsNot Nothing Then Ui.Answer("OK")
+            Ui.Run(Sub() C.BeginInvoke(Sub() C.Button_Import_Export.PerformClick()))
+            Assert.True(Ui.WaitFor(Function() Ui.AnswersLeft = 0 And Ui.TopDialog() Is Nothing))
+        Next
+        Assert.Equal({"English,Jones\Shared8\Shared8.mp3", "English,School\Shared8\"}, Lines("in\German\Shared8\Shared8.jrd").Skip(7).Take(2))
     End Sub
 
     ' Behind the check, the worker copies the exercises to export into a staging folder, the

@@ -129,6 +129,7 @@ Partial Public Class Teacher_Console
                     UserSelectList.ListBox_UserSelect.Items.Add(subjects(i))
                 Next
                 UserSelectList.Text = GetText(50, 1)
+                Start.Label_Test.Text = Nothing
                 UserSelectList.ShowDialog()
                 answer = Start.Label_Test.Text
                 If answer = Nothing Then Return "Cancel"
@@ -247,7 +248,7 @@ Partial Public Class Teacher_Console
         Else
             linesfile(7) = myline
             myline = linesfile(8).Trim
-            subj = newline(1).Trim
+            subj = myline.Split(",")(1).Trim
             myline = Subject + "," + subj
             linesfile(8) = myline
         End If
