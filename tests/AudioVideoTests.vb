@@ -88,7 +88,8 @@ Public Class AudioVideoTests
                    AV.LoadFile(Text)
                    AV.Show()
                End Sub)
-        Assert.True(Ui.WaitFor(Function() AV.Button_Play.Enabled))
+        ' Play stays enabled while the media loads; the load's end sets the player back to the start.
+        Assert.True(Ui.WaitFor(Function() AV.Button_Play.Enabled AndAlso Not AV.Timer_PlayerLoading.Enabled))
     End Sub
 
     Private Function Saved() As String()
@@ -138,9 +139,10 @@ Public Class AudioVideoTests
                                                       End Sub)))
     End Sub
 
-    ' Ctrl while the media plays: the editor stops at the marker for a new action.
+    ' Ctrl while the media plays (its first play has ended the wait for the player): the editor stops
+    ' at the marker for a new action.
     Private Shared Sub PressCtrl()
-        Assert.True(Ui.WaitFor(Function() AV.Button_Pause.Enabled))
+        Assert.True(Ui.WaitFor(Function() AV.Button_Pause.Enabled AndAlso Not AV.Timer_PlayerLoading.Enabled))
         Ui.Run(Sub() Raise(AV, "OnKeyDown", New KeyEventArgs(Keys.ControlKey Or Keys.Control)))
     End Sub
 
